@@ -1,0 +1,208 @@
+Namespace PravachanPlayer
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmVolume
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
+        Me.CancelBtn = New System.Windows.Forms.Button
+        Me.trackBar5 = New System.Windows.Forms.TrackBar
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.trackBar4 = New System.Windows.Forms.TrackBar
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.label2 = New System.Windows.Forms.Label
+        Me.trackBar3 = New System.Windows.Forms.TrackBar
+        Me.label1 = New System.Windows.Forms.Label
+        Me.trackBar2 = New System.Windows.Forms.TrackBar
+        Me.LaunchButton = New System.Windows.Forms.Button
+        Me.TableLayoutPanel1.SuspendLayout()
+        CType(Me.trackBar5, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.trackBar4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.trackBar3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.trackBar2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.CancelBtn, 0, 0)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(28, 246)
+        Me.TableLayoutPanel1.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 1
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(465, 36)
+        Me.TableLayoutPanel1.TabIndex = 0
+        '
+        'CancelBtn
+        '
+        Me.CancelBtn.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.CancelBtn.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.CancelBtn.Location = New System.Drawing.Point(4, 4)
+        Me.CancelBtn.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.CancelBtn.Name = "Cancel_Button"
+        Me.CancelBtn.Size = New System.Drawing.Size(457, 28)
+        Me.CancelBtn.TabIndex = 1
+        Me.CancelBtn.Text = "&Cancel"
+        '
+        'trackBar5
+        '
+        Me.trackBar5.Location = New System.Drawing.Point(409, 75)
+        Me.trackBar5.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.trackBar5.Maximum = 1000
+        Me.trackBar5.Name = "trackBar5"
+        Me.trackBar5.Orientation = System.Windows.Forms.Orientation.Vertical
+        Me.trackBar5.Size = New System.Drawing.Size(56, 129)
+        Me.trackBar5.TabIndex = 72
+        Me.trackBar5.Value = 1000
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(405, 52)
+        Me.Label7.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(53, 17)
+        Me.Label7.TabIndex = 74
+        Me.Label7.Text = "Treble"
+        '
+        'trackBar4
+        '
+        Me.trackBar4.Location = New System.Drawing.Point(337, 75)
+        Me.trackBar4.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.trackBar4.Maximum = 1000
+        Me.trackBar4.Name = "trackBar4"
+        Me.trackBar4.Orientation = System.Windows.Forms.Orientation.Vertical
+        Me.trackBar4.Size = New System.Drawing.Size(56, 129)
+        Me.trackBar4.TabIndex = 71
+        Me.trackBar4.Value = 1000
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(333, 52)
+        Me.Label8.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(43, 17)
+        Me.Label8.TabIndex = 73
+        Me.Label8.Text = "Bass"
+        '
+        'label2
+        '
+        Me.label2.AutoSize = True
+        Me.label2.Location = New System.Drawing.Point(104, 39)
+        Me.label2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.label2.Name = "label2"
+        Me.label2.Size = New System.Drawing.Size(59, 17)
+        Me.label2.TabIndex = 78
+        Me.label2.Text = "Volume"
+        '
+        'trackBar3
+        '
+        Me.trackBar3.Location = New System.Drawing.Point(43, 59)
+        Me.trackBar3.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.trackBar3.Maximum = 1000
+        Me.trackBar3.Name = "trackBar3"
+        Me.trackBar3.Size = New System.Drawing.Size(264, 56)
+        Me.trackBar3.TabIndex = 77
+        Me.trackBar3.Value = 1000
+        '
+        'label1
+        '
+        Me.label1.AutoSize = True
+        Me.label1.Location = New System.Drawing.Point(136, 119)
+        Me.label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.label1.Name = "label1"
+        Me.label1.Size = New System.Drawing.Size(63, 17)
+        Me.label1.TabIndex = 76
+        Me.label1.Text = "Balance"
+        '
+        'trackBar2
+        '
+        Me.trackBar2.Location = New System.Drawing.Point(100, 139)
+        Me.trackBar2.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.trackBar2.Maximum = 1000
+        Me.trackBar2.Minimum = -1000
+        Me.trackBar2.Name = "trackBar2"
+        Me.trackBar2.Size = New System.Drawing.Size(139, 56)
+        Me.trackBar2.TabIndex = 75
+        Me.trackBar2.TickStyle = System.Windows.Forms.TickStyle.TopLeft
+        '
+        'LaunchButton
+        '
+        Me.LaunchButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.LaunchButton.Dock = System.Windows.Forms.DockStyle.Top
+        Me.LaunchButton.Location = New System.Drawing.Point(0, 0)
+        Me.LaunchButton.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.LaunchButton.Name = "Button1"
+        Me.LaunchButton.Size = New System.Drawing.Size(509, 28)
+        Me.LaunchButton.TabIndex = 79
+        Me.LaunchButton.Text = "&Advance Settings"
+        '
+        'frmVolume
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.CancelBtn
+        Me.ClientSize = New System.Drawing.Size(509, 297)
+        Me.Controls.Add(Me.LaunchButton)
+        Me.Controls.Add(Me.label2)
+        Me.Controls.Add(Me.trackBar3)
+        Me.Controls.Add(Me.label1)
+        Me.Controls.Add(Me.trackBar2)
+        Me.Controls.Add(Me.trackBar5)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.trackBar4)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmVolume"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Volume Setting"
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        CType(Me.trackBar5, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.trackBar4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.trackBar3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.trackBar2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents CancelBtn As System.Windows.Forms.Button
+    Private WithEvents trackBar5 As System.Windows.Forms.TrackBar
+    Private WithEvents Label7 As System.Windows.Forms.Label
+    Private WithEvents trackBar4 As System.Windows.Forms.TrackBar
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Private WithEvents label2 As System.Windows.Forms.Label
+    Private WithEvents trackBar3 As System.Windows.Forms.TrackBar
+    Private WithEvents label1 As System.Windows.Forms.Label
+    Private WithEvents trackBar2 As System.Windows.Forms.TrackBar
+    Friend WithEvents LaunchButton As System.Windows.Forms.Button
+End Class
+End Namespace

@@ -1,0 +1,135 @@
+Imports NAudio.Wave
+Imports System.IO
+Imports App
+Namespace PravachanPlayer
+Public Class frmrecordRecordPlayTimeNaudio
+
+    Dim mp3total As TimeSpan
+    Dim mp3played As TimeSpan
+
+    Private AudioPlayer As New htnPlayer ' <== Instantiate the audio player 
+
+    Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+
+    End Sub
+
+    Private Sub frmrecordRecordPlayTimeNaudio_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+
+    Public Sub FillSummaryNaudioSeconds(ByVal mdfNm1 As String, ByRef rtb1 As RichTextBox)
+
+        Dim TMU As New ElvaroMDBUse(mdfNm1, "", "")
+        TMU.AlterTable1("tbspkrAudioTime", "ColumnAudioTime", "int")
+        Dim IsClosed As Boolean = TMU.CloseDB()
+
+        Dim atm1 As New LegacyHelpers.AccessMDBUse
+        atm1.mdbName = mdfNm1
+        Dim dt1 As New DataTable
+        Dim dt2 As New DataTable
+
+        ' If the list query fails, dt1 stays empty, no files are processed, and "All Done" is
+        ' still logged.
+        Try
+            atm1.queryString = "Select * from tblTmplList  "
+            Dim b1 As Boolean = atm1.getDataTable(dt1)
+        Catch ex As Exception
+            ExceptionMessageBox.exMessage(ex)
+        End Try
+
+        Dim LocalMP3Folder As String = "C:\Pcloud\PravachanLocations\Franklin\Lesson\MP3\"
+        Dim atm00 As New LegacyHelpers.AccessMDBUse
+        atm00.mdbName = SharedState.DatabasePath
+
+        If Not Directory.Exists(LocalMP3Folder) Then
+            Directory.CreateDirectory(LocalMP3Folder)
+        End If
+
+        For k As Integer = 0 To dt1.Rows.Count - 1
+            Dim DspWrtFl As String = dt1.Rows(k).Item("FileTitle").ToString
+            LogBox.AppendText(DspWrtFl & vbCrLf)
+            ' DoEvents lets the log box repaint during this loop on the UI thread.
+            Application.DoEvents()
+            ' Doubling apostrophes keeps titles like "Guru's" inside the SQL string literal.
+            atm1.queryString = "Select ColumnAudio from tblspkrAudio where ColumnTitle = '" & DspWrtFl.Replace("'", "''") & "' "
+            Dim b3 As Boolean = atm1.getDataTable(dt2)
+
+            ' A title with no row in tblspkrAudio throws here and ends the whole loop.
+            Dim d7() As Byte = CType(dt2.Rows(0).Item("ColumnAudio"), System.Byte())
+            SharedState.TempFilePath = LocalMP3Folder & DspWrtFl
+            File.WriteAllBytes(SharedState.TempFilePath, d7)
+
+            AudioPlayer.filename = SharedState.TempFilePath
+
+            Dim openIsTrue As Boolean
+            openIsTrue = AudioPlayer.Open(AudioPlayer.filename)
+            AudioPlayer.Play()
+
+            GetMp3duration(AudioPlayer.filename)
+
+            ' Only {0} and {3} are used. Seconds is the 0–59 part, so 3:25 writes 25.
+            Dim tmeTime As String = String.Format("Update tbspkrAudioTime set " & _
+                " ColumnAudioTime = {0}  " & _
+                " where ColumnAudioMarker = '{3}'", mp3played.Seconds, mp3total.Seconds, SharedState.TimeRemaining.Seconds, DspWrtFl.Replace("'", "''"))
+            atm00.deleteTableRecords = tmeTime
+
+            LogBox.AppendText("" & SharedState.TimeRemaining.Seconds.ToString & vbCrLf)
+            Application.DoEvents()
+
+            AudioPlayer.StopNew()
+
+            tmeTime = String.Format("UPDATE tblspkrAudio " & _
+                    " SET ColumnDuration = ColumnDuration - {0} " & _
+                    " WHERE ColumnTitle = '{1}' ", mp3played.Seconds, DspWrtFl.Replace("'", "''"))
+            atm1.deleteTableRecords = tmeTime
+
+            Dim IsClosed1 As Boolean = atm1.CloseDB()
+
+        Next
+
+        SharedState.RichTextLogs("All Done " & mdfNm1, rtb1, False)
+
+    End Sub
+
+    Private Sub GetMp3duration(ByVal xx1 As String)
+
+        Dim FileMp3rRess As Mp3FileReader = Nothing
+        Try
+
+            If Not System.IO.File.Exists(xx1) Then
+                Dim xx4 As MsgBoxResult = MsgBox("No audio file loaded:" & xx1)
+            End If
+            ' get the time of the file
+            FileMp3rRess = New Mp3FileReader(xx1)
+            mp3total = FileMp3rRess.TotalTime
+            FileMp3rRess.Dispose()
+
+            Dim s1() As String = AudioPlayer.durationString().Split(":"c)
+            ' durationString is read as "minutes:seconds", so "3:25" becomes 3 min 25 s; a string
+            ' without a colon throws and falls to the catch.
+            mp3played = New TimeSpan(0, CInt(s1(0)), CInt(s1(1)))
+            ' Played minus file length: 3:25 played on a 3:20 file gives +5 seconds.
+            SharedState.TimeRemaining = mp3played - mp3total
+
+        Catch ex As Exception
+
+            ' Any failure sets -100 seconds, which is then logged as the remaining time for that
+            ' file.
+            SharedState.TimeRemaining = New TimeSpan(0, 0, -100)
+
+        Finally
+            If FileMp3rRess IsNot Nothing Then
+                FileMp3rRess.Dispose()
+            End If
+        End Try
+
+    End Sub
+
+
+End Class
+End Namespace
