@@ -1,6 +1,7 @@
 Namespace App
 Module ExceptionMessageBox
 
+    <System.Runtime.CompilerServices.Extension>
     Sub exMessage(ByRef ex As Exception)
         Dim X = MsgBox(ex.ToString, MsgBoxStyle.RetryCancel)
         ' Retry only shows the text again; nothing is re-run.

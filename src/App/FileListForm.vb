@@ -82,10 +82,10 @@ Partial Friend Class FileListForm
 		' Every key but Space goes to the shared player and is then swallowed. Space alone reaches
 		' the text box.
 		If KeyAscii <> System.Windows.Forms.Keys.Space Then
-			SharedState.Audio.fi = UCase(Chr(KeyAscii))
-			SharedState.Audio.myKeyPress = KeyAscii
-			SharedState.Audio.Mykeypress1()
-            Call SharedState.Audio.MykeyPress2()
+			SharedState.MainWindow._startMorningTime = UCase(Chr(KeyAscii))
+			SharedState.MainWindow._seriesNumber = KeyAscii
+			SharedState.MainWindow.Mykeypress1()
+            Call SharedState.MainWindow.MykeyPress2()
             KeyAscii = 0
 		End If
 		eventArgs.KeyChar = Chr(KeyAscii)

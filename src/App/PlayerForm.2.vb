@@ -67,6 +67,7 @@ Partial Class PlayerForm
     Private _isPhotoDisplayed As Boolean = False
     Private _currentIndex As Integer = 0
     Private _autoplayEnabled As Boolean = False
+    Public paused As Boolean
     ''' <summary>
     ''' Overridable, so a derived form can supply its own Process. The instance created here is
     ''' never started.

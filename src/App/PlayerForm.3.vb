@@ -4,7 +4,7 @@ Namespace App
 Partial Friend Class PlayerForm
     Inherits System.Windows.Forms.Form
 
-    Public Sub Pause_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Pause.Click, NPause.Click
+    Public Sub Pause_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PauseButton2.Click, PauseButton.Click, PausePlayMenuItem.Click
         ' Both Pause and NPause land here; focus goes back to ConfirmBox so a typed minute and
         ' Enter still reach PositionBox_KeyPress.
         _player.Pause(True)
@@ -12,7 +12,7 @@ Partial Friend Class PlayerForm
         ConfirmBox.Focus()
     End Sub
 
-    Public Sub Madvance_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Madvance.Click
+    Public Sub Madvance_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AdvanceButton2.Click, Forward5MinutesMenuItem.Click
         Dim curMili As Integer
         ' PlayButton3 is disabled while ResetPlayback_Click rebuilds its state, and the DoEvents
         ' there can dispatch this click, so the jump is refused in that window.
@@ -44,7 +44,7 @@ Partial Friend Class PlayerForm
         Application.DoEvents()
     End Sub
 
-    Public Sub Mbackward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mbackward.Click
+    Public Sub Mbackward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BackwardButton.Click, Rewind5MinutesMenuItem.Click
         Dim curMili As Integer
         If (IsPlaybackBlocked()) Then Exit Sub
         ' Moving backwards resets _currentGathaIndex to 0; forward jumps keep it.
@@ -59,7 +59,7 @@ Partial Friend Class PlayerForm
         End If
     End Sub
 
-    Public Sub mforward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mforward.Click
+    Public Sub mforward_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ForwardButton.Click, Forward30SecondsMenuItem.Click
         Dim curMili As Integer
         If (IsPlaybackBlocked()) Then Exit Sub
         _isPlaying = True
@@ -73,7 +73,7 @@ Partial Friend Class PlayerForm
 
     End Sub
 
-    Public Sub Mrewind_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mrewind.Click, Maarewind.Click
+    Public Sub Mrewind_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles RewindButton.Click, RewindButton2.Click, Rewind30SecondsMenuItem.Click
         Dim curMili As Integer
         If (IsPlaybackBlocked()) Then Exit Sub
         _currentGathaIndex = 0
@@ -88,15 +88,30 @@ Partial Friend Class PlayerForm
     End Sub
 
 
-    Public Sub Mquit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Mquit.Click
+    Public Sub Mquit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles QuitButton.Click, QuitProgramMenuItem.Click
         Me.Close()
     End Sub
 
-    Public Sub exitall_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles exitall.Click, Nexit.Click
+    Public Sub exitall_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ExitAllButton.Click, ExitAllButton2.Click, ExitAndShutdownMenuItem.Click
         If MsgBox(StringPool.GetRes(10409), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The command held in resources runs only after a Yes answer.
             Process.Start(StringPool.GetRes(10478), StringPool.GetRes(10495))
         End If
+    End Sub
+
+    Public Sub CloseAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        ' Closes every other open window; this one stays.
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If frm IsNot Me Then frm.Close()
+        Next
+    End Sub
+
+    Public Sub ExitApp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        Application.Exit()
+    End Sub
+
+    Public Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandSevenButton.Click, ExtraCommandButton.Click
+        StopIt()
     End Sub
 
     Public Sub MainForm_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
@@ -180,7 +195,7 @@ Partial Friend Class PlayerForm
 
     End Sub
 
-    Private Sub FocusIfChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FocusTimer.Tick
+    Private Sub FocusIfChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondTimer.Tick
         If AutoPlayCheck.Checked Then IntTextBox.Focus()
     End Sub
 
@@ -266,7 +281,7 @@ Partial Friend Class PlayerForm
             Directory.CreateDirectory(SharedState.TempBackupFolder)
         End If
 
-        If AppInfo.CurrentUser.Name.Contains(StringPool.GetRes(10961)) Then
+        If My.User.Name.Contains(StringPool.GetRes(10961)) Then
             LoopCheckBox.Visible = True
             StatusLabel2.Visible = True
         Else

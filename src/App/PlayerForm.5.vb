@@ -142,7 +142,7 @@ Partial Friend Class PlayerForm
         ' The timer is stopped around PautoPlay so no further tick runs this block while that call
         ' is in progress. The flag limits it to the first tick.
         If _autoPlayStarted = False Then _autoPlayStarted = True : PlaybackTimer.Stop() : _
-        _autoPlayResult = AppInfo.FormsHost.pSHOWFILEINFO.PautoPlay() : PlaybackTimer.Start()
+        _autoPlayResult = My.Forms.pSHOWFILEINFO.PautoPlay() : PlaybackTimer.Start()
         If DurationBox.Text.Trim.Length < 4 Then Exit Sub
         Try
             _cutoffTime = TimeSpan.Parse(DurationBox.Text)
@@ -185,7 +185,7 @@ Partial Friend Class PlayerForm
         ' From 300 s down to the cutoff, this runs on every tick, closing the info form and
         ' showing the overlay each time.
         If secondsLeft < 300 And secondsLeft >= 0 Then
-            AppInfo.FormsHost.pSHOWFILEINFO.Close()
+            My.Forms.pSHOWFILEINFO.Close()
             Visible = True
             ShowOverlay()
         End If
@@ -194,7 +194,7 @@ Partial Friend Class PlayerForm
         If secondsLeft > 60 And secondsLeft < 90 And _player.GetCurentMilisecond < 10000 And _pendingStart = True Then
             _pendingStart = False
             If SharedState.IsLoaded Then
-                AppInfo.FormsHost.pSHOWFILEINFO.Show()
+                My.Forms.pSHOWFILEINFO.Show()
             End If
         End If
 

@@ -154,7 +154,7 @@ Namespace App
             ' Handled keys return 0. Any other character returns its code. An empty string makes
             ' Asc throw.
             key = Asc(_startMorningTime)
-            Select Case _startMorningTime
+            Select Case LCase(_startMorningTime)
 
                 Case "a"
                     key = 0
@@ -321,10 +321,10 @@ Namespace App
             Try
                 If _player.GetSongLenght <> 0 Then
                     ' The scroll value is taken as a percentage. A length of 240000 at value 50
-                    ' gives 120.
+                    ' gives 120000.
                     Dim percent As Double = Convert.ToDouble(ScrollBar.Value) / 100
                     Dim songlength As Int32 = _player.GetSongLenght
-                    Dim newpos As Integer = CInt((songlength * percent) / 1000)
+                    Dim newpos As Integer = CInt(songlength * percent)
                     _player.SetPosition(newpos)
                 Else
                     ' With zero length there is nothing to seek, so the bar snaps back to the
@@ -345,12 +345,12 @@ Namespace App
 
         End Sub
 
-        Private Sub HandleMediaStatus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MediaStatusCheck1.CheckedChanged, MediaStatusCheck2.CheckedChanged, MediaStatusCheck3.CheckedChanged
+        Private Sub HandleMediaStatus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstOptionButton.CheckedChanged, ModeRadioSecond.CheckedChanged, ModeRadioThird.CheckedChanged
             ' This ignores check changes raised before initialization.
             If Not _isInitialized Then Exit Sub
 
             If sender.Enabled And True Then
-                UpdateMediaStatus()
+                UpdatePlaybackDisplay()
 
             End If
 

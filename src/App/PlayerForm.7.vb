@@ -6,7 +6,7 @@ Partial Friend Class PlayerForm
     ''' SelectionChangeCommitted fires only on a user's choice, so setting SeriesCombo from code
     ''' does not reload the series.
     ''' </summary>
-    Private Sub HandleSeriesLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeriesCombo.SelectionChangeCommitted
+    Private Sub HandleSeriesLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles BookCombo.SelectionChangeCommitted
         Fill_series()
     End Sub
     ''' <summary>
@@ -67,7 +67,7 @@ Partial Friend Class PlayerForm
     Private Sub OnReservedClickOne(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReservedButton1.Click
     End Sub
 
-    Private Sub OnAutoAdvanceTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextTrackButton.Click
+    Private Sub OnAutoAdvanceTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextButton.Click
         ' Auto-advance happens only when the player is neither playing nor paused.
         If _player.IsPlaying Or _player.Paused Then
             Exit Sub
@@ -201,7 +201,7 @@ Partial Friend Class PlayerForm
 
         OptionsGroup3.Height = 150
     End Sub
-    Private Sub ShowClockTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeTextBox1.TextChanged, TimeTextBox2.TextChanged, TimeTextBox3.TextChanged, TimeTextBox4.TextChanged, TimeTextBox5.TextChanged, TimeTextBox6.TextChanged, TimeTextBox7.TextChanged, TimeTextBox8.TextChanged
+    Private Sub ShowClockTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.TextChanged, SecondTextBox.TextChanged, ThirdTextBox.TextChanged, FourthTextBox.TextChanged, FifthTextBox.TextChanged, SixthTextBox.TextChanged, SeventhTextBox.TextChanged, EighthTextBox.TextChanged
         Dim d = Now.ToString
     End Sub
 
@@ -231,11 +231,11 @@ Partial Friend Class PlayerForm
     Private Sub OnMutePlaceholder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultButton.Click
     End Sub
 
-    Private Sub OnStartTimerClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnStartTimerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PravachanStartButton.Click
         PlaybackTimer.Enabled = True
         PlaybackTimer.Start()
     End Sub
-    Private Sub StartClockAndDispose(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub StartClockAndDispose(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pdfViewerProcess.Exited
         PlaybackTimer.Enabled = True
         PlaybackTimer.Start()
 
@@ -243,7 +243,7 @@ Partial Friend Class PlayerForm
         PlayerProcess.Dispose()
 
     End Sub
-    Private Sub OnOutputDataReceived(ByVal sender As Object, ByVal e As System.Diagnostics.DataReceivedEventArgs)
+    Private Sub OnOutputDataReceived(ByVal sender As Object, ByVal e As System.Diagnostics.DataReceivedEventArgs) Handles _pdfViewerProcess.OutputDataReceived
 
     End Sub
     Private Sub OnStartTimeEntered(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTextBox.Leave
@@ -304,16 +304,23 @@ Partial Friend Class PlayerForm
         End If
     End Sub
 
-    Private Sub OnTogglePanelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TogglePanelButton1.Click, TogglePanelButton2.Click
+    Private Sub OnTogglePanelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowSetupButton.Click, CloseButton.Click
         DetailsGroup2.Visible = Not DetailsGroup2.Visible
         FileCombo.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Opens the folder of the current file in the system's file browser.
+    ''' </summary>
+    Public Sub onlyFolder()
+        Process.Start(System.IO.Path.GetDirectoryName(_player.filename))
     End Sub
 
     Sub stopCallled()
         _player.Stop()
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ResetMenuItem.Click
+    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles StopMenuItem2.Click
         _player.Stop()
         PlaybackTimer.Stop()
         Me.Activate()
@@ -335,19 +342,19 @@ Partial Friend Class PlayerForm
     Private Sub OnReservedClickTwo(ByVal sender As Object, ByVal e As System.EventArgs) Handles InfoLabel3.Click
 
     End Sub
-    Private Sub OnInfoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenFolderButton.Click
+    Private Sub OnInfoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenButton.Click
         onlyFolder()
         Dim dd = MsgBox("अब फाईल पर डबल क्लिक करें या आगे बड़ने के लिए Next पर क्लिक करे ..")
 
 
     End Sub
-    Private Sub OnSpareHandlerOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PdfButton.Click
+    Private Sub OnSpareHandlerOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShashtraPdfButton.Click
 
     End Sub
-    Private Sub OnSpareHandlerTwo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSpareHandlerTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsButton.Click
 
     End Sub
-    Private Sub OnNextItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click
+    Private Sub OnNextItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click, NextPravachanMenuItem.Click
         ' Advances only while the current entry is not the last one.
         If LookupComboBox.SelectedIndex < LookupComboBox.Items.Count - 1 Then
             LookupComboBox.SelectedIndex += 1
@@ -360,7 +367,7 @@ Partial Friend Class PlayerForm
 
         SaveButton.Enabled = True
     End Sub
-    Private Sub OnPreviousItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click, PreviousButton.Click
+    Private Sub OnPreviousItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click, PreviousButton.Click, PreviousPravachanMenuItem.Click
         LookupComboBox.SelectedIndex -= 1
         ' SaveButton is disabled once the selection reaches the first entry (index 0) or below.
         If LookupComboBox.SelectedIndex < 1 Then
@@ -370,7 +377,7 @@ Partial Friend Class PlayerForm
         End If
         HelpButton.Enabled = True
     End Sub
-    Private Sub OnSpareHandlerThree(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeriesCombo.SelectedIndexChanged
+    Private Sub OnSpareHandlerThree(ByVal sender As Object, ByVal e As System.EventArgs) Handles BookCombo.SelectedIndexChanged
 
     End Sub
 
@@ -385,19 +392,19 @@ Partial Friend Class PlayerForm
         End If
         OpenPdfForTrack("")
     End Sub
-    Private Sub OnSeriesLinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SeriesLink.Click
+    Private Sub OnSeriesLinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SamaysaarStutiBahenshreeMenuItem.Click, SamaysaarStutiGohilMenuItem.Click
         ' Copies the clicked link's text onto ApplyButton and runs its Click handler before
         ' settings are reloaded.
         ApplyButton.Text = CStr(sender.Text)
         ApplyButton.PerformClick()
         LoadSettings(False)
     End Sub
-    Private Sub OnAltLinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles AltLink1.Click, AltLink2.Click
+    Private Sub OnAltLinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MangalacharanBahenshreeMenuItem.Click, MangalacharanGurudevMenuItem.Click
         FirstButton.Text = CStr(sender.Text)
         FirstButton.PerformClick()
         LoadSettings(False)
     End Sub
-    Private Sub OnShowMixerClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowMixerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles VolumeControlMenuItem.Click, VolumeControlTwoMenuItem.Click
         ShowMixer()
     End Sub
 End Class

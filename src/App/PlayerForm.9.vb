@@ -75,7 +75,7 @@ Partial Class PlayerForm
 
     End Sub
 
-    Private Sub OnSetupClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSetupClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetupOptionsMenuItem.Click
         ' Both timers are stopped before the modal dialog, and this method does not restart them.
         PlaybackTimer.Stop()
         IntervalTimer.Stop()
@@ -193,8 +193,8 @@ Partial Class PlayerForm
         ' The duration labels on the other forms are updated only while EnabledCheck is cleared.
         ' Time2 is always updated.
         If Not EnabledCheck.Checked Then
-            AppInfo.FormsHost.Form2.lblCurrentDuration.Text = StatusLabel.Text
-            AppInfo.FormsHost.pSHOWFILEINFO.lblCurrentDuration.Text = StatusLabel.Text
+            My.Forms.Form2.lblCurrentDuration.Text = StatusLabel.Text
+            My.Forms.pSHOWFILEINFO.lblCurrentDuration.Text = StatusLabel.Text
 
         End If
 

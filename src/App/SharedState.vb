@@ -5,6 +5,8 @@ Namespace App
 Module SharedState
     Public MainWindow As PlayerForm
     Public SelectedFile, FoundFilePath As String
+    Public TempFilePath As String
+    Public TimeRemaining As TimeSpan
     Public CurrentRow As DataRow
     Public DataFolderName As String = StringPool.GetString(50653)
     Public DataFolderPath As String = Application.CommonAppDataPath & StringPool.GetString(50682) & DataFolderName & StringPool.GetString(50693)

@@ -76,7 +76,7 @@ Namespace App
                         Logger.debugLog(StringPool.GetString(14524))
                         StopIt()
                         StatusLabel.Text = StringPool.GetString(14527)
-                        AppInfo.FormsHost.pSHOWFILEINFO.TimeLabel.Text = TimeOfDay()
+                        My.Forms.pSHOWFILEINFO.TimeLabel.Text = TimeOfDay()
                     END IF
                 END IF
             ELSE
@@ -164,7 +164,7 @@ Namespace App
         ''' captions share one code. An unknown caption is copied to the clipboard, reported and
         ''' shown on ApplyButton, and LoadAndPlayFile still runs with an empty code.
         ''' </summary>
-        Private Sub LookupAndCopyMessage(sender As Object, e As System.EventArgs) Handles LookupButton1.Click, LookupButton2.Click, ApplyButton.Click
+        Private Sub LookupAndCopyMessage(sender As Object, e As System.EventArgs) Handles FirstButton.Click, QcButton.Click, ApplyButton.Click
             Dim filename As String
             ' The caption is read by name at run time, so all three handled controls share this
             ' handler without a cast.
@@ -237,6 +237,14 @@ Namespace App
                 Return combinedCollection
             End Get
         End Property
+
+        ''' <summary>
+        ''' Every control inside parent, at any depth.
+        ''' </summary>
+        Private Function GetAllControls(parent As Control) As IEnumerable(Of Control)
+            Dim children As IEnumerable(Of Control) = parent.Controls.Cast(Of Control)()
+            Return children.SelectMany(Function(c) GetAllControls(c)).Concat(children)
+        End Function
     End Class
 
     ''' <summary>

@@ -91,7 +91,7 @@ Public Class ElvaroMDBUse
     End Sub
 
     Function getColLocal(ByVal mdfNameOnLocal As String) As String
-        getColLocal = "Provider=Jet OLEDB4.0;Data Source=" + mdfNameOnLocal + ";Jet OLEDB:Database Password=" + Me.mdbPW
+        getColLocal = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + mdfNameOnLocal + ";Jet OLEDB:Database Password=" + Me.mdbPW
         Return getColLocal
     End Function
 

@@ -62,7 +62,7 @@ Public Class frmInsLeftAndRightMargin
             tmd.AlterTable1(App.ConfigValues.BookID, "BottomMargins", "system.Int32")
             ' Doubling "]" keeps the book ID inside one bracketed table name; sorting by PageNo
             ' keeps row order in page order.
-            Dim sqlStr As String = "SELECT PageNo,ImageData FROM " & "[" & Replace(App.ConfigValues.BookID, "]", "]]") & "]" & " order by PageNo"
+            Dim sqlStr As String = "SELECT PageNo,ImageData,TopMargins,BottomMargins FROM " & "[" & Replace(App.ConfigValues.BookID, "]", "]]") & "]" & " order by PageNo"
             tmd.queryString = sqlStr
             Dim b As Boolean = tmd.getDataTable(True)
         Catch ex As Exception

@@ -133,13 +133,13 @@ Public Class frmListOfPravachans
 
         ' The index is copied across, so the main window's shastra list must hold the same entries
         ' in the same order as ShastraNameCombo.
-        SharedState.MainWindow.cmbShashtraList.SelectedIndex = Me.ShastraNameCombo.SelectedIndex
+        SharedState.MainWindow.BookCombo.SelectedIndex = Me.ShastraNameCombo.SelectedIndex
 
         SharedState.MainWindow.Fill_series()
         System.Windows.Forms.Application.DoEvents()
         Threading.Thread.Sleep(2000)
         ' Fill_series must run before this, since the index refers to the series list it loads.
-        SharedState.MainWindow.cmbSeriesList.SelectedIndex = Me.SeriesNameCombo.SelectedIndex
+        SharedState.MainWindow.SecondaryCombo.SelectedIndex = Me.SeriesNameCombo.SelectedIndex
 
         ' Quotes are doubled so an apostrophe in the name cannot end the literal. The match is by
         ' prefix, so "12(abc" also finds "12(abc def".
@@ -151,13 +151,13 @@ Public Class frmListOfPravachans
         Dim b = SharedState.MainDb.getDataTable(SharedState.TempTable)
 
         ' TempTable is shared by all three grids of the main window.
-        SharedState.MainWindow.dgList.DataSource = SharedState.TempTable
-        SharedState.MainWindow.dgData.DataSource = SharedState.TempTable
-        SharedState.MainWindow.dgDataDetailed.DataSource = SharedState.TempTable
+        SharedState.MainWindow.FilterComboBox.DataSource = SharedState.TempTable
+        SharedState.MainWindow.TopicCombo.DataSource = SharedState.TempTable
+        SharedState.MainWindow.LookupComboBox.DataSource = SharedState.TempTable
 
 
-        SharedState.MainWindow.PlayZENDETROTimer = False
-        SharedState.MainWindow.AudioEngineOnly = False
+        SharedState.MainWindow._autoTimeEnabled = False
+        SharedState.MainWindow._diffAudio = False
 
         SharedState.MainWindow.StartIt()
         Me.Close()

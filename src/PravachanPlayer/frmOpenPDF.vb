@@ -61,7 +61,6 @@ Partial Public Class frmOpenPDF
     Friend WithEvents _nextPageMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _pageGridView As System.Windows.Forms.DataGridView
     Friend WithEvents _reRecordCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents _saveMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _xStartBox As System.Windows.Forms.TextBox
     Friend WithEvents _xEndBox As System.Windows.Forms.TextBox
     Friend WithEvents _saveButton As System.Windows.Forms.Button
@@ -69,7 +68,6 @@ Partial Public Class frmOpenPDF
     Friend WithEvents _applySettingsButton As System.Windows.Forms.Button
     Friend WithEvents _menuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _menuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _exitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _penWidthComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents _label2 As System.Windows.Forms.Label
     Friend WithEvents _pauseButton As System.Windows.Forms.Button
@@ -77,41 +75,41 @@ Partial Public Class frmOpenPDF
     Friend WithEvents _openPdfTopGroup As System.Windows.Forms.GroupBox
     Friend WithEvents _labButton As System.Windows.Forms.Button
     Friend WithEvents _timer1 As System.Windows.Forms.Timer
-    Friend WithEvents _tableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents _multiImageViewer As Atalasoft.Imaging.WinControls.WorkspaceViewer
-    Friend WithEvents _label4 As System.Windows.Forms.Label
-    Friend WithEvents _penColorComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _label5 As System.Windows.Forms.Label
-    Friend WithEvents _penStyleComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _propertyGroup As System.Windows.Forms.GroupBox
-    Friend WithEvents _trackBar3 As System.Windows.Forms.TrackBar
-    Friend WithEvents _button1 As System.Windows.Forms.Button
-    Friend WithEvents _qcModuleMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _groupTopVisibleTimer As System.Windows.Forms.Timer
-    Friend WithEvents _rewindButton As System.Windows.Forms.Button
-    Friend WithEvents _label6 As System.Windows.Forms.Label
-    Friend WithEvents _forwardButton As System.Windows.Forms.Button
-    Friend WithEvents _diffInTimeBox As System.Windows.Forms.TextBox
-    Friend WithEvents _label7 As System.Windows.Forms.Label
-    Friend WithEvents _lineMoveForwardButton As System.Windows.Forms.Button
-    Friend WithEvents _lineMoveBackButton As System.Windows.Forms.Button
-    Friend WithEvents _moveMarkingForwardMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _moveMarkingBackMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _contextMenu2 As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _spacePlayMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _pauseMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _stopMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _rewind30MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _forward30MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _rewind5MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _forward5MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _volumeControlMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _quitMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _moveMarkingForward1MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _moveMarkingBack1MenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _increaseVolumeMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _decreaseVolumeMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _nightModeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LayoutPanel As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ImageViewer As Atalasoft.Imaging.WinControls.WorkspaceViewer
+    Friend WithEvents PageInfoLabel As System.Windows.Forms.Label
+    Friend WithEvents ScaleComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents ZoomLabel As System.Windows.Forms.Label
+    Friend WithEvents ZoomComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents propertyGrid1 As System.Windows.Forms.GroupBox
+    Friend WithEvents PageSlider As System.Windows.Forms.TrackBar
+    Friend WithEvents BrowseButton As System.Windows.Forms.Button
+    Friend WithEvents OpenMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents timerToMakeGrpTopVisible As System.Windows.Forms.Timer
+    Friend WithEvents btnRewind As System.Windows.Forms.Button
+    Friend WithEvents CurrentLineLabel As System.Windows.Forms.Label
+    Friend WithEvents btnForward As System.Windows.Forms.Button
+    Friend WithEvents PageTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents btnLineMoveForeward As System.Windows.Forms.Button
+    Friend WithEvents btnLineMoveBack As System.Windows.Forms.Button
+    Friend WithEvents ViewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PageContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ZoomInMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomOutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RotateMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FitWidthMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FitPageMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActualSizeMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BookmarkMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolbarMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
     ''' This is public with a default of 700, so callers can change it before the form is shown.
@@ -160,6 +158,90 @@ Partial Public Class frmOpenPDF
 
         ' Add any initialization after the InitializeComponent() call.
         Me.strPDFFileNM = myFileNM_PDF
+    End Sub
+
+    ''' <summary>
+    ''' Loads the tracking rows of the recording the main window's player has open into
+    ''' _Audio_Track_Details_OPENPDF and shows them in FileGrid. Rows of other recordings are
+    ''' removed from the table, not deleted, so an update leaves them alone, and the grid's row
+    ''' numbers stay those of the table, which the main window writes by the same index.
+    ''' </summary>
+    Public Sub Initialize1()
+        Dim trackDetails As New ElvaroMDBUse(App.SharedState.FoundFilePath)
+        trackDetails.queryString = "SELECT * FROM " & App.ConfigValues.tbl_AudioTracking
+        trackDetails.getDataTable(True)
+        Dim recording As String = System.IO.Path.GetFileName(App.SharedState.MainWindow._player.filename)
+        For i As Integer = trackDetails.dt.Rows.Count - 1 To 0 Step -1
+            If String.Compare(trackDetails.dt.Rows(i)(App.ConfigValues.mp3FileName).ToString, recording, True) <> 0 Then trackDetails.dt.Rows.RemoveAt(i)
+        Next
+        _Audio_Track_Details_OPENPDF = trackDetails
+        FileGrid.DataSource = trackDetails.dt
+    End Sub
+
+    ''' <summary>
+    ''' Puts the selections back where a new page starts: the preview's _selectionTop down and
+    ''' height1 tall (the main window moves it down from there), and none on the enlarged view.
+    ''' </summary>
+    Public Sub setSelectionPositions()
+        PreviewViewer.Selection.Bounds = New Rectangle(0, _selectionTop, 0, height1)
+        PageViewer.Selection.Cancel()
+    End Sub
+
+    ''' <summary>
+    ''' A new image of the pixels of img inside rect (in image pixels), the enlarged view of the
+    ''' preview's selection.
+    ''' </summary>
+    Public Shared Function myCropFromGivenRect(ByVal rect As Rectangle, ByVal img As Atalasoft.Imaging.AtalaImage) As Atalasoft.Imaging.AtalaImage
+        Dim cr As New CropCommand
+        cr.CropRect = rect
+        Return cr.Apply(img).Image
+    End Function
+
+    Private Sub frmOpenPDF_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        setSelectionPositions()
+    End Sub
+
+    Private Sub frmOpenPDF_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Text1 takes the shortcut keys while the pages show, as the main window focuses it.
+        Text1.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' KeyPreview is on, so every key typed on this form first reaches the main window's own key
+    ''' handler. A key it takes is marked handled there and goes no further.
+    ''' </summary>
+    Private Sub frmOpenPDF_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        App.SharedState.MainWindow.MainForm_KeyPress(sender, e)
+    End Sub
+
+    Private Sub Text1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Text1.KeyPress
+        Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
+        ' As in FileListForm's input box, every key but Space goes to the main window and is then
+        ' swallowed.
+        If KeyAscii <> System.Windows.Forms.Keys.Space Then
+            App.SharedState.MainWindow._startMorningTime = UCase(Chr(KeyAscii))
+            App.SharedState.MainWindow._seriesNumber = KeyAscii
+            App.SharedState.MainWindow.Mykeypress1()
+            Call App.SharedState.MainWindow.MykeyPress2()
+            KeyAscii = 0
+        End If
+        eventArgs.KeyChar = Chr(KeyAscii)
+        If KeyAscii = 0 Then
+            eventArgs.Handled = True
+        End If
+    End Sub
+
+    Private Sub Text1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Text1.MouseClick
+        ' Only what the main window did not take stays in the box; a click clears it.
+        Text1.Clear()
+    End Sub
+
+    Private Sub PLAYBUT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PLAYBUT.Click
+        App.SharedState.MainWindow.PlayIt()
+    End Sub
+
+    Private Sub Pause_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pause.Click
+        App.SharedState.MainWindow.Pause_Click(sender, e)
     End Sub
 
 End Class

@@ -47,6 +47,15 @@ Partial Public Class frmRecordingEditor
         queryPages()
     End Sub
 
+    Private Sub fillShastraName()
+        ' The shastra names recorded for this MP3 file.
+        Dim _shastraNames As New ElvaroMDBUse(App.SharedState.FoundFilePath, App.ConfigValues.tbl_AudioTracking)
+        _shastraNames.queryString = "SELECT DISTINCT " & App.ConfigValues.shastraName & " FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & getMp3FileNameCriteria()
+        If Not _shastraNames.getDataTable(True) Then Exit Sub
+        ShastraCombo.DataSource = _shastraNames.dt
+        ShastraCombo.DisplayMember = App.ConfigValues.shastraName
+    End Sub
+
     Private Sub dt_ColumnChanged(sender As Object, e As DataColumnChangeEventArgs)
         ' Logs once per change of object id. A NULL id reads as 0.
         If Val(e.Row(App.ConfigValues.ObjectId).ToString) = Me.lastFocusedPageNumber Then Exit Sub

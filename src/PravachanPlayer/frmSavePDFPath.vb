@@ -1,7 +1,7 @@
 Namespace PravachanPlayer
 Public Class frmSavePDFPath
     ''' <summary>
-    ''' Declared As Object, so SQLQuery, dtRecords and the other members are bound late and resolved
+    ''' Declared As Object, so queryString, dt and the other members are bound late and resolved
     ''' only at run time.
     ''' </summary>
     Dim objElvaroMDBUse As Object
@@ -9,18 +9,18 @@ Public Class frmSavePDFPath
 
     Private Sub frmSavePDFPath_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         objElvaroMDBUse = New ElvaroMDBUse(sPageFilePath, "RowCount", "AuthorDB")
-        objElvaroMDBUse.SQLQuery = "SELECT * FROM pdfpagenumtable"
-        objElvaroMDBUse.Open()
-        ' dtRecords is read after Close, so the loaded rows stay available once the connection is
+        objElvaroMDBUse.queryString = "SELECT * FROM pdfpagenumtable"
+        objElvaroMDBUse.getDataTable()
+        ' dt is read after CloseDB, so the loaded rows stay available once the connection is
         ' closed.
-        objElvaroMDBUse.Close()
+        objElvaroMDBUse.CloseDB()
         ' Only the first row is used.
-        If objElvaroMDBUse.dtRecords.Rows.Count = 0 Then
+        If objElvaroMDBUse.dt.Rows.Count = 0 Then
             Me.PravachanFileTextBox.Text = sPageFilePath
             Return
         End If
-        Me.PdfFileTextBox.Text = objElvaroMDBUse.dtRecords.Rows(0).Item("Pdf_File_Nm").ToString()
-        Me.PravachanFileTextBox.Text = objElvaroMDBUse.dtRecords.Rows(0).Item("Pravachan_File_Nm").ToString()
+        Me.PdfFileTextBox.Text = objElvaroMDBUse.dt.Rows(0).Item("Pdf_File_Nm").ToString()
+        Me.PravachanFileTextBox.Text = objElvaroMDBUse.dt.Rows(0).Item("Pravachan_File_Nm").ToString()
     End Sub
     Private Sub FolderButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FolderButton.Click
         Dim ofdMain As New OpenFileDialog
@@ -38,22 +38,22 @@ Public Class frmSavePDFPath
             MsgBox("Please Enter PDF povachan file Name with path.")
             Return
         End If
-        objElvaroMDBUse.SQLQuery = "SELECT * FROM pdfpagenumtable"
-        objElvaroMDBUse.Open()
+        objElvaroMDBUse.queryString = "SELECT * FROM pdfpagenumtable"
+        objElvaroMDBUse.getDataTable()
         ' An empty table gets a new row, otherwise row 0 is overwritten, so the table keeps a
         ' single saved pair.
-        If objElvaroMDBUse.dtRecords.Rows.Count = 0 Then
+        If objElvaroMDBUse.dt.Rows.Count = 0 Then
             Dim row As DataRow
-            row = objElvaroMDBUse.dtRecords.NewRow
+            row = objElvaroMDBUse.dt.NewRow
             row("Pdf_File_Nm") = Me.PdfFileTextBox.Text
             row("Pravachan_File_Nm") = Me.PravachanFileTextBox.Text
-            objElvaroMDBUse.dtRecords.Rows.Add(row)
+            objElvaroMDBUse.dt.Rows.Add(row)
         Else
-            objElvaroMDBUse.dtRecords.Rows(0).Item("Pdf_File_Nm") = Me.PdfFileTextBox.Text
-            objElvaroMDBUse.dtRecords.Rows(0).Item("Pravachan_File_Nm") = Me.PravachanFileTextBox.Text
+            objElvaroMDBUse.dt.Rows(0).Item("Pdf_File_Nm") = Me.PdfFileTextBox.Text
+            objElvaroMDBUse.dt.Rows(0).Item("Pravachan_File_Nm") = Me.PravachanFileTextBox.Text
         End If
-        objElvaroMDBUse.Update()
-        objElvaroMDBUse.Close()
+        objElvaroMDBUse.updateTable()
+        objElvaroMDBUse.CloseDB()
         ' Val of an empty page box gives 0.
         App.ConfigValues.I_PDF_Page_Cue_Index = CInt(Val(Me.PageNumberTextBox.Text))
     End Sub
@@ -61,7 +61,7 @@ Public Class frmSavePDFPath
     Private Sub ExitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitButton.Click
         ' Exit also passes the page number, even when nothing was saved.
         App.ConfigValues.I_PDF_Page_Cue_Index = CInt(Val(Me.PageNumberTextBox.Text))
-        objElvaroMDBUse.Close()
+        objElvaroMDBUse.CloseDB()
         Me.Close()
     End Sub
 End Class

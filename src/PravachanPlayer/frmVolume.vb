@@ -21,16 +21,16 @@ Public Class frmVolume
     End Sub
 
     Private Sub trackBar4_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trackBar4.ValueChanged
-        App.SharedState.Audio.Mixer.VolumeBass = trackBar4.Value
+        App.SharedState.MainWindow._player.VolumeBass = trackBar4.Value
     End Sub
 
     Private Sub trackBar5_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trackBar5.ValueChanged
-        App.SharedState.Audio.Mixer.VolumeTreble = trackBar5.Value
+        App.SharedState.MainWindow._player.VolumeTreble = trackBar5.Value
     End Sub
 
     Private Sub trackBar3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trackBar3.ValueChanged
         ' The designer range is 0 to 1000.
-        App.SharedState.Audio.Mixer.VolumeAll = trackBar3.Value
+        App.SharedState.MainWindow._player.VolumeAll = trackBar3.Value
     End Sub
 
 
@@ -38,7 +38,7 @@ Public Class frmVolume
     ''' The designer range is -1000 to 1000.
     ''' </summary>
     Private Sub trackBar2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trackBar2.ValueChanged
-        App.SharedState.Audio.Mixer.Balance = trackBar2.Value
+        App.SharedState.MainWindow._player.Balance = trackBar2.Value
     End Sub
 
     Private Sub trackBar4_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trackBar4.Scroll

@@ -44,7 +44,7 @@ Public Class frmrecordRecordPlayTimeNaudio
 
         Dim LocalMP3Folder As String = "C:\Pcloud\PravachanLocations\Franklin\Lesson\MP3\"
         Dim atm00 As New LegacyHelpers.AccessMDBUse
-        atm00.mdbName = SharedState.DatabasePath
+        atm00.mdbName = SharedState.ConfigDbPath
 
         If Not Directory.Exists(LocalMP3Folder) Then
             Directory.CreateDirectory(LocalMP3Folder)

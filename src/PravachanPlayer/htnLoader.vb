@@ -48,9 +48,8 @@ Public Class htnLoader
         If System.IO.File.Exists(con) Then Exit Sub
         shortcut = shell.CreateShortcut(con)
         shortcut.TargetPath = Application.ExecutablePath
-        shortcut.TargetPath = shell.ExpandEnvironmentStrings(appPath)
+        shortcut.WorkingDirectory = shell.ExpandEnvironmentStrings(appPath)
         shortcut.WindowStyle = 1
-        shortcut.WorkingDirectory = Application.ExecutablePath
         shortcut.Save()
     End Sub
 End Class

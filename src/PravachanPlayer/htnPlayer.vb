@@ -38,6 +38,32 @@ Public Class htnPlayer
     Private mPlayerPaused As Boolean
     Private mPlayerWaiting As Boolean
     Public filename As String = ""
+    ' MCI command text for the device opened under the alias MP3 (times in milliseconds).
+    Private Const sQueryInfo As String = ""
+    Private Const sEmpty As String = ""
+    Private Const sFileOpen As String = "open """
+    Private Const sfileClose As String = "close MP3"
+    ' Sent alone, it plays from the start; a position appended to it reads as the same number.
+    Private Const sPlayFrom As String = "play MP3 from 0"
+    Private Const sPlayFromTo As String = "play MP3 from "
+    Private Const sPause As String = "pause MP3"
+    Private Const sResume As String = "resume MP3"
+    Private Const sStop As String = "stop MP3"
+    Private Const sMode As String = "status MP3 mode"
+    Private Const sModePlaying As String = "playing"
+    Private Const sModePaused As String = "paused"
+    Private Const sModeStopped As String = "stopped"
+    Private Const sModeopen As String = "open"
+    Private Const sPosition As String = "status MP3 position"
+    Private Const sLength As String = "status MP3 length"
+    Private Const sVolumeLevel As String = "setaudio MP3 volume to "
+    Private Const sSndLR As String = "setaudio MP3 "
+    Private Const sSndL As String = "setaudio MP3 left "
+    Private Const sSndR As String = "setaudio MP3 right "
+    Private Const sMute As String = "off"
+    Private Const sUnmute As String = "on"
+    Private Const sBass As String = "bass "
+    Private Const sTrebel As String = "treble "
     '''<summary>
     '''writes error message in msg corresponding to errCode returned from our mci calls
     '''</summary>
@@ -273,11 +299,11 @@ Public Class htnPlayer
         Close()
         mPlayerOpen = True
         SharedState.SearchText = Path.GetFileName(filename).ToUpper()
-        mciCommand = sQueryInfo + sFileOpen + sFileName + "alias MP3"
+        mciCommand = sQueryInfo + sFileOpen + sFileName + """ alias MP3"
         mPlayerError = mciSendString(mciCommand, Nothing, 0, IntPtr.Zero)
         filename = sFileName
         If Not mPlayerError = 0 Then
-            mciCommand = sQueryInfo + sFileOpen + sFileName + "type MPEGVideo alias MP3"
+            mciCommand = sQueryInfo + sFileOpen + sFileName + """ type MPEGVideo alias MP3"
             mPlayerError = mciSendString(mciCommand, Nothing, 0, IntPtr.Zero)
             If mPlayerError = 0 Then
                 Return True

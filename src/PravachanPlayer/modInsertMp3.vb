@@ -396,7 +396,7 @@ Public Class modInsertMp3
         'now update the file for next time startup
         Dim tmdbu As New ElvaroMDBUse(currMDFPath)
         tmdbu.AlterTable1(ConfigValues.Access_CurrSessionRecordsLoc, S.TimeDiff, "Text")
-        tmdbu.queryString = "Select * from " & ConfigValues.Access_CurrSessionRecordsLoc & " c_Page desc "
+        tmdbu.queryString = "Select * from " & ConfigValues.Access_CurrSessionRecordsLoc & " order by c_Page desc "
         tmdbu.getDataTable(True)
         If tmdbu.dt.Rows.Count > 0 Then
             tmdbu.del_Update_TableRecords("update " & ConfigValues.Access_CurrSessionRecordsLoc & " set " & S.currentMDBusing & "='" & Access_MainMdf & "';", True)

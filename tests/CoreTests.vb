@@ -1,0 +1,104 @@
+Imports Mono.Data.Sqlite
+Imports Ionic.Zip
+
+Public Class CoreTests
+    ' Screens upper-case the paths they find, so the files lie under an upper-case folder.
+    Private Shared Function UpperDir(name As String) As String
+        Dim dir As String = Path.Combine(Path.GetTempPath().ToUpper(), name & Guid.NewGuid().ToString("N").ToUpper())
+        Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    Private Shared Function Rows(db As String, sql As String) As List(Of String)
+        Dim found As New List(Of String)
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using cmd As New SqliteCommand(sql, cn), r = cmd.ExecuteReader()
+                While r.Read()
+                    found.Add(String.Join(":", Enumerable.Range(0, r.FieldCount).Select(Function(i) r(i).ToString())))
+                End While
+            End Using
+        End Using
+        Return found
+    End Function
+
+    <Fact>
+    Public Sub AutoEnhance_UpdatesEachFileForStartupAndSavesLinePositions()
+        Dim dir As String = UpperDir("AUTOENHANCE")
+        Dim db As String = Path.Combine(dir, "TALK" & App.FileExtensions.Mp3)
+        Dim t As String = App.ConfigValues.Access_CurrSessionRecordsLoc
+        ' Columns: ID, c_Page, currentMDBUsing, TOP, BOT, TIME, TopTime, TimeOffset, AudioFilePath.
+        Rows(db, "CREATE TABLE " & t & " (ID INTEGER PRIMARY KEY, c_Page INTEGER, currentMDBUsing TEXT, TOP INTEGER, BOT INTEGER, TIME INTEGER, TopTime INTEGER, TimeOffset INTEGER, AudioFilePath INTEGER);" &
+             "INSERT INTO " & t & " VALUES (1, 1, '', 0, 1, 100, 50, 0, 10), (2, 1, '', 0, 1, 200, 60, 0, 30), (3, 2, '', 0, 1, 300, 70, 0, 20)")
+
+        Using dlg As New Dialogs(DialogResult.Yes), f As New PravachanPlayer.frmAutoEnhance
+            f.Show()
+            f.TXTPATH.Text = dir
+            f._txtTop.Text = "5"
+            f._txtMax.Text = "1000"
+            f._btnStart.PerformClick()
+            Assert.Equal("PROCESS COMPLETE", dlg.Texts.Last())
+            Assert.DoesNotContain(dlg.Texts, Function(x) x.Contains("Exception"))
+        End Using
+
+        ' Row 2 starts a group (TOP = TIME - 5, offset 5); row 3 has the same BOT and keeps row 2's
+        ' TopTime, its offset TIME - TOP. TimeDiff is the larger AudioFilePath of the row and the next.
+        Assert.Equal({"1:0:0::Access_MainMdf", "2:195:5:30:Access_MainMdf", "3:60:240:20:Access_MainMdf"},
+                     Rows(db, "SELECT ID, TOP, TimeOffset, TimeDiff, currentMDBUsing FROM " & t & " ORDER BY ID"))
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub MyCompact_CompactsTheFileInPlace()
+        Dim dir As String = UpperDir("COMPACT")
+        Dim db As String = Path.Combine(dir, "BOOK" & App.FileExtensions.Double_Ext)
+        Rows(db, "CREATE TABLE T_Tracks (AudioFileName TEXT); INSERT INTO T_Tracks VALUES ('A.MP3'), ('B.MP3')")
+
+        Using dlg As New Dialogs(DialogResult.OK)
+            Call New PravachanPlayer.modInsertMp3().MyCompact(db)
+            Assert.Empty(dlg.Texts)
+        End Using
+        Assert.Equal({"A.MP3", "B.MP3"}, Rows(db, "SELECT AudioFileName FROM T_Tracks"))
+        Assert.Equal({db}, Directory.GetFiles(dir))
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub GridSetting_SavedLayoutComesBack()
+        Dim makeGrid = Function()
+                           Dim g As New DataGridView
+                           For Each c As String In {"a", "b", "c"}
+                               g.Columns.Add(c, c)
+                           Next
+                           Return g
+                       End Function
+        Dim saved As DataGridView = makeGrid()
+        saved.Columns("a").Width = 123
+        saved.Columns("b").Visible = False
+        App.Logger.saveGridSetting(saved, "CoreTestsGrid")
+
+        Dim loaded As DataGridView = makeGrid()
+        App.Logger.loadGridSetting(loaded, "CoreTestsGrid")
+        Assert.Equal(123, loaded.Columns("a").Width)
+        Assert.Equal({True, False, True}, {loaded.Columns("a").Visible, loaded.Columns("b").Visible, loaded.Columns("c").Visible})
+        File.Delete(Application.CommonAppDataPath & "\CoreTestsGrid.grid")
+    End Sub
+
+    <Fact>
+    Public Sub CreateMaindb_UnzipsTheMainDatabase()
+        Dim dir As String = UpperDir("MAINDB")
+        Dim keep As String = App.SharedState.MainDbPath
+        App.SharedState.MainDbPath = Path.Combine(dir, "MAIN.MDB")
+        Using zip As New ZipFile
+            zip.AddEntry("MAIN.MDB", New Byte() {1, 2, 3})
+            zip.Save(Path.Combine(dir, "MAIN.zip"))
+        End Using
+        Try
+            App.FileExtensions.UnZipMDBPP()
+            Assert.Equal(New Byte() {1, 2, 3}, File.ReadAllBytes(App.SharedState.MainDbPath))
+        Finally
+            App.SharedState.MainDbPath = keep
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,104 @@
+Imports Mono.Data.Sqlite
+
+Public Class DataTests
+    Implements IDisposable
+    ' Screens upper-case the paths they are given, so the files lie under an upper-case folder.
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath().ToUpper(), "DATATESTS" & Guid.NewGuid().ToString("N").ToUpper())
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(dir, True)
+    End Sub
+
+    Private Shared Function Sql(db As String, text As String) As List(Of String)
+        Dim found As New List(Of String)
+        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand(text, cn)
+            cn.Open()
+            Using r = cmd.ExecuteReader()
+                While r.Read()
+                    found.Add(String.Join(":", Enumerable.Range(0, r.FieldCount).Select(Function(i) r(i).ToString())))
+                End While
+            End Using
+        End Using
+        Return found
+    End Function
+
+    Private Function Book() As String
+        Dim db As String = Path.Combine(dir, "BOOK.MDB")
+        Sql(db, "CREATE TABLE Book (ID INTEGER PRIMARY KEY, Name TEXT); INSERT INTO Book VALUES (1, 'a'), (2, 'b'), (3, 'c')")
+        Return db
+    End Function
+
+    <Fact>
+    Public Sub ElvaroMDBUse_ReadsUpdatesAddsAColumnAndListsTables()
+        Dim db As String = Book()
+        Using dlg As New Dialogs(DialogResult.Cancel)
+            Dim mdb As New PravachanPlayer.ElvaroMDBUse(db)
+            mdb.queryString = "SELECT * FROM Book ORDER BY ID"
+            Assert.True(mdb.getDataTable(True))
+            Assert.Equal({"a", "b", "c"}, mdb.dt.Rows.Cast(Of DataRow)().Select(Function(r) r("Name").ToString()))
+            mdb.dt.Rows(1)("Name") = "B2"
+            Assert.True(mdb.updateTable())
+            mdb.AlterTable1("Book", "Pages", "int")
+            mdb.AlterTable1("Book", "PAGES", "int")
+            Assert.True(mdb.checkIfAccessTableExists("BOOK"))
+            Assert.False(mdb.checkIfAccessTableExists("Pages"))
+            mdb.CloseDB()
+            Assert.Empty(dlg.Texts)
+        End Using
+        Assert.Equal({"1:a:", "2:B2:", "3:c:"}, Sql(db, "SELECT ID, Name, Pages FROM Book ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub ElvaroMDBUse_OtherProviderOrMalformedStringFailsAsOleDb()
+        Dim mdb As New PravachanPlayer.ElvaroMDBUse(Book())
+        mdb.queryString = "SELECT * FROM Book"
+        mdb.strThisConnectionString = "Provider=SQLOLEDB;Data Source=" & Path.Combine(dir, "BOOK.MDB")
+        Using dlg As New Dialogs(DialogResult.Cancel)
+            Assert.False(mdb.getDataTable(True))
+            Assert.Contains(dlg.Texts, Function(t) t.StartsWith("System.InvalidOperationException: The 'SQLOLEDB' provider is not registered on the local machine."))
+        End Using
+        mdb = New PravachanPlayer.ElvaroMDBUse(Path.Combine(dir, "BOOK.MDB"))
+        mdb.strThisConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source"
+        Assert.Throws(Of ArgumentException)(Function() mdb.getDataTable(True))
+    End Sub
+
+    <Fact>
+    Public Sub MyCompact_LeavesAFileWithDeletedRowsSmallerAndReadable()
+        Dim db As String = Path.Combine(dir, "TALK" & App.FileExtensions.Double_Ext)
+        Sql(db, "CREATE TABLE T (x TEXT); WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 200) INSERT INTO T SELECT printf('%.1000c', 'x') || i FROM n; DELETE FROM T WHERE rowid > 1")
+        Dim before As Long = New FileInfo(db).Length
+        Using dlg As New Dialogs(DialogResult.OK)
+            Call New PravachanPlayer.modInsertMp3().MyCompact(db)
+            Assert.Empty(dlg.Texts)
+        End Using
+        Assert.True(New FileInfo(db).Length < before / 10)
+        Assert.Equal({New String("x"c, 1000) & "1"}, Sql(db, "SELECT x FROM T"))
+    End Sub
+
+    <Fact>
+    Public Sub Shortcut_WrittenOnceToTheDesktop_AndMissingAssemblyFailsAsUsual()
+        Dim keep As String = Environment.GetEnvironmentVariable("XDG_DESKTOP_DIR")
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", dir)
+        Try
+            Dim link As String = Path.Combine(dir, Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".lnk")
+            Dim loader As New PravachanPlayer.htnLoader
+            loader.CreateShortcutsOnDesktop2020()
+            Dim bytes As Byte() = File.ReadAllBytes(link)
+            Assert.Equal(&H4C, bytes(0))
+            Assert.Contains(Application.ExecutablePath & vbNullChar, Text.Encoding.Default.GetString(bytes))
+            File.WriteAllText(link, "kept")
+            loader.CreateShortcutsOnDesktop2020()
+            Assert.Equal("kept", File.ReadAllText(link))
+
+            loader.LoadAssem()
+            Assert.Throws(Of FileNotFoundException)(Function() Reflection.Assembly.Load("NotEmbedded"))
+            Assert.Throws(Of FileNotFoundException)(Function() Reflection.Assembly.Load("DiscUtils"))
+        Finally
+            Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", keep)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,63 @@
+Imports Mono.Data.Sqlite
+
+Public Class ImagingTests
+    ' An 800 x 600 white page with a black block of print from x = left to x = right - 1.
+    Private Shared Function PagePng(left As Integer, right As Integer) As Byte()
+        Using bmp As New Bitmap(800, 600), g As Graphics = Graphics.FromImage(bmp), ms As New MemoryStream
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Black, left, 100, right - left, 400)
+            bmp.Save(ms, Imaging.ImageFormat.Png)
+            Return ms.ToArray()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub InsLeftAndRightMargin_StoresMarginsAndCropsGoToPageAndLoop()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "INSMARGIN" & Guid.NewGuid().ToString("N").ToUpper())
+        Directory.CreateDirectory(dir)
+        Dim db As String = Path.Combine(dir, "BOOK.MDF")
+        Dim table As String = "[" & App.ConfigValues.BookID.Replace("]", "]]") & "]"
+        ' The form scans 50-pixel strips 25 pixels apart and steps 50 back (left) or on (right)
+        ' from the first strip with print: print at 150..649 gives left 60 and width 748 - 60.
+        Dim pages = {({150, 650}), ({200, 600}), ({90, 700})}
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using cmd As New SqliteCommand("CREATE TABLE " & table & " (PageNo INTEGER PRIMARY KEY, ImageData BLOB, TopMargins INTEGER, BottomMargins INTEGER)", cn)
+                cmd.ExecuteNonQuery()
+            End Using
+            For i As Integer = 0 To pages.Length - 1
+                Using cmd As New SqliteCommand("INSERT INTO " & table & " (PageNo, ImageData) VALUES (@p, @d)", cn)
+                    cmd.Parameters.AddWithValue("@p", i + 1)
+                    cmd.Parameters.AddWithValue("@d", PagePng(pages(i)(0), pages(i)(1)))
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+
+        Using dlg As New Dialogs(DialogResult.No), f As New PravachanPlayer.frmInsLeftAndRightMargin
+            f.MdfNameTextBox.Text = db
+            f.Show()
+            f.PageNumberTextBox.Text = "0"
+            f.GoToPageButton.PerformClick()
+            f.ApplyMarginsButton.PerformClick()
+            Assert.Equal({"60", "748", "688"}, {f.LeftMarginTextBox.Text, f.RightMarginTextBox.Text, f.WidthTextBox.Text})
+            Assert.Equal(New Size(688, 600), New Size(f.ImgEdit2.Image.Width, f.ImgEdit2.Image.Height))
+            ' The loop goes on from the page box through the last page.
+            f.OpenPageButton.PerformClick()
+            Assert.Equal(New Size(788, 600), New Size(f.ImgEdit2.Image.Width, f.ImgEdit2.Image.Height))
+            Assert.Empty(dlg.Texts)
+        End Using
+
+        Dim stored As New List(Of String)
+        Using cn As New SqliteConnection("Data Source=" & db)
+            cn.Open()
+            Using cmd As New SqliteCommand("SELECT PageNo, TopMargins, BottomMargins FROM " & table & " ORDER BY PageNo", cn), r = cmd.ExecuteReader()
+                While r.Read()
+                    stored.Add(r(0) & ":" & r(1) & ":" & r(2))
+                End While
+            End Using
+        End Using
+        Assert.Equal({"1:60:688", "2:110:588", "3:10:788"}, stored)
+        Directory.Delete(dir, True)
+    End Sub
+End Class

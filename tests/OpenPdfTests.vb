@@ -1,0 +1,76 @@
+Imports System.Reflection
+Imports Atalasoft.Imaging
+Imports Atalasoft.Imaging.ImageProcessing
+Imports PravachanPlayer
+
+' The page viewer's buttons and keys reach the main window's player, and its crop.
+Public Class OpenPdfTests
+
+    ' A silent MPEG-1 Layer III file of 10 seconds: 383 frames at 128 kbit/s, 44.1 kHz.
+    Private Shared Function MakeMp3() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "OPENPDF" & Guid.NewGuid().ToString("N").ToUpper())
+        Directory.CreateDirectory(folder)
+        Dim frame(416) As Byte
+        frame(0) = &HFF : frame(1) = &HFB : frame(2) = &H90 : frame(3) = &HC4
+        Dim file As String = Path.Combine(folder, "TALK.MP3")
+        Using fs As New FileStream(file, FileMode.Create)
+            For i As Integer = 1 To 383
+                fs.Write(frame, 0, frame.Length)
+            Next
+        End Using
+        Return file
+    End Function
+
+    ' The main window with the file playing in its player, and a page viewer beside it.
+    Private Shared Function PlayingViewer() As frmOpenPDF
+        App.SharedState.MainWindow = New App.PlayerForm()
+        Dim player = App.SharedState.MainWindow._player
+        player.filename = MakeMp3()
+        Assert.True(player.Open(player.filename))
+        Assert.True(player.Play())
+        Assert.True(player.IsPlaying())
+        Return New frmOpenPDF("")
+    End Function
+
+    Private Shared Sub Raise(control As Control, method As String, e As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
+    <Fact>
+    Public Sub PauseButtonPausesTheMainPlayer()
+        Dim viewer As frmOpenPDF = PlayingViewer()
+        Raise(viewer.Pause, "OnClick", EventArgs.Empty)
+        Assert.True(App.SharedState.MainWindow._player.IsPaused())
+    End Sub
+
+    <Fact>
+    Public Sub KeyTypedIntoText1ReachesTheMainWindow()
+        Dim viewer As frmOpenPDF = PlayingViewer()
+        Dim e As New KeyPressEventArgs("d"c)
+        Raise(viewer.Text1, "OnKeyPress", e)
+        Assert.True(e.Handled)
+        Assert.Equal("D", App.SharedState.MainWindow._startMorningTime)
+        ' D is the main window's pause key.
+        Assert.True(App.SharedState.MainWindow._player.IsPaused())
+    End Sub
+
+    <Fact>
+    Public Sub CropGivesTheRectanglesPixels()
+        ' White 40 x 30 with a black square from (10, 5) to (20, 15).
+        Dim bytes As Byte()
+        Using bmp As New Bitmap(40, 30), g As Graphics = Graphics.FromImage(bmp), ms As New MemoryStream()
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Black, 10, 5, 10, 10)
+            bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+            bytes = ms.ToArray()
+        End Using
+        Dim part As AtalaImage = frmOpenPDF.myCropFromGivenRect(New Rectangle(5, 0, 20, 10), AtalaImage.FromByteArray(bytes).Clone())
+        Assert.Equal(20, part.Width)
+        Assert.Equal(10, part.Height)
+        ' The square's part in the crop is (5, 5) to (15, 10): 50 dark pixels, and no others.
+        Assert.Equal(50, New Histogram(part).GetDocumentHistogram()(1))
+        Dim inSquare As New Histogram(part)
+        inSquare.Area = New Rectangle(5, 5, 10, 5)
+        Assert.Equal(50, inSquare.GetDocumentHistogram()(1))
+    End Sub
+End Class
