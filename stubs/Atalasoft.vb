@@ -78,13 +78,14 @@ Namespace Atalasoft.Imaging
             End Get
         End Property
 
-        ' The ARGB values of the pixels in rect, row by row.
+        ' The ARGB values of the pixels in rect, row by row. The whole bitmap is locked: Mono's
+        ' libgdiplus writes a locked part back at the wrong place on unlock.
         Friend Function GetPixels(rect As Rectangle) As Integer()
             If rect.Width <= 0 OrElse rect.Height <= 0 Then Return New Integer() {}
             Dim px(rect.Width * rect.Height - 1) As Integer
-            Dim d = Bitmap.LockBits(rect, LockMode.ReadOnly, GdiFormat.Format32bppArgb)
+            Dim d = Bitmap.LockBits(Bounds, LockMode.ReadOnly, GdiFormat.Format32bppArgb)
             For y As Integer = 0 To rect.Height - 1
-                Marshal.Copy(d.Scan0 + y * d.Stride, px, y * rect.Width, rect.Width)
+                Marshal.Copy(d.Scan0 + (rect.Y + y) * d.Stride + rect.X * 4, px, y * rect.Width, rect.Width)
             Next
             Bitmap.UnlockBits(d)
             Return px

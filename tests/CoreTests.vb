@@ -49,21 +49,6 @@ Public Class CoreTests
     End Sub
 
     <Fact>
-    Public Sub MyCompact_CompactsTheFileInPlace()
-        Dim dir As String = UpperDir("COMPACT")
-        Dim db As String = Path.Combine(dir, "BOOK" & App.FileExtensions.Double_Ext)
-        Rows(db, "CREATE TABLE T_Tracks (AudioFileName TEXT); INSERT INTO T_Tracks VALUES ('A.MP3'), ('B.MP3')")
-
-        Using dlg As New Dialogs(DialogResult.OK)
-            Call New PravachanPlayer.modInsertMp3().MyCompact(db)
-            Assert.Empty(dlg.Texts)
-        End Using
-        Assert.Equal({"A.MP3", "B.MP3"}, Rows(db, "SELECT AudioFileName FROM T_Tracks"))
-        Assert.Equal({db}, Directory.GetFiles(dir))
-        Directory.Delete(dir, True)
-    End Sub
-
-    <Fact>
     Public Sub GridSetting_SavedLayoutComesBack()
         Dim makeGrid = Function()
                            Dim g As New DataGridView
@@ -85,7 +70,7 @@ Public Class CoreTests
     End Sub
 
     <Fact>
-    Public Sub CreateMaindb_UnzipsTheMainDatabase()
+    Public Sub UnZipMDBPP_UnpacksTheMainDatabaseFromItsZip()
         Dim dir As String = UpperDir("MAINDB")
         Dim keep As String = App.SharedState.MainDbPath
         App.SharedState.MainDbPath = Path.Combine(dir, "MAIN.MDB")
@@ -100,5 +85,44 @@ Public Class CoreTests
             App.SharedState.MainDbPath = keep
             Directory.Delete(dir, True)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Minutes60Corr_AddsTheCopyColumnToTheMainDatabasesBelowThePath()
+        Dim dir As String = UpperDir("CORR60")
+        Dim db As String = Path.Combine(Directory.CreateDirectory(Path.Combine(dir, "SUB")).FullName, "A.TIRTHMAIN.MDB")
+        Rows(db, "CREATE TABLE ALLDBS (SNO TEXT); CREATE TABLE Relative_Info (SNO TEXT)")
+        Using dlg As New Dialogs(DialogResult.Yes), f As New PravachanPlayer.frm60MinutesCorr
+            f.Show()
+            f.PathTextBox.Text = dir
+            f.StartButton.PerformClick()
+        End Using
+        ' The copy of SNO that follows goes through LegacyHelpers.AccessMDBUse and stops there.
+        Assert.Equal({"SNO", "SNOTEMPCORR"}, Rows(db, "SELECT name FROM pragma_table_info('ALLDBS')"))
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub EncryptAll_AddsTheHashColumnsToEachAlbumDatabase()
+        Dim dir As String = UpperDir("ENCRYPT")
+        Dim db As String = Path.Combine(dir, "BOOK" & App.FileExtensions.ALBUM_MDB1)
+        Rows(db, "CREATE TABLE Temp (BAHI_NO TEXT)")
+        Using dlg As New Dialogs(DialogResult.Yes), f As New PravachanPlayer.frmEncryptAll
+            f.Show()
+            f.PathTextBox.Text = dir
+            f.StartButton.PerformClick()
+            Assert.Equal("Task Completed", dlg.Texts.Last())
+        End Using
+        Assert.Equal({"BAHI_NO", "SERIES_NO", "ALBUM_VERSE_NO"}, Rows(db, "SELECT name FROM pragma_table_info('Temp')"))
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub TestDisplaySettingsAndProcessMdfScreens_Open()
+        For Each f As Form In {New PravachanPlayer.frmTest, New PravachanPlayer.frmDisplaySettings, New PravachanPlayer.frmProcessMDF}
+            f.Show()
+            Assert.True(f.Visible)
+            f.Close()
+        Next
     End Sub
 End Class

@@ -1,5 +1,11 @@
 Imports Mono.Data.Sqlite
 
+' Message boxes and forms on two threads at once crash Mono's Windows Forms: these run alone.
+<CollectionDefinition("DataTests", DisableParallelization:=True)>
+Public Class DataTestsAlone
+End Class
+
+<Collection("DataTests")>
 Public Class DataTests
     Implements IDisposable
     ' Screens upper-case the paths they are given, so the files lie under an upper-case folder.
@@ -89,7 +95,7 @@ Public Class DataTests
             loader.CreateShortcutsOnDesktop2020()
             Dim bytes As Byte() = File.ReadAllBytes(link)
             Assert.Equal(&H4C, bytes(0))
-            Assert.Contains(Application.ExecutablePath & vbNullChar, Text.Encoding.Default.GetString(bytes))
+            Assert.Contains(Application.ExecutablePath & vbNullChar, Text.Encoding.Default.GetString(bytes), StringComparison.Ordinal)
             File.WriteAllText(link, "kept")
             loader.CreateShortcutsOnDesktop2020()
             Assert.Equal("kept", File.ReadAllText(link))

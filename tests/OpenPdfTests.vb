@@ -1,9 +1,10 @@
 Imports System.Reflection
+Imports Mono.Data.Sqlite
 Imports Atalasoft.Imaging
 Imports Atalasoft.Imaging.ImageProcessing
 Imports PravachanPlayer
 
-' The page viewer's buttons and keys reach the main window's player, and its crop.
+' The page viewer's buttons and keys reach the main window's player; its tracking rows and its crop.
 Public Class OpenPdfTests
 
     ' A silent MPEG-1 Layer III file of 10 seconds: 383 frames at 128 kbit/s, 44.1 kHz.
@@ -52,6 +53,32 @@ Public Class OpenPdfTests
         Assert.Equal("D", App.SharedState.MainWindow._startMorningTime)
         ' D is the main window's pause key.
         Assert.True(App.SharedState.MainWindow._player.IsPaused())
+    End Sub
+
+    <Fact>
+    Public Sub Initialize1LoadsOnlyTheRecordingsRowsAndKeepsTheOthers()
+        Dim db As String = Path.Combine(Path.GetDirectoryName(MakeMp3()), "BOOK.MDF")
+        Dim table As String = App.ConfigValues.tbl_AudioTracking, name As String = App.ConfigValues.mp3FileName
+        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand("CREATE TABLE " & table & " (ID INTEGER PRIMARY KEY, " & name & " TEXT); INSERT INTO " & table & " VALUES (1, 'TALK.MP3'), (2, 'OTHER.MP3'), (3, 'talk.mp3')", cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        App.SharedState.FoundFilePath = db
+        App.SharedState.MainWindow = New App.PlayerForm()
+        App.SharedState.MainWindow._player.filename = Path.Combine(Path.GetDirectoryName(db), "TALK.MP3")
+        Dim viewer As New frmOpenPDF("")
+        viewer.Initialize1()
+        Dim details As PravachanPlayer.ElvaroMDBUse = viewer._Audio_Track_Details_OPENPDF
+        Assert.Equal({1L, 3L}, details.dt.Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("ID"))))
+        Assert.Same(details.dt, viewer.FileGrid.DataSource)
+        ' An update after a change writes that change and leaves the other recording's row.
+        details.dt.Rows(1)(name) = "TALK.MP3"
+        Assert.True(details.updateTable())
+        details.CloseDB()
+        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand("SELECT group_concat(" & name & ") FROM " & table, cn)
+            cn.Open()
+            Assert.Equal("TALK.MP3,OTHER.MP3,TALK.MP3", cmd.ExecuteScalar().ToString())
+        End Using
     End Sub
 
     <Fact>

@@ -63,7 +63,7 @@ Public Class frm60MinutesCorr
         Dim corrections_Toyes As Boolean = False
         If MsgBox("do you want to do the correction time read", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then _
         corrections_Toyes = True
-        Dim allfiles() As FileInfo = rtRELPATH.GetFiles("*\*.TIRTHMAIN.MDB" & App.FileExtensions.MainDatabase, SearchOption.AllDirectories)
+        Dim allfiles() As FileInfo = rtRELPATH.GetFiles("*.TIRTHMAIN.MDB" & App.FileExtensions.MainDatabase, SearchOption.AllDirectories)
         For i As Integer = 0 To allfiles.Length - 1
             Dim fpath As String = allfiles(i).FullName.ToUpper
             ' A Yes to the first question skips the per-path prompt for every file.
