@@ -51,7 +51,7 @@ Partial Public Class frmRecordingEditor
         ' The shastra names recorded for this MP3 file.
         Dim _shastraNames As New ElvaroMDBUse(App.SharedState.FoundFilePath, App.ConfigValues.tbl_AudioTracking)
         _shastraNames.queryString = "SELECT DISTINCT " & App.ConfigValues.shastraName & " FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & getMp3FileNameCriteria()
-        If Not _shastraNames.getDataTable(True) Then Exit Sub
+        _shastraNames.getDataTable(True)
         ShastraCombo.DataSource = _shastraNames.dt
         ShastraCombo.DisplayMember = App.ConfigValues.shastraName
     End Sub
