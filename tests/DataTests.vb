@@ -41,7 +41,7 @@ Public Class DataTests
     <Fact>
     Public Sub ElvaroMDBUse_ReadsUpdatesAddsAColumnAndListsTables()
         Dim db As String = Book()
-        Using dlg As New Dialogs(DialogResult.Cancel)
+        Using dlg As New Dialogs(DialogResult.No)
             Dim mdb As New PravachanPlayer.ElvaroMDBUse(db)
             mdb.queryString = "SELECT * FROM Book ORDER BY ID"
             Assert.True(mdb.getDataTable(True))
