@@ -7,20 +7,10 @@ Public Class AudioTests
     Implements IDisposable
 
     ' A folder name with a space, so the open command must quote the file name.
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "AUDIO TESTS " & Guid.NewGuid().ToString("N"))
-    Private ReadOnly mp3 As String = Path.Combine(folder, "TALK.MP3")
+    Private ReadOnly folder As String = UpperDir("AUDIO TESTS ")
+    Private ReadOnly mp3 As String = SilentMp3(Path.Combine(folder, "TALK.MP3"), 192) ' 5015 ms
 
-    ' 192 silent MPEG-1 layer III frames (128 kbit/s, 44.1 kHz: 417 bytes and 1152 samples
-    ' each), so the file plays for 192 * 1152 / 44100 s = 5015 ms.
     Public Sub New()
-        Directory.CreateDirectory(folder)
-        Dim frame(416) As Byte
-        frame(0) = &HFF : frame(1) = &HFB : frame(2) = &H90 : frame(3) = &H64
-        Using f = File.Create(mp3)
-            For i = 1 To 192
-                f.Write(frame, 0, frame.Length)
-            Next
-        End Using
         If SharedState.MainWindow Is Nothing Then SharedState.MainWindow = New PlayerForm()
     End Sub
 

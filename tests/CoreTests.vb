@@ -1,27 +1,6 @@
-Imports Mono.Data.Sqlite
 Imports Ionic.Zip
 
 Public Class CoreTests
-    ' Screens upper-case the paths they find, so the files lie under an upper-case folder.
-    Private Shared Function UpperDir(name As String) As String
-        Dim dir As String = Path.Combine(Path.GetTempPath().ToUpper(), name & Guid.NewGuid().ToString("N").ToUpper())
-        Directory.CreateDirectory(dir)
-        Return dir
-    End Function
-
-    Private Shared Function Rows(db As String, sql As String) As List(Of String)
-        Dim found As New List(Of String)
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using cmd As New SqliteCommand(sql, cn), r = cmd.ExecuteReader()
-                While r.Read()
-                    found.Add(String.Join(":", Enumerable.Range(0, r.FieldCount).Select(Function(i) r(i).ToString())))
-                End While
-            End Using
-        End Using
-        Return found
-    End Function
-
     <Fact>
     Public Sub AutoEnhance_UpdatesEachFileForStartupAndSavesLinePositions()
         Dim dir As String = UpperDir("AUTOENHANCE")

@@ -1,40 +1,14 @@
-Imports Mono.Data.Sqlite
-
-' Message boxes and forms on two threads at once crash Mono's Windows Forms: these run alone.
-<CollectionDefinition("DataTests", DisableParallelization:=True)>
-Public Class DataTestsAlone
-End Class
-
-<Collection("DataTests")>
 Public Class DataTests
     Implements IDisposable
-    ' Screens upper-case the paths they are given, so the files lie under an upper-case folder.
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath().ToUpper(), "DATATESTS" & Guid.NewGuid().ToString("N").ToUpper())
-
-    Public Sub New()
-        Directory.CreateDirectory(dir)
-    End Sub
+    Private ReadOnly dir As String = UpperDir("DATATESTS")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Directory.Delete(dir, True)
     End Sub
 
-    Private Shared Function Sql(db As String, text As String) As List(Of String)
-        Dim found As New List(Of String)
-        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand(text, cn)
-            cn.Open()
-            Using r = cmd.ExecuteReader()
-                While r.Read()
-                    found.Add(String.Join(":", Enumerable.Range(0, r.FieldCount).Select(Function(i) r(i).ToString())))
-                End While
-            End Using
-        End Using
-        Return found
-    End Function
-
     Private Function Book() As String
         Dim db As String = Path.Combine(dir, "BOOK.MDB")
-        Sql(db, "CREATE TABLE Book (ID INTEGER PRIMARY KEY, Name TEXT); INSERT INTO Book VALUES (1, 'a'), (2, 'b'), (3, 'c')")
+        Rows(db, "CREATE TABLE Book (ID INTEGER PRIMARY KEY, Name TEXT); INSERT INTO Book VALUES (1, 'a'), (2, 'b'), (3, 'c')")
         Return db
     End Function
 
@@ -55,7 +29,7 @@ Public Class DataTests
             mdb.CloseDB()
             Assert.Empty(dlg.Texts)
         End Using
-        Assert.Equal({"1:a:", "2:B2:", "3:c:"}, Sql(db, "SELECT ID, Name, Pages FROM Book ORDER BY ID"))
+        Assert.Equal({"1:a:", "2:B2:", "3:c:"}, Rows(db, "SELECT ID, Name, Pages FROM Book ORDER BY ID"))
     End Sub
 
     <Fact>
@@ -75,14 +49,14 @@ Public Class DataTests
     <Fact>
     Public Sub MyCompact_LeavesAFileWithDeletedRowsSmallerAndReadable()
         Dim db As String = Path.Combine(dir, "TALK" & App.FileExtensions.Double_Ext)
-        Sql(db, "CREATE TABLE T (x TEXT); WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 200) INSERT INTO T SELECT printf('%.1000c', 'x') || i FROM n; DELETE FROM T WHERE rowid > 1")
+        Rows(db, "CREATE TABLE T (x TEXT); WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 200) INSERT INTO T SELECT printf('%.1000c', 'x') || i FROM n; DELETE FROM T WHERE rowid > 1")
         Dim before As Long = New FileInfo(db).Length
         Using dlg As New Dialogs(DialogResult.OK)
             Call New PravachanPlayer.modInsertMp3().MyCompact(db)
             Assert.Empty(dlg.Texts)
         End Using
         Assert.True(New FileInfo(db).Length < before / 10)
-        Assert.Equal({New String("x"c, 1000) & "1"}, Sql(db, "SELECT x FROM T"))
+        Assert.Equal({New String("x"c, 1000) & "1"}, Rows(db, "SELECT x FROM T"))
     End Sub
 
     <Fact>

@@ -1,4 +1,3 @@
-Imports Mono.Data.Sqlite
 
 Public Class ImagingTests
     ' An 800 x 600 white page with a black block of print from x = left to x = right - 1.
@@ -13,26 +12,16 @@ Public Class ImagingTests
 
     <Fact>
     Public Sub InsLeftAndRightMargin_StoresMarginsAndCropsGoToPageAndLoop()
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "INSMARGIN" & Guid.NewGuid().ToString("N").ToUpper())
-        Directory.CreateDirectory(dir)
+        Dim dir As String = UpperDir("INSMARGIN")
         Dim db As String = Path.Combine(dir, "BOOK.MDF")
         Dim table As String = "[" & App.ConfigValues.BookID.Replace("]", "]]") & "]"
         ' The form scans 50-pixel strips 25 pixels apart and steps 50 back (left) or on (right)
         ' from the first strip with print: print at 150..649 gives left 60 and width 748 - 60.
         Dim pages = {({150, 650}), ({200, 600}), ({90, 700})}
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using cmd As New SqliteCommand("CREATE TABLE " & table & " (PageNo INTEGER PRIMARY KEY, ImageData BLOB, TopMargins INTEGER, BottomMargins INTEGER)", cn)
-                cmd.ExecuteNonQuery()
-            End Using
-            For i As Integer = 0 To pages.Length - 1
-                Using cmd As New SqliteCommand("INSERT INTO " & table & " (PageNo, ImageData) VALUES (@p, @d)", cn)
-                    cmd.Parameters.AddWithValue("@p", i + 1)
-                    cmd.Parameters.AddWithValue("@d", PagePng(pages(i)(0), pages(i)(1)))
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        Rows(db, "CREATE TABLE " & table & " (PageNo INTEGER PRIMARY KEY, ImageData BLOB, TopMargins INTEGER, BottomMargins INTEGER)")
+        For i As Integer = 0 To pages.Length - 1
+            Rows(db, "INSERT INTO " & table & " (PageNo, ImageData) VALUES (@p0, @p1)", i + 1, PagePng(pages(i)(0), pages(i)(1)))
+        Next
 
         Using dlg As New Dialogs(DialogResult.No), f As New PravachanPlayer.frmInsLeftAndRightMargin
             f.MdfNameTextBox.Text = db
@@ -48,16 +37,7 @@ Public Class ImagingTests
             Assert.Empty(dlg.Texts)
         End Using
 
-        Dim stored As New List(Of String)
-        Using cn As New SqliteConnection("Data Source=" & db)
-            cn.Open()
-            Using cmd As New SqliteCommand("SELECT PageNo, TopMargins, BottomMargins FROM " & table & " ORDER BY PageNo", cn), r = cmd.ExecuteReader()
-                While r.Read()
-                    stored.Add(r(0) & ":" & r(1) & ":" & r(2))
-                End While
-            End Using
-        End Using
-        Assert.Equal({"1:60:688", "2:110:588", "3:10:788"}, stored)
+        Assert.Equal({"1:60:688", "2:110:588", "3:10:788"}, Rows(db, "SELECT PageNo, TopMargins, BottomMargins FROM " & table & " ORDER BY PageNo"))
         Directory.Delete(dir, True)
     End Sub
 End Class

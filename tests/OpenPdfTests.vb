@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports Mono.Data.Sqlite
 Imports Atalasoft.Imaging
 Imports Atalasoft.Imaging.ImageProcessing
 Imports PravachanPlayer
@@ -7,19 +6,9 @@ Imports PravachanPlayer
 ' The page viewer's buttons and keys reach the main window's player; its tracking rows and its crop.
 Public Class OpenPdfTests
 
-    ' A silent MPEG-1 Layer III file of 10 seconds: 383 frames at 128 kbit/s, 44.1 kHz.
+    ' A silent file of 10 seconds.
     Private Shared Function MakeMp3() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "OPENPDF" & Guid.NewGuid().ToString("N").ToUpper())
-        Directory.CreateDirectory(folder)
-        Dim frame(416) As Byte
-        frame(0) = &HFF : frame(1) = &HFB : frame(2) = &H90 : frame(3) = &HC4
-        Dim file As String = Path.Combine(folder, "TALK.MP3")
-        Using fs As New FileStream(file, FileMode.Create)
-            For i As Integer = 1 To 383
-                fs.Write(frame, 0, frame.Length)
-            Next
-        End Using
-        Return file
+        Return SilentMp3(Path.Combine(UpperDir("OPENPDF"), "TALK.MP3"), 383)
     End Function
 
     ' The main window with the file playing in its player, and a page viewer beside it.
@@ -59,10 +48,7 @@ Public Class OpenPdfTests
     Public Sub Initialize1LoadsOnlyTheRecordingsRowsAndKeepsTheOthers()
         Dim db As String = Path.Combine(Path.GetDirectoryName(MakeMp3()), "BOOK.MDF")
         Dim table As String = App.ConfigValues.tbl_AudioTracking, name As String = App.ConfigValues.mp3FileName
-        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand("CREATE TABLE " & table & " (ID INTEGER PRIMARY KEY, " & name & " TEXT); INSERT INTO " & table & " VALUES (1, 'TALK.MP3'), (2, 'OTHER.MP3'), (3, 'talk.mp3')", cn)
-            cn.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Rows(db, "CREATE TABLE " & table & " (ID INTEGER PRIMARY KEY, " & name & " TEXT); INSERT INTO " & table & " VALUES (1, 'TALK.MP3'), (2, 'OTHER.MP3'), (3, 'talk.mp3')")
         App.SharedState.FoundFilePath = db
         App.SharedState.MainWindow = New App.PlayerForm()
         App.SharedState.MainWindow._player.filename = Path.Combine(Path.GetDirectoryName(db), "TALK.MP3")
@@ -75,10 +61,7 @@ Public Class OpenPdfTests
         details.dt.Rows(1)(name) = "TALK.MP3"
         Assert.True(details.updateTable())
         details.CloseDB()
-        Using cn As New SqliteConnection("Data Source=" & db), cmd As New SqliteCommand("SELECT group_concat(" & name & ") FROM " & table, cn)
-            cn.Open()
-            Assert.Equal("TALK.MP3,OTHER.MP3,TALK.MP3", cmd.ExecuteScalar().ToString())
-        End Using
+        Assert.Equal({"TALK.MP3,OTHER.MP3,TALK.MP3"}, Rows(db, "SELECT group_concat(" & name & ") FROM " & table))
     End Sub
 
     <Fact>
