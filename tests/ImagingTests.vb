@@ -18,7 +18,8 @@ Public Class ImagingTests
         ' The form scans 50-pixel strips 25 pixels apart and steps 50 back (left) or on (right)
         ' from the first strip with print: print at 150..649 gives left 60 and width 748 - 60.
         Dim pages = {({150, 650}), ({200, 600}), ({90, 700})}
-        Rows(db, "CREATE TABLE " & table & " (PageNo INTEGER PRIMARY KEY, ImageData BLOB, TopMargins INTEGER, BottomMargins INTEGER)")
+        ' A new book: the margin columns are not there yet, the screen adds them.
+        Rows(db, "CREATE TABLE " & table & " (PageNo INTEGER PRIMARY KEY, ImageData BLOB)")
         For i As Integer = 0 To pages.Length - 1
             Rows(db, "INSERT INTO " & table & " (PageNo, ImageData) VALUES (@p0, @p1)", i + 1, PagePng(pages(i)(0), pages(i)(1)))
         Next

@@ -68,6 +68,7 @@ Public Class UiTests
                 g.Clear(Color.White)
             End Using
             img.SetPixel(0, 0, Color.Red)
+            img.SetResolution(96, 96)
             v.Image = img
 
             v.RotateFlip(RotateFlipType.Rotate90FlipNone)
@@ -79,6 +80,21 @@ Public Class UiTests
             b = CType(v.Image, Bitmap)
             Assert.Equal(Color.Cyan.ToArgb(), b.GetPixel(1, 0).ToArgb())
             Assert.Equal(Color.Black.ToArgb(), b.GetPixel(0, 3).ToArgb())
+
+            ' Turned by an angle after inverting: the corner comes round with the image.
+            v.RotateByDegree(180)
+            b = CType(v.Image, Bitmap)
+            Assert.Equal(Color.Cyan.ToArgb(), b.GetPixel(0, 3).ToArgb())
+        End Using
+        ' A 24-bit page read from its PNG and drawn on the screen.
+        Using f As New Form, page As New Bitmap(600, 400, Imaging.PixelFormat.Format24bppRgb), png As New MemoryStream
+            Dim v = ShownViewer(f)
+            page.SetPixel(0, 0, Color.Red)
+            page.Save(png, Imaging.ImageFormat.Png)
+            v.Image = New Bitmap(png)
+            Application.DoEvents()
+            v.RotateFlip(RotateFlipType.Rotate90FlipNone)
+            Assert.Equal(Color.Red.ToArgb(), CType(v.Image, Bitmap).GetPixel(399, 0).ToArgb())
         End Using
     End Sub
 

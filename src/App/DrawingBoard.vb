@@ -176,6 +176,8 @@ Public Class DrawingBoard
     Public Sub InvertColors()
         If _image Is Nothing Then Return
         Dim bmp As New Bitmap(_image.Width, _image.Height, Imaging.PixelFormat.Format32bppArgb)
+        ' The copy keeps the page's resolution (a new bitmap under Mono has none), as RotateImage needs.
+        If _image.HorizontalResolution > 0 Then bmp.SetResolution(_image.HorizontalResolution, _image.VerticalResolution)
         Using g As Graphics = Graphics.FromImage(bmp)
             g.DrawImage(_image, 0, 0, _image.Width, _image.Height)
         End Using
@@ -195,6 +197,8 @@ Public Class DrawingBoard
 
     Public Sub RotateFlip(ByVal rotateFlipType As RotateFlipType)
         If _image Is Nothing Then Return
+        ' libgdiplus crashes turning a 24-bit image it has drawn, so the copy is turned instead.
+        _image = CType(_image.Clone(), Image)
         _image.RotateFlip(rotateFlipType)
         _origin = ClampOrigin(_origin)
         Changed()

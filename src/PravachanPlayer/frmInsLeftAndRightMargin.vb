@@ -58,8 +58,8 @@ Public Class frmInsLeftAndRightMargin
 
 
         Try
-            tmd.AlterTable1(App.ConfigValues.BookID, "TopMargins", "system.Int32")
-            tmd.AlterTable1(App.ConfigValues.BookID, "BottomMargins", "system.Int32")
+            tmd.AlterTable1(App.ConfigValues.BookID, "TopMargins", "int")
+            tmd.AlterTable1(App.ConfigValues.BookID, "BottomMargins", "int")
             ' Doubling "]" keeps the book ID inside one bracketed table name; sorting by PageNo
             ' keeps row order in page order.
             Dim sqlStr As String = "SELECT PageNo,ImageData,TopMargins,BottomMargins FROM " & "[" & Replace(App.ConfigValues.BookID, "]", "]]") & "]" & " order by PageNo"
