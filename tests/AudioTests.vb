@@ -30,6 +30,7 @@ Public Class AudioTests
         Dim p As New htnPlayer()
         Assert.False(p.Open(Path.Combine(folder, "MISSING.MP3")))
         Assert.True(p.Open(mp3))
+        Assert.Equal("TALK.MP3", SharedState.SearchText)
         Assert.True(p.Play())
         Assert.InRange(p.GetSongLenght(), 4015, 6015)
         Thread.Sleep(300)
@@ -60,12 +61,14 @@ Public Class AudioTests
         Assert.True(player.Open(mp3))
         Using f As New frmVolume()
             CType(f.Controls.Find("trackBar3", True)(0), TrackBar).Value = 400
+            CType(f.Controls.Find("trackBar2", True)(0), TrackBar).Value = 250
             CType(f.Controls.Find("trackBar2", True)(0), TrackBar).Value = -250
             CType(f.Controls.Find("trackBar4", True)(0), TrackBar).Value = 300
             CType(f.Controls.Find("trackBar5", True)(0), TrackBar).Value = 200
         End Using
         Assert.Equal({400, -250, 300, 200}, {player.VolumeAll, player.Balance, player.VolumeBass, player.VolumeTreble})
-        Assert.Equal({"400", "750", "300", "200"}, {Device("status MP3 left volume"), Device("status MP3 right volume"), Device("status MP3 bass"), Device("status MP3 treble")})
+        ' Balance to the right and back to the left: left returns to full level.
+        Assert.Equal({"1000", "750", "300", "200"}, {Device("status MP3 left volume"), Device("status MP3 right volume"), Device("status MP3 bass"), Device("status MP3 treble")})
         player.Close()
     End Sub
 
@@ -102,5 +105,15 @@ Public Class AudioTests
             Assert.Equal({"Do you want to stop copying?"}, d.Texts)
         End Using
         Assert.False(File.Exists(Path.Combine(folder, "TARGET.BIN")))
+    End Sub
+
+    <Fact>
+    Public Sub FailedCopyAnsweredYesGoesOn()
+        SharedState.IsBusy = False
+        Using f As New frmCopyFiles(Path.Combine(folder, "MISSING.BIN"), Path.Combine(folder, "TARGET.BIN"), 0, 1),
+              d As New Dialogs(DialogResult.Yes)
+            f.ShowDialog()
+            Assert.Single(d.Texts, Function(t) t.EndsWith("Do you want to continue?"))
+        End Using
     End Sub
 End Class

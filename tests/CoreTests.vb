@@ -15,14 +15,18 @@ Public Class CoreTests
             f.TXTPATH.Text = dir
             f._txtTop.Text = "5"
             f._txtMax.Text = "1000"
+            ' A second click on Start while the run pumps messages starts no second run.
+            Dim clicked As Boolean = False
+            AddHandler f.Rt1.TextChanged, Sub() If Not clicked Then clicked = True : f._btnStart.PerformClick()
             f._btnStart.PerformClick()
             Assert.Equal("PROCESS COMPLETE", dlg.Texts.Last())
+            Assert.Single(dlg.Texts, "PROCESS COMPLETE")
             Assert.DoesNotContain(dlg.Texts, Function(x) x.Contains("Exception"))
         End Using
 
         ' Row 2 starts a group (TOP = TIME - 5, offset 5); row 3 has the same BOT and keeps row 2's
-        ' TopTime, its offset TIME - TOP. TimeDiff is the larger AudioFilePath of the row and the next.
-        Assert.Equal({"1:0:0::Access_MainMdf", "2:195:5:30:Access_MainMdf", "3:60:240:20:Access_MainMdf"},
+        ' TOP, its offset TIME - TOP. TimeDiff is the larger TIME of the row and the next.
+        Assert.Equal({"1:0:0::Access_MainMdf", "2:195:5:300:Access_MainMdf", "3:195:105:300:Access_MainMdf"},
                      Rows(db, "SELECT ID, TOP, TimeOffset, TimeDiff, currentMDBUsing FROM " & t & " ORDER BY ID"))
         Directory.Delete(dir, True)
     End Sub

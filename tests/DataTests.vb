@@ -33,6 +33,49 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub ElvaroMDBUse_EachUpdateSendsItsRowsOnce()
+        Dim db As String = Book()
+        Using dlg As New Dialogs(DialogResult.No)
+            Dim mdb As New PravachanPlayer.ElvaroMDBUse(db)
+            mdb.queryString = "SELECT * FROM Book ORDER BY ID"
+            mdb.getDataTable(True)
+            Assert.True(mdb.updateAddedData())
+            mdb.dt.Rows(0)("Name") = "a2"
+            mdb.dt.Rows.Add(4, "d")
+            Assert.True(mdb.updateAddedData())
+            Assert.True(mdb.updateTableOnlyModified(False))
+            mdb.dt.Rows(0)("Name") = "a3"
+            Assert.True(mdb.updateTableOnlyModified(False))
+            ' A direct delete leaves the adapter's own delete for the rows removed from the table.
+            mdb.del_Update_TableRecords("DELETE FROM Book WHERE ID = 3")
+            mdb.getDataTable(True)
+            mdb.dt.Rows(1).Delete()
+            Assert.True(mdb.updateTable())
+            mdb.CloseDB()
+            Assert.Empty(dlg.Texts)
+        End Using
+        Assert.Equal({"1:a3", "4:d"}, Rows(db, "SELECT ID, Name FROM Book ORDER BY ID"))
+    End Sub
+
+    <Fact>
+    Public Sub ElvaroMDBUse_FailedLoadOrSaveIsReported()
+        Dim db As String = Path.Combine(dir, "STRICT.MDB")
+        Rows(db, "CREATE TABLE Book (ID INTEGER PRIMARY KEY, Name TEXT NOT NULL); INSERT INTO Book VALUES (1, 'a')")
+        Using dlg As New Dialogs(DialogResult.OK)
+            Dim mdb As New PravachanPlayer.ElvaroMDBUse(db)
+            mdb.AlterTable1("NoBook", "Pages", "int")
+            mdb.queryString = "SELECT * FROM NoBook"
+            Assert.False(mdb.getDataTable("Books"))
+            mdb.queryString = "SELECT * FROM Book"
+            mdb.getDataTable(True)
+            mdb.dt.Rows(0)("Name") = DBNull.Value
+            Assert.False(mdb.updateTableOverwriteChanges())
+            mdb.CloseDB()
+        End Using
+        Assert.Equal({"1:a"}, Rows(db, "SELECT ID, Name FROM Book"))
+    End Sub
+
+    <Fact>
     Public Sub ElvaroMDBUse_OtherProviderOrMalformedStringFailsAsOleDb()
         Dim mdb As New PravachanPlayer.ElvaroMDBUse(Book())
         mdb.queryString = "SELECT * FROM Book"

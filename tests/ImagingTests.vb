@@ -39,6 +39,18 @@ Public Class ImagingTests
         End Using
 
         Assert.Equal({"1:60:688", "2:110:588", "3:10:788"}, Rows(db, "SELECT PageNo, TopMargins, BottomMargins FROM " & table & " ORDER BY PageNo"))
+
+        ' Looping from the start: every page from the first, and a page with no print in its
+        ' rightmost 500 pixels is left without margins.
+        Rows(db, "UPDATE " & table & " SET ImageData = @p0 WHERE PageNo = 2", PagePng(100, 250))
+        Rows(db, "UPDATE " & table & " SET TopMargins = NULL, BottomMargins = NULL")
+        Using dlg As New Dialogs(DialogResult.No), f As New PravachanPlayer.frmInsLeftAndRightMargin
+            f.MdfNameTextBox.Text = db
+            f.chkLoopThru.Checked = True
+            f.Show()
+            Assert.Empty(dlg.Texts)
+        End Using
+        Assert.Equal({"1:60:688", "2::", "3:10:788"}, Rows(db, "SELECT PageNo, TopMargins, BottomMargins FROM " & table & " ORDER BY PageNo"))
         Directory.Delete(dir, True)
     End Sub
 End Class

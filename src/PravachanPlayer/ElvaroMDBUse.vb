@@ -64,9 +64,9 @@ Public Class ElvaroMDBUse
             Me._RecordsUpdated = Me.da.Update(Me.dt)
         Catch ex As Exception
             ex.exMessage()
+            Return False
         End Try
 
-        ' Always returns True, because failures are only reported.
         Return True
 
     End Function
@@ -75,6 +75,8 @@ Public Class ElvaroMDBUse
         queryString = "SELECT * FROM " + TBLNM + " WHERE 1=1"
         getDataTable(True)
         CloseDB()
+        ' A failed select leaves no table to add the column to.
+        If dt Is Nothing Then Exit Sub
 
         ' The column check ignores case. If the column already exists, the table is left
         ' unchanged.
@@ -227,6 +229,8 @@ Public Class ElvaroMDBUse
                 MsgBox(ex.ToString + vbNewLine + strDelQry)
             End If
         End Try
+        ' The adapter's own delete is made by the command builder again for later updates.
+        da.DeleteCommand = Nothing
         ' Returns 0 when the command fails.
         Return rowsUpdated
     End Function
@@ -308,6 +312,7 @@ Public Class ElvaroMDBUse
             errMessage = ex.ToString.ToUpper.Replace("SqlServer".ToUpper, "AS").Replace("DATABASE ERROR".ToUpper, "")
             showError(errMessage + vbNewLine & strQuery + vbNewLine & cn.DataSource & vbNewLine & cn.Database, MsgBoxStyle.OkOnly, "", ex)
             errMessage = ""
+            Return False
         End Try
         Return True
     End Function
@@ -384,10 +389,10 @@ Public Class ElvaroMDBUse
                 ' GetChanges returns Nothing when no row has been added.
                 Dim dt1 = dt.GetChanges(DataRowState.Added)
 
-                Me._RecordsUpdated = da.Update(dt1)
-                ' AcceptChanges covers the whole table. Modified or deleted rows that were not
-                ' sent here are also marked unchanged, and a later update will not save them.
-                dt.AcceptChanges()
+                Me._RecordsUpdated = If(dt1 Is Nothing, 0, da.Update(dt1))
+                ' Only the added rows sent here are marked unchanged. Modified or deleted rows stay
+                ' pending for a later update.
+                For Each r As DataRow In dt.Select("", "", DataViewRowState.Added) : r.AcceptChanges() : Next
 
                 mustSave = False
             Catch ex As Exception
@@ -416,11 +421,12 @@ Public Class ElvaroMDBUse
                 End If
 
                 Dim dt1 As New DataTable
-                ' The update runs on a copy. dt itself is not accepted, so its rows stay Modified
-                ' and the next update sends them again.
+                ' The update runs on a copy, so the rows it saved are then marked unchanged in dt
+                ' too and the next update does not send them again.
                 dt1 = dt.GetChanges(DataRowState.Modified)
                 If dt1 IsNot Nothing Then
                     Me._RecordsUpdated = da.Update(dt1)
+                    For Each r As DataRow In dt.Select("", "", DataViewRowState.ModifiedCurrent) : r.AcceptChanges() : Next
                 End If
                 mustSave = False
 

@@ -72,7 +72,13 @@ Public Class frmAutoEnhance
     End Sub
 
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles _btnStart.Click
-        EnhanceAllFiles()
+        ' The run pumps messages, so Start is off until it ends and cannot start a second run.
+        _btnStart.Enabled = False
+        Try
+            EnhanceAllFiles()
+        Finally
+            _btnStart.Enabled = True
+        End Try
     End Sub
 
 End Class

@@ -6,7 +6,7 @@ Namespace PravachanPlayer
 
         ''' <summary>
         ''' Day lookup table (dayName, dayid). It is loaded only by the real Load event and is the
-        ''' data source of every combo cell made by getCombo.
+        ''' data source of the combo cells that getCombo makes without a table of their own.
         ''' </summary>
         Dim dtDayArti As DataTable
         Dim dtDependant As DataTable
@@ -40,7 +40,7 @@ Namespace PravachanPlayer
             fname = CStr(SharedState.ResultTable.Rows(0).Item("waveFileName"))
 
 
-            SharedState.MainDb.queryString = "select AudioPath,waveFileName from AudioChunk where AudioDataId = " & maxNo
+            SharedState.MainDb.queryString = "select AudioPath,waveFileName,AudioDataId as maxNo from AudioChunk where AudioDataId = " & maxNo
             SharedState.MainDb.getDataTable(SharedState.ResultTable)
 
             Dim AudioPathdir As String
@@ -61,10 +61,10 @@ Namespace PravachanPlayer
                 MsgBox("" & maxNo)
             End If
 
-            dirAudio = New DirectoryInfo(Application.StartupPath)
-            filesAudio = dirAudio.GetFiles(AudioDataId, SearchOption.AllDirectories)
+            dirAudio = New DirectoryInfo(AudioPathdir)
+            filesAudio = dirAudio.GetFiles(fname, SearchOption.AllDirectories)
             If filesAudio.Length = 0 Then
-                MsgBox("Audio File Not Found Path = " & AudioDataId)
+                MsgBox("Audio File Not Found Path = " & Path.Combine(AudioPathdir, fname))
                 CordFile = True
                 SharedState.FoundFilePath = ""
                 Return ""
@@ -111,7 +111,7 @@ Namespace PravachanPlayer
             Dim rowcount As Integer = ResultsGrid.RowCount - 1
             For i As Integer = 0 To rowcount
                 ResultsGrid.Item("Day", i) = getCombo("dayName", "dayName")
-                ResultsGrid.Item("Dependant", i) = getCombo("dayName", "dayName")
+                ResultsGrid.Item("Dependant", i) = getCombo("Dependant", "Dependant", dtDependant)
 
             Next
             ResultsGrid.Columns("Day").Width = 200
@@ -128,9 +128,9 @@ Namespace PravachanPlayer
         End Sub
 
 
-        Private Function getCombo(ByVal displayColum As String, ByVal Valuecolumn As String) As DataGridViewComboBoxCell
+        Private Function getCombo(ByVal displayColum As String, ByVal Valuecolumn As String, Optional ByVal source As DataTable = Nothing) As DataGridViewComboBoxCell
             Dim dgCombo As New DataGridViewComboBoxCell
-            dgCombo.DataSource = dtDayArti
+            dgCombo.DataSource = If(source, dtDayArti)
             dgCombo.DisplayMember = displayColum
             dgCombo.ValueMember = Valuecolumn
             dgCombo.DropDownWidth = 400
@@ -241,7 +241,7 @@ Namespace PravachanPlayer
             CordFile = False
             Dim str, status As String
 
-            If colName.ToUpper.Contains("Start") Then
+            If colName.ToUpper.Contains("START") Then
                 str = "Start"
             Else
                 str = "End"
@@ -267,7 +267,7 @@ Namespace PravachanPlayer
             CordFile = False
             Dim str, nextValue, startValue, endValue, status As String
 
-            If colName.ToUpper.Contains("Start") Then
+            If colName.ToUpper.Contains("START") Then
                 str = "Start"
             Else
                 str = "End"
@@ -315,7 +315,7 @@ Namespace PravachanPlayer
             If rows.Length = 0 Then
                 Return CStr(99999)
             End If
-            Return rows(0).Item("maxNo").ToString
+            Return rows(0).Item("dayid").ToString
         End Function
 
         ''' <summary>

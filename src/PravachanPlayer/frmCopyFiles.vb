@@ -105,7 +105,7 @@ Public Class frmCopyFiles
             End If
         Else
             If SharedState.IsBusy = False Then
-                If MsgBox("Copy Failed." & vbCrLf & vbCrLf & "Copy Source File """ & sourceFile & """ to a File """ & targetFile & """ Failed." & vbCrLf & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo, "Copy Error") = MsgBoxResult.Yes Then
+                If MsgBox("Copy Failed." & vbCrLf & vbCrLf & "Copy Source File """ & sourceFile & """ to a File """ & targetFile & """ Failed." & vbCrLf & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo, "Copy Error") = MsgBoxResult.No Then
                     End
                 End If
             End If

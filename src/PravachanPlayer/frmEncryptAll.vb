@@ -40,7 +40,7 @@ Public Class frmEncryptAll
         mdbPath1.queryString = "select SERIES_NO , BAHI_NO from TEMP order by val(BAHI_NO)"
         Dim y As Boolean = mdbPath1.getDataTable(dt)
         ' An empty Temp table leaves the added columns in place with no updates.
-        If dt.Rows.Count = 0 Then Exit Sub
+        If dt.Rows.Count = 0 Then mdb.CloseDB() : Exit Sub
         Dim dt2 As New DataTable
         For i = 0 To dt.Rows.Count - 1
             mdbPath2.queryString = "select Verse_Number from Album1 where BAHI_NO = " & dt.Rows(i).Item("BAHI_NO").ToString
@@ -54,6 +54,7 @@ Public Class frmEncryptAll
             Dim q1 As String = "UPDATE  Temp SET SERIES_NO = '" & md5Hash & "'   where BAHI_NO = " & dt.Rows(i).Item("BAHI_NO").ToString()
             Dim z As Integer = mdb.del_Update_TableRecords(q1, True)
         Next
+        mdb.CloseDB()
     End Sub
 
 

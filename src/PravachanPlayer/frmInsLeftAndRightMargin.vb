@@ -8,7 +8,7 @@ Public Class frmInsLeftAndRightMargin
     Dim tmd As ElvaroMDBUse
 
     Private Sub frmInsLeftAndRightMargin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        PageNumberTextBox.Text = 1
+        PageNumberTextBox.Text = 0
         btnLoadDatabase_Click(Nothing, Nothing)
         If RightMarginTextBox.Text = "" AndAlso Val(PageNumberTextBox.Text) > 10 Then Exit Sub
         If chkLoopThru.Checked Then
@@ -127,7 +127,8 @@ Public Class frmInsLeftAndRightMargin
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyMarginsButton.Click
         LeftMarginTextBox.Text = getLeftMarginInImageEdit(ImgEdit1).ToString
         RightMarginTextBox.Text = getRightMarginInImageEdit(ImgEdit1).ToString
-        If RightMarginTextBox.Text = "" Then Exit Sub
+        ' No print in the rightmost 500 pixels gives 0: nothing is stored or cropped for the page.
+        If Val(RightMarginTextBox.Text) = 0 Then Exit Sub
         WidthTextBox.Text = (Val(RightMarginTextBox.Text) - Val(LeftMarginTextBox.Text)).ToString
         ' TopMargins holds the left margin and BottomMargins the content width.
         dr("TopMargins") = Val(LeftMarginTextBox.Text)

@@ -47,6 +47,8 @@ Public Class frmListOfPravachans
         comboboxName.DataSource = dataTable
         comboboxName.DisplayMember = strDisplayMember
         comboboxName.ValueMember = strValueMember
+        comboboxName_2.DataSource = dataTable
+        comboboxName_2.DisplayMember = strDisplayMember_2
 
     End Function
 

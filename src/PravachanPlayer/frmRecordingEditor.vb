@@ -66,7 +66,7 @@ Partial Public Class frmRecordingEditor
 
     Private Sub queryPages()
 
-        _Audio_Tracking_Details_OPENPDF.queryString = "SELECT " & App.ConfigValues.pageNumber & ", " & App.ConfigValues.shastraName & ", " & App.ConfigValues.timeCodePageNumber & " FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & getMp3FileNameCriteria() & ";"
+        _Audio_Tracking_Details_OPENPDF.queryString = "SELECT " & App.ConfigValues.pageNumber & ", " & App.ConfigValues.shastraName & ", " & App.ConfigValues.timeCodePageNumber & ", " & App.ConfigValues.shastraNameInMp3Tags & ", " & App.ConfigValues.DetailedTime & ", " & App.ConfigValues.linePosition & ", " & App.ConfigValues.ObjectId & ", " & App.ConfigValues.min & ", " & App.ConfigValues.time & " FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & getMp3FileNameCriteria() & ";"
 
         Dim b As Boolean = _Audio_Tracking_Details_OPENPDF.getDataTable(True)
         AddHandler _Audio_Tracking_Details_OPENPDF.dt.ColumnChanged, AddressOf Me.dt_ColumnChanged
@@ -139,7 +139,7 @@ Partial Public Class frmRecordingEditor
     End Sub
 
     Private Sub RepaintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RepaintButton.Click
-        Dim previousTimeCode As String = "XYZ"
+        Dim previousTimeCode As Double = -1
         Dim previousPageNumber As Integer = -1
         Dim previoustextColor As New System.Drawing.Color : previoustextColor = Drawing.Color.Red
         Dim previoustextPage As Integer = 0
@@ -237,7 +237,7 @@ Partial Public Class frmRecordingEditor
             End If
 
             If IO.File.Exists(sFl) Then
-                IO.File.Move(sFl, sFl.Trim.ToUpper.Replace(".mdb", App.FileExtensions.tempFileSuffix))
+                IO.File.Move(sFl, sFl.Trim.ToUpper.Replace(".MDB", App.FileExtensions.tempFileSuffix))
             End If
         Catch ex As Exception
 
@@ -458,11 +458,11 @@ Partial Public Class frmRecordingEditor
     End Sub
 
     Private Sub LineUpMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LineUpMenuItem.Click
-        lineUpDown(5)
+        lineUpDown(-5)
     End Sub
 
     Private Sub LineDownMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LineDownMenuItem.Click
-        lineUpDown(-5)
+        lineUpDown(5)
     End Sub
 
     Private Sub InsertLineMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InsertLineMenuItem.Click

@@ -115,6 +115,7 @@ Partial Class frmSavePDFPath
         Me.PageNumberTextBox.Name = "txtPageNumber"
         Me.PageNumberTextBox.Size = New System.Drawing.Size(100, 20)
         Me.PageNumberTextBox.TabIndex = 3
+        Me.PageNumberTextBox.TextMaskFormat = System.Windows.Forms.MaskFormat.ExcludePromptAndLiterals
         '
         'frmSavePDFPath
         '

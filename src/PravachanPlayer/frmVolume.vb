@@ -57,6 +57,7 @@ Public Class frmVolume
             ' launched tool closes. Because the designer gives LaunchButton a Cancel DialogResult,
             ' the dialog then closes too.
             NewPro.WaitForExit()
+            NewPro.Dispose()
         End If
 
 

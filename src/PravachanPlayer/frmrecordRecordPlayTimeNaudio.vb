@@ -72,10 +72,10 @@ Public Class frmrecordRecordPlayTimeNaudio
 
             GetMp3duration(AudioPlayer.filename)
 
-            ' Only {0} and {3} are used. Seconds is the 0–59 part, so 3:25 writes 25.
+            ' Only {0} and {3} are used. The played time goes in whole seconds, so 3:25 writes 205.
             Dim tmeTime As String = String.Format("Update tbspkrAudioTime set " & _
                 " ColumnAudioTime = {0}  " & _
-                " where ColumnAudioMarker = '{3}'", mp3played.Seconds, mp3total.Seconds, SharedState.TimeRemaining.Seconds, DspWrtFl.Replace("'", "''"))
+                " where ColumnAudioMarker = '{3}'", CInt(mp3played.TotalSeconds), CInt(mp3total.TotalSeconds), SharedState.TimeRemaining.Seconds, DspWrtFl.Replace("'", "''"))
             atm00.deleteTableRecords = tmeTime
 
             LogBox.AppendText("" & SharedState.TimeRemaining.Seconds.ToString & vbCrLf)
@@ -85,7 +85,7 @@ Public Class frmrecordRecordPlayTimeNaudio
 
             tmeTime = String.Format("UPDATE tblspkrAudio " & _
                     " SET ColumnDuration = ColumnDuration - {0} " & _
-                    " WHERE ColumnTitle = '{1}' ", mp3played.Seconds, DspWrtFl.Replace("'", "''"))
+                    " WHERE ColumnTitle = '{1}' ", CInt(mp3played.TotalSeconds), DspWrtFl.Replace("'", "''"))
             atm1.deleteTableRecords = tmeTime
 
             Dim IsClosed1 As Boolean = atm1.CloseDB()
@@ -119,8 +119,9 @@ Public Class frmrecordRecordPlayTimeNaudio
         Catch ex As Exception
 
             ' Any failure sets -100 seconds, which is then logged as the remaining time for that
-            ' file.
+            ' file; the played and total times are zero, not the previous file's.
             SharedState.TimeRemaining = New TimeSpan(0, 0, -100)
+            mp3played = TimeSpan.Zero : mp3total = TimeSpan.Zero
 
         Finally
             If FileMp3rRess IsNot Nothing Then

@@ -187,6 +187,7 @@ Public Class htnPlayer
             If Not (Value >= 0 AndAlso Value <= 1000) Then Return
             mPlayerVolumeTreble = Value
             mciCommand = String.Format(sQueryInfo + sSndR + sTrebel + "Volume to {0}", mPlayerVolumeTreble)
+            mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             mciCommand = String.Format(sQueryInfo + sSndL + sTrebel + "Volume to {0}", mPlayerVolumeTreble)
             Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             If Not errorCode = 0 Then
@@ -204,6 +205,7 @@ Public Class htnPlayer
             If Not (Value >= 0 AndAlso Value <= 1000) Then Return
             mPlayerVolumeBass = Value
             mciCommand = String.Format(sQueryInfo + sSndR + sBass + "Volume to {0}", mPlayerVolumeBass)
+            mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             mciCommand = String.Format(sQueryInfo + sSndL + sBass + "Volume to {0}", mPlayerVolumeBass)
             Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             If Not errorCode = 0 Then
@@ -211,9 +213,9 @@ Public Class htnPlayer
         End Set
     End Property
     ''' <summary>
-    ''' Accepts -1000 to 1000 and ignores anything else. A negative value unmutes left and lowers
-    ''' right to 1000 + Value, so -300 gives right 700. A value of zero or more unmutes right and
-    ''' lowers left to 1000 - Value, so 250 gives left 750.
+    ''' Accepts -1000 to 1000 and ignores anything else. A negative value unmutes left, sets it to
+    ''' 1000 and lowers right to 1000 + Value, so -300 gives right 700. A value of zero or more
+    ''' unmutes right, sets it to 1000 and lowers left to 1000 - Value, so 250 gives left 750.
     ''' </summary>
     Public Property Balance() As Integer
         Get
@@ -226,6 +228,7 @@ Public Class htnPlayer
                     mciCommand = sQueryInfo + sSndL + sUnmute
                     If Not mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero) = 0 Then
                     End If
+                    mciSendString(sQueryInfo + sSndL + "Volume to 1000", Nothing, 0, System.IntPtr.Zero)
                     mciCommand = String.Format(sQueryInfo + sSndR + "Volume to {0}", 1000 + Value)
                     If Not mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero) = 0 Then
                     End If
@@ -233,6 +236,7 @@ Public Class htnPlayer
                     mciCommand = sQueryInfo + sSndR + sUnmute
                     If Not mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero) = 0 Then
                     End If
+                    mciSendString(sQueryInfo + sSndR + "Volume to 1000", Nothing, 0, System.IntPtr.Zero)
                     mciCommand = String.Format(sQueryInfo + sSndL + "Volume to {0}", 1000 - Value)
                     If Not mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero) = 0 Then
                     End If
@@ -298,7 +302,7 @@ Public Class htnPlayer
     Public Function Open(ByVal sFileName As String) As Boolean
         Close()
         mPlayerOpen = True
-        SharedState.SearchText = Path.GetFileName(filename).ToUpper()
+        SharedState.SearchText = Path.GetFileName(sFileName).ToUpper()
         mciCommand = sQueryInfo + sFileOpen + sFileName + """ alias MP3"
         mPlayerError = mciSendString(mciCommand, Nothing, 0, IntPtr.Zero)
         filename = sFileName

@@ -41,7 +41,7 @@ Public Class modInsertMp3
                 tmdbu.dt.Rows(i)(S.TimeOffset) = TOP1
                 tmdbu.dt.Rows(i)(S.TOP) = tmdbu.dt.Rows(i)(CStr(S.TIME)) - TOP1
                 currBot = tmdbu.dt.Rows(i)(CStr(S.BOT))
-                currTOP = tmdbu.dt.Rows(i)(S.TopTime)
+                currTOP = tmdbu.dt.Rows(i)(S.TOP)
             Else
                 tmdbu.dt.Rows(i)(S.TOP) = currTOP
                 tmdbu.dt.Rows(i)(S.TimeOffset) = tmdbu.dt.Rows(i)(CStr(S.TIME)) - tmdbu.dt.Rows(i)(S.TOP)
@@ -52,12 +52,12 @@ Public Class modInsertMp3
 
             'now see the time difference
             If i < tmdbu.dt.Rows.Count - 1 Then
-                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i + 1)(S.AudioFilePath)
-                If tmdbu.dt.Rows(i)(S.TimeDiff) < tmdbu.dt.Rows(i)(S.AudioFilePath) Then
-                    tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(S.AudioFilePath)
+                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i + 1)(CStr(S.TIME))
+                If tmdbu.dt.Rows(i)(S.TimeDiff) < tmdbu.dt.Rows(i)(CStr(S.TIME)) Then
+                    tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(CStr(S.TIME))
                 End If
             Else
-                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(S.AudioFilePath)
+                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(CStr(S.TIME))
             End If
 
         Next
@@ -155,9 +155,9 @@ Public Class modInsertMp3
             amdbuOFMdf2.CloseDB()
 
 
-            selQuery = "Select AudioFilePath, Va_Time, va_Bot from " & tblNm
+            selQuery = "Select AudioFilePath, Va_Time, va_Bot, currentMDBUsing from " & tblNm
         Else
-            selQuery = "Select AudioFilePath from " & tblNm & " where currentMDBUsing = '" & SqlText(currMDFFileNM) & "';"
+            selQuery = "Select AudioFilePath, currentMDBUsing from " & tblNm & " where currentMDBUsing = '" & SqlText(currMDFFileNM) & "';"
             amdbuOFMdf2.updateTableRecords = "Update " & tblNm & " set currentMDBUsing = '" & SqlText(currMDFFileNM) & "';"
             amdbuOFMdf2.CloseDB()
         End If
@@ -339,7 +339,7 @@ Public Class modInsertMp3
         Dim dtTSentences As New DataTable
 
         Try
-            Dim querytmp As String = "Select v_Time, va_Time, Sentence from " & ConfigValues.Access_CurrSessionRecordsLoc
+            Dim querytmp As String = "Select v_Time, va_Time, Sentence, currentMDBUsing from " & ConfigValues.Access_CurrSessionRecordsLoc
             amdb.queryString = querytmp
             amdb.getDataTable(dtTSentences)
 
@@ -351,13 +351,12 @@ Public Class modInsertMp3
         Dim amdb2 As New LegacyHelpers.AccessMDBUse
         amdb2.mdbName = SharedState.ConfigDbPath
         For isely As Integer = 0 To dtTSentences.Rows.Count - 1
-            Dim Sentence As String = dtTSentences.Rows(isely)(S.Sentence).ToString()
+            Dim Sentence As String = dtTSentences.Rows(isely)("v_Time").ToString()
             Dim va_TimeStr As String = dtTSentences.Rows(isely)(S.va_Time).ToString()
 
-            ' A sentence time without the separator counts as "00:00" so the split always gives
-            ' two parts. va_Time has no such guard, and a value without the separator makes
-            ' arrSp(1) throw.
+            ' A time without the separator counts as "00:00" so the split always gives two parts.
             If Sentence.Length = 0 Or Not Sentence.Contains(S.MinSec_Separator) Then Sentence = "00:00"
+            If va_TimeStr.Length = 0 Or Not va_TimeStr.Contains(S.MinSec_Separator) Then va_TimeStr = "00:00"
 
             Dim arrSp() As String
             arrSp = Sentence.Split(S.MinSec_Separator) 'For Sentence
@@ -454,10 +453,10 @@ Public Class modInsertMp3
                 amdb2.getDataTable(dttemp)
 
                 '=====code for correct autoincrement========
-                rmax = dttemp.Rows(0)(0) + 1
+                rmax = Val(dttemp.Rows(0)(0).ToString()) + 1
                 '=============================
 
-                amdb2.deleteTableRecords = "insert into LocalTracking(secMDF,LocalTracking_Details)values('" & SqlText(dtTracks.Rows(ir)(S.AudioFileName).ToString()) & "'," & rmax & ")"
+                amdb2.deleteTableRecords = "insert into LocalTracking(secMDF,uid)values('" & SqlText(dtTracks.Rows(ir)(S.AudioFileName).ToString()) & "'," & rmax & ")"
                 '-----inserting in the distributed db also using update query
 
 

@@ -193,6 +193,7 @@ Public Class nWorkspaceViewer
 
         Dim point3 As New Point(500, 100)
         g.DrawEllipse(pen2, imgRect)
+        g.Dispose() : pen.Dispose() : pen2.Dispose()
     End Sub
     Public Sub RotateByDegree(ByVal angle As Single)
         ' Set transform rotate about the center of the page.
@@ -233,6 +234,7 @@ Public Class nWorkspaceViewer
 
         'draw passed in image onto graphics object
         g.DrawImage(image, New PointF(0, 0))
+        g.Dispose()
 
         Return rotatedImage
     End Function
@@ -288,15 +290,17 @@ Public Class nWorkspaceViewer
 
     Public Function imgToByteArray(ByVal img As Image) As Byte()
         Using mstream As New System.IO.MemoryStream()
-            ' RawFormat keeps the image's own encoding rather than converting to a fixed format.
-            img.Save(mstream, img.RawFormat)
+            ' RawFormat keeps the image's own encoding rather than converting to a fixed format; an
+            ' in-memory bitmap has no encoder of its own and is saved as PNG.
+            img.Save(mstream, If(img.RawFormat.Equals(Imaging.ImageFormat.MemoryBmp), Imaging.ImageFormat.Png, img.RawFormat))
             Return mstream.ToArray()
         End Using
     End Function
     Function byteArrayToImage(ByVal byteArrayIn As Byte()) As Image
         Dim ms As New System.IO.MemoryStream(byteArrayIn)
         Try
-            Return Image.FromStream(ms)
+            ' A copy, because an image read from a stream needs that stream for its whole life.
+            Return New Bitmap(Image.FromStream(ms))
         Finally
             If ms IsNot Nothing Then ms.Dispose()
         End Try
