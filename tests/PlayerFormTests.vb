@@ -57,4 +57,72 @@ Public Class PlayerFormTests
         Assert.Equal("7"c, e.KeyChar)
         Assert.Equal(0, f.LookupComboBox.SelectedIndex)
     End Sub
+
+    <Fact>
+    Public Sub PreviousAtTheFirstEntryStaysThere()
+        Dim f As PlayerForm = WindowWithEntries()
+        Dim click = GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        click.Invoke(f.PreviousButton, {EventArgs.Empty})
+        click.Invoke(f.PreviousButton, {EventArgs.Empty})
+        Assert.Equal(0, f.LookupComboBox.SelectedIndex)
+        Assert.False(f.SaveButton.Enabled)
+    End Sub
+
+    ' Series 5 and 6 each hold one entry, series 7 none; the entries load through the main database.
+    <Fact>
+    Public Sub EachSeriesShowsItsOwnFirstEntryAndAnEmptySeriesLoads()
+        Dim dir As String = UpperDir("SERIES")
+        Dim db As String = Path.Combine(dir, "MAIN.MDB")
+        Rows(db, "CREATE TABLE series (disabled INTEGER, series INTEGER, sort INTEGER, gathano TEXT, Gathatitle TEXT, vyaktikatno TEXT, vyaktikatitle TEXT, GathaKatSorting TEXT, brif TEXT, onomatopoeia TEXT);" &
+             "INSERT INTO series VALUES (0, 5, 1, '1', 'first', '1', '0', '150', '-', 'x'), (0, 6, 1, '2', 'second', '1', '0', '100', '-', 'x')")
+        Dim saved = SharedState.MainDb
+        SharedState.MainDb = AppTests.Database(db)
+        Try
+            Dim f As New PlayerForm()
+            SharedState.MainWindow = f
+            Dim list As New DataTable()
+            list.Columns.Add("series")
+            For Each n In {"5", "6", "7"}
+                list.Rows.Add(n)
+            Next
+            f.SecondaryCombo.ValueMember = "series"
+            f.SecondaryCombo.DataSource = list
+            f.SecondaryCombo.SelectedIndex = 0
+            Assert.Equal("historyMode", f.InfoLabel3.Text)
+            f.SecondaryCombo.SelectedIndex = 1
+            Assert.Equal("LiveMode", f.InfoLabel3.Text)
+            f.SecondaryCombo.SelectedIndex = 2
+            Assert.Equal(0, f.LookupComboBox.Items.Count)
+        Finally
+            SharedState.MainDb = saved
+        End Try
+        Directory.Delete(dir, True)
+    End Sub
+
+    ' An empty interval box falls back to 12 seconds, and the next start reads the same 12.
+    <Fact>
+    Public Sub EmptyIntervalFallsBackToTwelveOnEveryStart()
+        Dim f As PlayerForm = WindowWithEntries()
+        f.EnabledCheck.Checked = True
+        f.IntTextBox.Text = ""
+        f._playbackPosition = 40000
+        Dim start = GetType(PlayerForm).GetMethod("StartPlayback", BindingFlags.NonPublic Or BindingFlags.Instance)
+        start.Invoke(f, Nothing)
+        start.Invoke(f, Nothing)
+        Assert.Equal(12, f._pravachanNumber)
+    End Sub
+
+    ' The rebuild moves the first 30000 bytes of xx.txt behind the rest; nothing is lost.
+    <Fact>
+    Public Sub RebuildKeepsEveryByteOfTheDataFile()
+        Dim file As String = Path.Combine(Path.GetDirectoryName(GetType(PlayerForm).Assembly.Location), "xx.txt")
+        Dim data(49999) As Byte
+        For i As Integer = 0 To data.Length - 1
+            data(i) = CByte(i Mod 251)
+        Next
+        IO.File.WriteAllBytes(file, data)
+        GetType(PlayerForm).GetMethod("RebuildDataFiles", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New PlayerForm(), Nothing)
+        Assert.Equal(data.Skip(30000).Concat(data.Take(30000)).ToArray(), IO.File.ReadAllBytes(file))
+        IO.File.Delete(file)
+    End Sub
 End Class

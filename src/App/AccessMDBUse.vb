@@ -91,11 +91,13 @@ Partial Module LegacyHelpers
                     mRecordsAffected = mAdapter.DeleteCommand.ExecuteNonQuery()
                     mLastCommand = Value
                 Catch ex As Exception
+                    mRecordsAffected = 0
 
                     Dim s As String = Value & StringPool.GetString(10190) & ex.ToString
                     IO.File.WriteAllText(StringPool.GetString(55396), s)
                     MsgBox(s)
                 End Try
+                mCommand.Parameters.Clear()
             End Set
         End Property
 
@@ -125,8 +127,10 @@ Partial Module LegacyHelpers
 
                     mLastCommand = Value
                 Catch ex As Exception
-                    MsgBox(ex.ToString & StringPool.GetString(10190) & mLastCommand)
+                    mRecordsAffected = 0
+                    MsgBox(ex.ToString & StringPool.GetString(10190) & Value)
                 End Try
+                mCommand.Parameters.Clear()
             End Set
         End Property
         Dim mRecordsAffected As Integer = 0
@@ -174,6 +178,9 @@ Partial Module LegacyHelpers
                 x = mAdapter.Fill(dtx1)
             Catch ex As Exception
                 MsgBox(ex.ToString & StringPool.GetString(10190) & mQueryString)
+                Return False
+            Finally
+                mCommand.Parameters.Clear()
             End Try
             Return True
         End Function

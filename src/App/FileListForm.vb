@@ -11,17 +11,17 @@ Partial Friend Class FileListForm
 	Public Sub setfile()
 		Dim P As String
 		P = ""
-		If System.IO.File.Exists("D:\name") Then
+		If System.IO.Directory.Exists("D:\name") Then
 			P = "D:\name\"
-		ElseIf System.IO.File.Exists("E:\name") Then 
+		ElseIf System.IO.Directory.Exists("E:\name") Then 
 			P = "E:\name\"
-		ElseIf System.IO.File.Exists("F:\name") Then 
+		ElseIf System.IO.Directory.Exists("F:\name") Then 
 			P = "F:\name\"
-		ElseIf System.IO.File.Exists("G:\name") Then 
+		ElseIf System.IO.Directory.Exists("G:\name") Then 
 			P = "G:\name\"
-		ElseIf System.IO.File.Exists("H:\name") Then 
+		ElseIf System.IO.Directory.Exists("H:\name") Then 
 			P = "H:\name\"
-		ElseIf System.IO.File.Exists("I:\name") Then 
+		ElseIf System.IO.Directory.Exists("I:\name") Then 
 			P = "I:\name\"
 		Else
 			MsgBox("áã íÊã ÇáÚËæÑ Úáì ÇáÞÑÕ ÇáÕáÈ")

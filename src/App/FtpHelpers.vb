@@ -12,16 +12,19 @@ Module FtpHelpers
         Try
 
             Dim response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
+            response.Close()
 
         Catch ex As WebException
 
             Dim response As FtpWebResponse = DirectCast(ex.Response, FtpWebResponse)
 
-            If FtpStatusCode.ActionNotTakenFileUnavailable = response.StatusCode Then
+            If response Is Nothing OrElse FtpStatusCode.ActionNotTakenFileUnavailable = response.StatusCode Then
 
                 Return False
 
             End If
+            ' Any other refusal (a rejected login, a busy server) does not show the file either.
+            Return False
 
         End Try
 

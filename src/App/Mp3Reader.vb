@@ -72,23 +72,26 @@ Module Mp3Reader
         Dim head As Object
         Dim counter As Object
         Dim headStart As String
-        ' Bytes are read two at a time, so only pairs that start at even offsets are tested.
-        Do While headStart <> "FFF" Or EOF(1)
-            Dim pair As Object
-            pair = InputString(1, 2)
-            head = ""
-            For counter = 0 To 1
-                head = head & Hex(Asc(Mid(pair, counter + 1, 1)))
+        Try
+            ' Bytes are read two at a time, so only pairs that start at even offsets are tested.
+            Do While headStart <> "FFF" And Not EOF(1)
+                Dim pair As Object
+                pair = InputString(1, 2)
+                head = ""
+                For counter = 0 To 1
+                    head = head & Hex(Asc(Mid(pair, counter + 1, 1)))
 
-            Next
-            headStart = Mid(head, 1, 3)
-        Loop
-        Dim lastByte As Object
-        ' The byte after the sync pair carries the bitrate bits, so three bytes are returned in
-        ' all.
-        lastByte = InputString(1, 1)
-        head = head & Hex(Asc(lastByte))
-        FileClose(1)
+                Next
+                headStart = Mid(head, 1, 3)
+            Loop
+            Dim lastByte As Object
+            ' The byte after the sync pair carries the bitrate bits, so three bytes are returned in
+            ' all.
+            lastByte = InputString(1, 1)
+            head = head & Hex(Asc(lastByte))
+        Finally
+            FileClose(1)
+        End Try
         Return CStr(head)
 
     End Function
@@ -212,7 +215,7 @@ Module Mp3Reader
         End If
 
         Dim min As Object
-        min = Int(Int(sec) Mod 3600 / 60)
+        min = Int((Int(sec) Mod 3600) / 60)
         If (min < 1) Then
             min = 0
         End If

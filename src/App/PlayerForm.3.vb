@@ -156,8 +156,6 @@ Partial Friend Class PlayerForm
 
 
         _player.filename = SharedState.SelectedFile
-        _player.Open(_player.filename)
-        _player.Play()
         LoadPlaybackTimeout(_player.filename)
 
         If FtpHelpers.FileExistsForLocalAndOnline(_player.filename) Then

@@ -163,7 +163,7 @@ Partial Class PlayerForm
 
             End If
 
-            If _openPdfForm.FileGrid.CurrentRow.Index > 0 AndAlso Val(_openPdfForm.FileGrid.Rows(_openPdfForm.FileGrid.CurrentRow.Index + 1).Cells("imageNoColumn").Value.ToString) = imageNo Then
+            If _openPdfForm.FileGrid.CurrentRow.Index > 0 AndAlso _openPdfForm.FileGrid.CurrentRow.Index + 1 < _openPdfForm.FileGrid.RowCount AndAlso Val(_openPdfForm.FileGrid.Rows(_openPdfForm.FileGrid.CurrentRow.Index + 1).Cells("imageNoColumn").Value.ToString) = imageNo Then
                 fromPosBottom = Val(_openPdfForm.FileGrid.Rows(_openPdfForm.FileGrid.CurrentRow.Index + 1).Cells("topColumn").Value.ToString)
             Else
                 fromPosBottom = toPosTop
@@ -374,7 +374,7 @@ Partial Class PlayerForm
 
         Dim r As New Random
 
-        Dim imageIndex As Integer = r.Next(0, _pageTable.Rows.Count - 1)
+        Dim imageIndex As Integer = r.Next(0, _pageTable.Rows.Count)
 
         Dim b As Byte() = _pageTable.Rows(imageIndex)("imagedata")
         ' Image bytes that cannot be decoded are ignored, and the previous page stays visible.

@@ -13,7 +13,7 @@ Namespace App
             _pravachanNumber = CInt(Val(IntTextBox.Text))
             If _pravachanNumber = 0 Then
 
-                IntTextBox.Text = "12075"
+                IntTextBox.Text = "12"
                 _pravachanNumber = 12
             End If
             Dim Length As Integer = CInt(_playbackPosition / 1000)
@@ -61,10 +61,10 @@ Namespace App
                 Dim ct As Integer = 0
 
                 ' This makes up to five draws for a row other than the current one, so after the
-                ' fifth it can still be the same row. With an empty table, Next(0, -1) throws.
+                ' fifth it can still be the same row. With an empty table every draw gives 0.
                 Do While _gathaNumber = x And ct < 5
                     ct = ct + 1
-                    _gathaNumber = r.Next(0, _pageTable.Rows.Count - 1)
+                    _gathaNumber = r.Next(0, _pageTable.Rows.Count)
                 Loop
 
                 Dim Condition As Boolean
@@ -231,7 +231,7 @@ Namespace App
         Private Sub RebuildDataFiles()
             Dim SortArray() As Byte
             SortArray = ReadFileBytes(My.Application.Info.DirectoryPath & "\xx.txt", 1, 30000)
-            WriteFileBytes(My.Application.Info.DirectoryPath & "\xx.txt", SortArray)
+            WriteFileBytes(My.Application.Info.DirectoryPath & "\xx.txt", SortArray, , False)
             SortArray = ReadFileBytes(My.Application.Info.DirectoryPath & "\xx.txt", 30001, -1)
             WriteFileBytes(My.Application.Info.DirectoryPath & "\xx.txt", SortArray)
 

@@ -38,12 +38,13 @@ Partial Friend Class PlayerForm
         ' The old table is cleared before the query, and the combos are then rebound to the new
         ' copy.
         SharedState.TempTable.Clear()
+        _currentIndex = -1
         Dim dt2 As New DataTable
         Dim ret As Boolean = SharedState.MainDb.getDataTable(dt2)
 
         SharedState.TempTable = (dt2.Copy())
         FilterComboBox.DataSource = SharedState.TempTable
-        FilterComboBox.SelectedIndex = 0
+        If FilterComboBox.Items.Count > 0 Then FilterComboBox.SelectedIndex = 0
         FilterComboBox.ValueMember = "vyaktikatno"
 
 
@@ -359,7 +360,7 @@ Partial Friend Class PlayerForm
         If LookupComboBox.SelectedIndex < LookupComboBox.Items.Count - 1 Then
             LookupComboBox.SelectedIndex += 1
         End If
-        If LookupComboBox.SelectedIndex >= LookupComboBox.Items.Count Then
+        If LookupComboBox.SelectedIndex >= LookupComboBox.Items.Count - 1 Then
             HelpButton.Enabled = False
         Else
             HelpButton.Enabled = True
@@ -368,7 +369,7 @@ Partial Friend Class PlayerForm
         SaveButton.Enabled = True
     End Sub
     Private Sub OnPreviousItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click, PreviousButton.Click, PreviousPravachanMenuItem.Click
-        LookupComboBox.SelectedIndex -= 1
+        If LookupComboBox.SelectedIndex > 0 Then LookupComboBox.SelectedIndex -= 1
         ' SaveButton is disabled once the selection reaches the first entry (index 0) or below.
         If LookupComboBox.SelectedIndex < 1 Then
             SaveButton.Enabled = False

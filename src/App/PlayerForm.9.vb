@@ -81,11 +81,13 @@ Partial Class PlayerForm
         IntervalTimer.Stop()
         Dim frmProcessMDF As New frmProcessMDF
         Dim dr As DialogResult = frmProcessMDF.ShowDialog
+        frmProcessMDF.Dispose()
     End Sub
 
     Private Sub OnAutoEnhanceClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles glassbtn8.Click
         Dim f40 As New frmAutoEnhance
         f40.ShowDialog()
+        f40.Dispose()
     End Sub
 
     Private Sub UpdatePlaybackDisplay()

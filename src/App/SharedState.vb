@@ -46,7 +46,7 @@ Module SharedState
         Dim img As Atalasoft.Imaging.AtalaImage = cmd.Apply(img1.Image).Image
         Dim xPer5 As Integer = img1.Image.Height / 100
         Dim xPer50 As Integer = xPer5 * 10
-        Dim half1Per5 As Integer = xPer5 / 2
+        Dim half1Per5 As Integer = Math.Max(1, xPer5 / 2)
         For i As Integer = 1 To xPer50 Step half1Per5
             If isBlankPart(img, New Rectangle(0, i, img1.Image.Width, xPer5)) Then
                 img1.Image.FillRectangle(New Rectangle(0, 0, img1.Image.Width, i), Color.White)

@@ -42,7 +42,7 @@ Namespace App
             END IF
             RefreshAutoMode()
             _playbackPosition = _player.GetCurentMilisecond()
-            IF Not _playbackStarted AND _playbackPosition < 1 AND Now.Date.Minute / 10 = 1 THEN
+            IF Not _playbackStarted AND _playbackPosition < 1 AND Now.Minute / 10 = 1 THEN
                 IF Not _autoPlayStarted AND Not ConfirmCheckBox.Visible THEN
                     _autoPlayStarted = TRUE
                 END IF
