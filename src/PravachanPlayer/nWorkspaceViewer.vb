@@ -299,8 +299,11 @@ Public Class nWorkspaceViewer
     Function byteArrayToImage(ByVal byteArrayIn As Byte()) As Image
         Dim ms As New System.IO.MemoryStream(byteArrayIn)
         Try
-            ' A copy, because an image read from a stream needs that stream for its whole life.
-            Return New Bitmap(Image.FromStream(ms))
+            ' A copy, because an image read from a stream needs that stream for its whole life; the
+            ' image read is released once copied.
+            Using streamImage As Image = Image.FromStream(ms)
+                Return New Bitmap(streamImage)
+            End Using
         Finally
             If ms IsNot Nothing Then ms.Dispose()
         End Try
