@@ -39,7 +39,7 @@ Public Class OpenPdfTests
         Dim e As New KeyPressEventArgs("d"c)
         Raise(viewer.Text1, "OnKeyPress", e)
         Assert.True(e.Handled)
-        Assert.Equal("D", App.SharedState.MainWindow._startMorningTime)
+        Assert.Equal("D", App.SharedState.MainWindow._pressedKey)
         ' D is the main window's pause key.
         Assert.True(App.SharedState.MainWindow._player.IsPaused())
     End Sub

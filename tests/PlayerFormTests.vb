@@ -46,7 +46,7 @@ Public Class PlayerFormTests
         Assert.Equal(0, f.LookupComboBox.SelectedIndex)
         Assert.Equal(0, f.FilterComboBox.SelectedIndex)
         Assert.Equal("historyMode", f.InfoLabel3.Text)
-        Assert.False(f.SaveButton.Enabled)
+        Assert.False(f.PreviousItemButton.Enabled)
     End Sub
 
     <Fact>
@@ -65,7 +65,7 @@ Public Class PlayerFormTests
         click.Invoke(f.PreviousButton, {EventArgs.Empty})
         click.Invoke(f.PreviousButton, {EventArgs.Empty})
         Assert.Equal(0, f.LookupComboBox.SelectedIndex)
-        Assert.False(f.SaveButton.Enabled)
+        Assert.False(f.PreviousItemButton.Enabled)
     End Sub
 
     ' Series 5 and 6 each hold one entry, series 7 none; the entries load through the main database.
@@ -109,7 +109,7 @@ Public Class PlayerFormTests
         Dim start = GetType(PlayerForm).GetMethod("StartPlayback", BindingFlags.NonPublic Or BindingFlags.Instance)
         start.Invoke(f, Nothing)
         start.Invoke(f, Nothing)
-        Assert.Equal(12, f._pravachanNumber)
+        Assert.Equal(12, f._intervalSeconds)
     End Sub
 
     ' The rebuild moves the first 30000 bytes of xx.txt behind the rest; nothing is lost.

@@ -82,10 +82,10 @@ Partial Friend Class FileListForm
 		' Every key but Space goes to the shared player and is then swallowed. Space alone reaches
 		' the text box.
 		If KeyAscii <> System.Windows.Forms.Keys.Space Then
-			SharedState.MainWindow._startMorningTime = UCase(Chr(KeyAscii))
-			SharedState.MainWindow._seriesNumber = KeyAscii
-			SharedState.MainWindow.Mykeypress1()
-            Call SharedState.MainWindow.MykeyPress2()
+			SharedState.MainWindow._pressedKey = UCase(Chr(KeyAscii))
+			SharedState.MainWindow._pressedKeyCode = KeyAscii
+			SharedState.MainWindow.CloseDecisionOnKey()
+            Call SharedState.MainWindow.RunShortcutKey()
             KeyAscii = 0
 		End If
 		eventArgs.KeyChar = Chr(KeyAscii)

@@ -2,13 +2,13 @@ Namespace App
 ''' <summary>
 ''' Shows a page image (the "decision" image) maximized over the main window. The main window
 ''' fills ImageViewer and txtFilename; Space, Enter or Escape typed in txtFilename reach
-''' Mykeypress1, which hides this form again.
+''' CloseDecisionOnKey, which hides this form again.
 ''' </summary>
 Partial Friend Class Form2
 
     Private Sub txtFilename_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFilename.KeyPress
-        SharedState.MainWindow._seriesNumber = Asc(e.KeyChar)
-        SharedState.MainWindow.Mykeypress1()
+        SharedState.MainWindow._pressedKeyCode = Asc(e.KeyChar)
+        SharedState.MainWindow.CloseDecisionOnKey()
     End Sub
 End Class
 End Namespace

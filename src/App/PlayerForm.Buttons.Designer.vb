@@ -19,10 +19,10 @@ Partial Class PlayerForm
     Public WithEvents ExitAllButton As Glass.GlassButton
     Public WithEvents StatusLabel As System.Windows.Forms.Label
     Public WithEvents TitleLabel3 As System.Windows.Forms.Label
-    Public WithEvents SettingsButton As Glass.GlassButton
+    Public WithEvents OverlayButton As Glass.GlassButton
     Public WithEvents VolumeUpButton As Glass.GlassButton
     Public WithEvents VolumeDownButton As Glass.GlassButton
-    Public WithEvents HelpButton As Glass.GlassButton
+    Public WithEvents NextItemButton As Glass.GlassButton
     Public WithEvents FirstButton As Glass.GlassButton
     Public WithEvents QcButton As Glass.GlassButton
     Friend WithEvents CloseButton As Glass.GlassButton
@@ -33,7 +33,7 @@ Partial Class PlayerForm
     Friend WithEvents TimeLabel As System.Windows.Forms.Label
     Friend WithEvents DurationLabel2 As System.Windows.Forms.Label
     Public WithEvents FullscreenCheckBox As System.Windows.Forms.CheckBox
-    Public WithEvents SaveButton As Glass.GlassButton
+    Public WithEvents PreviousItemButton As Glass.GlassButton
     Public WithEvents ApplyButton As Glass.GlassButton
     Friend WithEvents ControlPanel2 As System.Windows.Forms.Panel
     Friend WithEvents DisplayPanel As System.Windows.Forms.Panel

@@ -82,7 +82,7 @@ Partial Class PlayerForm
     Private _isAutoStarting As Boolean = False
     Private _activeIndex As Integer = 0
     Private _cueTriggered As Boolean = False
-    Private _isDragging As Boolean = False
+    Private _isTurningPage As Boolean = False
     Private _lastIndex As Integer = -1
     Private _displayBounds As Rectangle = New Rectangle(0, 0, 10, 10)
     Private _invertCommand As Atalasoft.Imaging.ImageProcessing.Channels.InvertCommand = New Atalasoft.Imaging.ImageProcessing.Channels.InvertCommand()

@@ -84,7 +84,7 @@ Partial Class PlayerForm
         frmProcessMDF.Dispose()
     End Sub
 
-    Private Sub OnAutoEnhanceClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles glassbtn8.Click
+    Private Sub OnAutoEnhanceClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoEnhanceButton.Click
         Dim f40 As New frmAutoEnhance
         f40.ShowDialog()
         f40.Dispose()
@@ -150,13 +150,13 @@ Partial Class PlayerForm
         ' CheckState is used as a number here, so Indeterminate passes just like Checked.
         If AutoPlayCheckBox.CheckState And Not _playbackStarted And Not _autoModeDisabled Then
             LogDebug(StringPool.GetString(14339))
-            OnPlaybackTick()
+            CheckCutoffTime()
         End If
 
         If AutoPlayCheckBox.CheckState And _playbackStarted And _isStopRequested And ActiveCheckBox.Checked And StatusLabel.Text = StringPool.GetString(3563) Then
             ' The flag is cleared before the reset call, so one request causes only one reset.
             _isStopRequested = False
-            OnResetClick(Nothing, Nothing)
+            OnStopClick(Nothing, Nothing)
         End If
 
     End Sub

@@ -23,15 +23,15 @@ Partial Class PlayerForm
     Public WithEvents EnableCheckBox As System.Windows.Forms.CheckBox
     Public WithEvents HiddenCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents ValueLabel2 As System.Windows.Forms.Label
-    Friend WithEvents AmountTextBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MorningTimeBox As System.Windows.Forms.MaskedTextBox
     Private WithEvents SubtitleLabel As System.Windows.Forms.Label
     Private WithEvents TitleLabel As System.Windows.Forms.Label
-    Private WithEvents VolumeTrackBar As System.Windows.Forms.TrackBar
-    Private WithEvents BrightnessTrackBar As System.Windows.Forms.TrackBar
-    Private WithEvents AutoSaveCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents DateTextBox As System.Windows.Forms.MaskedTextBox
+    Private WithEvents TrebleTrackBar As System.Windows.Forms.TrackBar
+    Private WithEvents BassTrackBar As System.Windows.Forms.TrackBar
+    Private WithEvents MuteCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents EveningTimeBox As System.Windows.Forms.MaskedTextBox
     Friend WithEvents ErrorLabel As System.Windows.Forms.Label
-    Friend WithEvents DurationBox As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CutoffTimeBox As System.Windows.Forms.MaskedTextBox
     Friend WithEvents DetailsGroup2 As System.Windows.Forms.GroupBox
     Friend WithEvents ConfirmCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents CountryComboBox As System.Windows.Forms.ComboBox

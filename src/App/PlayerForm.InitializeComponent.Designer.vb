@@ -6,7 +6,7 @@ Partial Class PlayerForm
     Friend WithEvents EighthTextBox As TextBox
     Friend WithEvents DefaultButton As Glass.GlassButton
     Friend WithEvents ReservedButton1 As Glass.GlassButton
-    Friend WithEvents glassbtn8 As Glass.GlassButton
+    Friend WithEvents AutoEnhanceButton As Glass.GlassButton
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'Only the controls that the form's code uses are created here.
@@ -56,15 +56,15 @@ Partial Class PlayerForm
         Me.OpenButton = New Glass.GlassButton()
         Me.FilterComboBox = New System.Windows.Forms.ComboBox()
         Me.TopicCombo = New System.Windows.Forms.ComboBox()
-        Me.SaveButton = New Glass.GlassButton()
+        Me.PreviousItemButton = New Glass.GlassButton()
         Me.LookupComboBox = New System.Windows.Forms.ComboBox()
-        Me.HelpButton = New Glass.GlassButton()
+        Me.NextItemButton = New Glass.GlassButton()
         Me.PlayButton3 = New Glass.GlassButton()
         Me.InfoLabel3 = New System.Windows.Forms.Label()
         Me.HintLabel = New System.Windows.Forms.Label()
         Me.TimeLabel = New System.Windows.Forms.Label()
         Me.DurationLabel2 = New System.Windows.Forms.Label()
-        Me.DurationBox = New System.Windows.Forms.MaskedTextBox()
+        Me.CutoffTimeBox = New System.Windows.Forms.MaskedTextBox()
         Me.ConfirmCheckBox = New System.Windows.Forms.CheckBox()
         Me.InfoLabel2 = New System.Windows.Forms.Label()
         Me.ScrollBar = New System.Windows.Forms.HScrollBar()
@@ -78,7 +78,7 @@ Partial Class PlayerForm
         Me.FirstOptionButton = New System.Windows.Forms.RadioButton()
         Me.ModeRadioSecond = New System.Windows.Forms.RadioButton()
         Me.ModeRadioThird = New System.Windows.Forms.RadioButton()
-        Me.SettingsButton = New Glass.GlassButton()
+        Me.OverlayButton = New Glass.GlassButton()
         Me.RewindButton = New Glass.GlassButton()
         Me.BackwardButton = New Glass.GlassButton()
         Me.PauseButton2 = New Glass.GlassButton()
@@ -90,7 +90,7 @@ Partial Class PlayerForm
         Me.PreviousButton = New Glass.GlassButton()
         Me.NextButton = New Glass.GlassButton()
         Me.PravachanStartButton = New Glass.GlassButton()
-        Me.glassbtn8 = New Glass.GlassButton()
+        Me.AutoEnhanceButton = New Glass.GlassButton()
         Me.ShashtraPdfButton = New Glass.GlassButton()
         Me.DefaultButton = New Glass.GlassButton()
         Me.ReservedButton1 = New Glass.GlassButton()
@@ -106,14 +106,14 @@ Partial Class PlayerForm
         Me.EnableCheckBox = New System.Windows.Forms.CheckBox()
         Me.HindiGujCheck = New System.Windows.Forms.CheckBox()
         Me.RepeatCheckBox = New System.Windows.Forms.CheckBox()
-        Me.AutoSaveCheckBox = New System.Windows.Forms.CheckBox()
-        Me.AmountTextBox = New System.Windows.Forms.MaskedTextBox()
-        Me.DateTextBox = New System.Windows.Forms.MaskedTextBox()
+        Me.MuteCheckBox = New System.Windows.Forms.CheckBox()
+        Me.MorningTimeBox = New System.Windows.Forms.MaskedTextBox()
+        Me.EveningTimeBox = New System.Windows.Forms.MaskedTextBox()
         Me.QcButton = New Glass.GlassButton()
         Me.FirstButton = New Glass.GlassButton()
         Me.ApplyButton = New Glass.GlassButton()
-        Me.VolumeTrackBar = New System.Windows.Forms.TrackBar()
-        Me.BrightnessTrackBar = New System.Windows.Forms.TrackBar()
+        Me.TrebleTrackBar = New System.Windows.Forms.TrackBar()
+        Me.BassTrackBar = New System.Windows.Forms.TrackBar()
         Me.FirstTextBox = New System.Windows.Forms.TextBox()
         Me.SecondTextBox = New System.Windows.Forms.TextBox()
         Me.ThirdTextBox = New System.Windows.Forms.TextBox()
@@ -128,8 +128,8 @@ Partial Class PlayerForm
         Me.FrameGroupBox.SuspendLayout()
         Me.OptionsGroup3.SuspendLayout()
         Me.DetailsGroup2.SuspendLayout()
-        CType(Me.VolumeTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.BrightnessTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrebleTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BassTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'MainContextMenu
@@ -391,13 +391,13 @@ Partial Class PlayerForm
         Me.TopicCombo.Size = New System.Drawing.Size(160, 24)
         Me.TopicCombo.TabIndex = 15
         '
-        'SaveButton
+        'PreviousItemButton
         '
-        Me.SaveButton.Location = New System.Drawing.Point(550, 38)
-        Me.SaveButton.Name = "SaveButton"
-        Me.SaveButton.Size = New System.Drawing.Size(40, 30)
-        Me.SaveButton.TabIndex = 16
-        Me.SaveButton.Text = "<"
+        Me.PreviousItemButton.Location = New System.Drawing.Point(550, 38)
+        Me.PreviousItemButton.Name = "PreviousItemButton"
+        Me.PreviousItemButton.Size = New System.Drawing.Size(40, 30)
+        Me.PreviousItemButton.TabIndex = 16
+        Me.PreviousItemButton.Text = "<"
         '
         'LookupComboBox
         '
@@ -406,13 +406,13 @@ Partial Class PlayerForm
         Me.LookupComboBox.Size = New System.Drawing.Size(200, 24)
         Me.LookupComboBox.TabIndex = 17
         '
-        'HelpButton
+        'NextItemButton
         '
-        Me.HelpButton.Location = New System.Drawing.Point(800, 38)
-        Me.HelpButton.Name = "HelpButton"
-        Me.HelpButton.Size = New System.Drawing.Size(40, 30)
-        Me.HelpButton.TabIndex = 18
-        Me.HelpButton.Text = ">"
+        Me.NextItemButton.Location = New System.Drawing.Point(800, 38)
+        Me.NextItemButton.Name = "NextItemButton"
+        Me.NextItemButton.Size = New System.Drawing.Size(40, 30)
+        Me.NextItemButton.TabIndex = 18
+        Me.NextItemButton.Text = ">"
         '
         'PlayButton3
         '
@@ -451,14 +451,14 @@ Partial Class PlayerForm
         Me.DurationLabel2.Size = New System.Drawing.Size(250, 20)
         Me.DurationLabel2.TabIndex = 23
         '
-        'DurationBox
+        'CutoffTimeBox
         '
-        Me.DurationBox.Location = New System.Drawing.Point(470, 100)
-        Me.DurationBox.Mask = "00:00"
-        Me.DurationBox.Name = "DurationBox"
-        Me.DurationBox.Size = New System.Drawing.Size(60, 22)
-        Me.DurationBox.TabIndex = 24
-        Me.DurationBox.Visible = False
+        Me.CutoffTimeBox.Location = New System.Drawing.Point(470, 100)
+        Me.CutoffTimeBox.Mask = "00:00"
+        Me.CutoffTimeBox.Name = "CutoffTimeBox"
+        Me.CutoffTimeBox.Size = New System.Drawing.Size(60, 22)
+        Me.CutoffTimeBox.TabIndex = 24
+        Me.CutoffTimeBox.Visible = False
         '
         'ConfirmCheckBox
         '
@@ -565,13 +565,13 @@ Partial Class PlayerForm
         Me.ModeRadioThird.TabIndex = 37
         Me.ModeRadioThird.Text = "3"
         '
-        'SettingsButton
+        'OverlayButton
         '
-        Me.SettingsButton.Location = New System.Drawing.Point(0, 256)
-        Me.SettingsButton.Name = "SettingsButton"
-        Me.SettingsButton.Size = New System.Drawing.Size(100, 40)
-        Me.SettingsButton.TabIndex = 38
-        Me.SettingsButton.Visible = False
+        Me.OverlayButton.Location = New System.Drawing.Point(0, 256)
+        Me.OverlayButton.Name = "OverlayButton"
+        Me.OverlayButton.Size = New System.Drawing.Size(100, 40)
+        Me.OverlayButton.TabIndex = 38
+        Me.OverlayButton.Visible = False
         '
         'RewindButton
         '
@@ -669,13 +669,13 @@ Partial Class PlayerForm
         Me.PravachanStartButton.TabIndex = 49
         Me.PravachanStartButton.Text = "Start timer"
         '
-        'glassbtn8
+        'AutoEnhanceButton
         '
-        Me.glassbtn8.Location = New System.Drawing.Point(358, 310)
-        Me.glassbtn8.Name = "glassbtn8"
-        Me.glassbtn8.Size = New System.Drawing.Size(110, 34)
-        Me.glassbtn8.TabIndex = 50
-        Me.glassbtn8.Text = "Auto enhance"
+        Me.AutoEnhanceButton.Location = New System.Drawing.Point(358, 310)
+        Me.AutoEnhanceButton.Name = "AutoEnhanceButton"
+        Me.AutoEnhanceButton.Size = New System.Drawing.Size(110, 34)
+        Me.AutoEnhanceButton.TabIndex = 50
+        Me.AutoEnhanceButton.Text = "Auto enhance"
         '
         'ShashtraPdfButton
         '
@@ -706,8 +706,8 @@ Partial Class PlayerForm
         Me.DetailsGroup2.Controls.AddRange(New System.Windows.Forms.Control() {
             Me.FileCombo, Me.CountryComboBox, Me.InputTextBox, Me.CloseButton, Me.AutoPlayCheckBox,
             Me.HiddenCheckBox, Me.ActiveCheckBox, Me.FullscreenCheckBox, Me.EnableCheckBox, Me.HindiGujCheck,
-            Me.RepeatCheckBox, Me.AutoSaveCheckBox, Me.AmountTextBox, Me.DateTextBox, Me.QcButton,
-            Me.FirstButton, Me.ApplyButton, Me.VolumeTrackBar, Me.BrightnessTrackBar, Me.FirstTextBox,
+            Me.RepeatCheckBox, Me.MuteCheckBox, Me.MorningTimeBox, Me.EveningTimeBox, Me.QcButton,
+            Me.FirstButton, Me.ApplyButton, Me.TrebleTrackBar, Me.BassTrackBar, Me.FirstTextBox,
             Me.SecondTextBox, Me.ThirdTextBox, Me.FourthTextBox, Me.FifthTextBox, Me.SixthTextBox,
             Me.SeventhTextBox, Me.EighthTextBox})
         Me.DetailsGroup2.Location = New System.Drawing.Point(10, 355)
@@ -802,29 +802,29 @@ Partial Class PlayerForm
         Me.RepeatCheckBox.TabIndex = 65
         Me.RepeatCheckBox.Text = "Repeat"
         '
-        'AutoSaveCheckBox
+        'MuteCheckBox
         '
-        Me.AutoSaveCheckBox.Location = New System.Drawing.Point(815, 56)
-        Me.AutoSaveCheckBox.Name = "AutoSaveCheckBox"
-        Me.AutoSaveCheckBox.Size = New System.Drawing.Size(110, 22)
-        Me.AutoSaveCheckBox.TabIndex = 66
-        Me.AutoSaveCheckBox.Text = "Mute"
+        Me.MuteCheckBox.Location = New System.Drawing.Point(815, 56)
+        Me.MuteCheckBox.Name = "MuteCheckBox"
+        Me.MuteCheckBox.Size = New System.Drawing.Size(110, 22)
+        Me.MuteCheckBox.TabIndex = 66
+        Me.MuteCheckBox.Text = "Mute"
         '
-        'AmountTextBox
+        'MorningTimeBox
         '
-        Me.AmountTextBox.Location = New System.Drawing.Point(10, 92)
-        Me.AmountTextBox.Mask = "00:00"
-        Me.AmountTextBox.Name = "AmountTextBox"
-        Me.AmountTextBox.Size = New System.Drawing.Size(60, 22)
-        Me.AmountTextBox.TabIndex = 67
+        Me.MorningTimeBox.Location = New System.Drawing.Point(10, 92)
+        Me.MorningTimeBox.Mask = "00:00"
+        Me.MorningTimeBox.Name = "MorningTimeBox"
+        Me.MorningTimeBox.Size = New System.Drawing.Size(60, 22)
+        Me.MorningTimeBox.TabIndex = 67
         '
-        'DateTextBox
+        'EveningTimeBox
         '
-        Me.DateTextBox.Location = New System.Drawing.Point(80, 92)
-        Me.DateTextBox.Mask = "00:00"
-        Me.DateTextBox.Name = "DateTextBox"
-        Me.DateTextBox.Size = New System.Drawing.Size(60, 22)
-        Me.DateTextBox.TabIndex = 68
+        Me.EveningTimeBox.Location = New System.Drawing.Point(80, 92)
+        Me.EveningTimeBox.Mask = "00:00"
+        Me.EveningTimeBox.Name = "EveningTimeBox"
+        Me.EveningTimeBox.Size = New System.Drawing.Size(60, 22)
+        Me.EveningTimeBox.TabIndex = 68
         '
         'QcButton
         '
@@ -847,23 +847,23 @@ Partial Class PlayerForm
         Me.ApplyButton.Size = New System.Drawing.Size(150, 30)
         Me.ApplyButton.TabIndex = 71
         '
-        'VolumeTrackBar
+        'TrebleTrackBar
         '
-        Me.VolumeTrackBar.Location = New System.Drawing.Point(10, 130)
-        Me.VolumeTrackBar.Maximum = 1000
-        Me.VolumeTrackBar.Name = "VolumeTrackBar"
-        Me.VolumeTrackBar.Size = New System.Drawing.Size(300, 45)
-        Me.VolumeTrackBar.TabIndex = 72
-        Me.VolumeTrackBar.TickFrequency = 100
+        Me.TrebleTrackBar.Location = New System.Drawing.Point(10, 130)
+        Me.TrebleTrackBar.Maximum = 1000
+        Me.TrebleTrackBar.Name = "TrebleTrackBar"
+        Me.TrebleTrackBar.Size = New System.Drawing.Size(300, 45)
+        Me.TrebleTrackBar.TabIndex = 72
+        Me.TrebleTrackBar.TickFrequency = 100
         '
-        'BrightnessTrackBar
+        'BassTrackBar
         '
-        Me.BrightnessTrackBar.Location = New System.Drawing.Point(320, 130)
-        Me.BrightnessTrackBar.Maximum = 1000
-        Me.BrightnessTrackBar.Name = "BrightnessTrackBar"
-        Me.BrightnessTrackBar.Size = New System.Drawing.Size(300, 45)
-        Me.BrightnessTrackBar.TabIndex = 73
-        Me.BrightnessTrackBar.TickFrequency = 100
+        Me.BassTrackBar.Location = New System.Drawing.Point(320, 130)
+        Me.BassTrackBar.Maximum = 1000
+        Me.BassTrackBar.Name = "BassTrackBar"
+        Me.BassTrackBar.Size = New System.Drawing.Size(300, 45)
+        Me.BassTrackBar.TabIndex = 73
+        Me.BassTrackBar.TickFrequency = 100
         '
         'FirstTextBox
         '
@@ -928,22 +928,22 @@ Partial Class PlayerForm
         Me.ClientSize = New System.Drawing.Size(960, 610)
         Me.ContextMenuStrip = Me.MainContextMenu
         Me.Controls.AddRange(New System.Windows.Forms.Control() {
-            Me.SettingsButton, Me.OptionsGroup3, Me.HeaderPanel, Me.FrameGroupBox, Me.BookCombo,
+            Me.OverlayButton, Me.OptionsGroup3, Me.HeaderPanel, Me.FrameGroupBox, Me.BookCombo,
             Me.SecondaryCombo, Me.ShowSetupButton, Me.OpenButton, Me.FilterComboBox, Me.TopicCombo,
-            Me.SaveButton, Me.LookupComboBox, Me.HelpButton, Me.PlayButton3, Me.InfoLabel3, Me.HintLabel,
-            Me.TimeLabel, Me.DurationLabel2, Me.DurationBox, Me.ConfirmCheckBox, Me.InfoLabel2, Me.ScrollBar,
+            Me.PreviousItemButton, Me.LookupComboBox, Me.NextItemButton, Me.PlayButton3, Me.InfoLabel3, Me.HintLabel,
+            Me.TimeLabel, Me.DurationLabel2, Me.CutoffTimeBox, Me.ConfirmCheckBox, Me.InfoLabel2, Me.ScrollBar,
             Me.StatusLabel2, Me.ConfirmBox, Me.AutoAdvanceCheck, Me.AutoPlayCheck, Me.EnabledCheck,
             Me.LoopCheckBox, Me.RewindButton, Me.BackwardButton, Me.PauseButton2, Me.ForwardButton,
             Me.AdvanceButton2, Me.ExtraCommandButton, Me.QuitButton, Me.ExitAllButton, Me.PreviousButton,
-            Me.NextButton, Me.PravachanStartButton, Me.glassbtn8, Me.ShashtraPdfButton, Me.DefaultButton,
+            Me.NextButton, Me.PravachanStartButton, Me.AutoEnhanceButton, Me.ShashtraPdfButton, Me.DefaultButton,
             Me.ReservedButton1, Me.DetailsGroup2})
         Me.KeyPreview = True
         Me.Name = "PlayerForm"
         Me.Text = "PlayerForm"
         Me.MainContextMenu.ResumeLayout(False)
         Me.SecondContextMenu.ResumeLayout(False)
-        CType(Me.VolumeTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.BrightnessTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TrebleTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BassTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
         Me.HeaderPanel.ResumeLayout(False)
         Me.HeaderPanel.PerformLayout()
         Me.FrameGroupBox.ResumeLayout(False)

@@ -46,7 +46,7 @@ Partial Class PlayerForm
         Dim op As String = InputBox(StringPool.getEnglishString(13570), "", "", -1, -1).ToUpper
         If op = StringPool.getEnglishString(13601) Then StartQC()
     End Sub
-    Private Sub OnQcButtonLoad(sender As System.Object, e As System.EventArgs) Handles GurudevStutiGohilMenuItem.Click, GurudevStutiBahenshreeMenuItem.Click
+    Private Sub OnGurudevStutiMenuClick(sender As System.Object, e As System.EventArgs) Handles GurudevStutiGohilMenuItem.Click, GurudevStutiBahenshreeMenuItem.Click
         ' The property name comes from the string pool and is read by late binding.
         QcButton.Text = CStr(CallByName(sender, StringPool.getEnglishString(13563), CallType.Get))
         QcButton.PerformClick()
@@ -106,7 +106,7 @@ Partial Class PlayerForm
         _openPdfForm.Show()
     End Sub
 
-    Private Sub OnPlaybackTick(sender As System.Object, e As System.EventArgs) Handles IntervalTimer.Tick
+    Private Sub OnIntervalTick(sender As System.Object, e As System.EventArgs) Handles IntervalTimer.Tick
         OpenPdfViewer()
     End Sub
 

@@ -10,16 +10,16 @@ Namespace App
             Dim timing As Boolean = EnabledCheck.Checked
             If Not timing Then Exit Sub
             ' Non-numeric text gives 0 and falls back to the default below.
-            _pravachanNumber = CInt(Val(IntTextBox.Text))
-            If _pravachanNumber = 0 Then
+            _intervalSeconds = CInt(Val(IntTextBox.Text))
+            If _intervalSeconds = 0 Then
 
                 IntTextBox.Text = "12"
-                _pravachanNumber = 12
+                _intervalSeconds = 12
             End If
             Dim Length As Integer = CInt(_playbackPosition / 1000)
             ' Length is the position rounded to whole seconds (CInt rounds half to even). firstDiv
             ' is True only on an exact multiple, e.g. 36000 ms gives 36, and 36 / 12 = 3.
-            Dim firstDiv As Boolean = Int(Length / _pravachanNumber) = (Length / _pravachanNumber)
+            Dim firstDiv As Boolean = Int(Length / _intervalSeconds) = (Length / _intervalSeconds)
 
             ' Positions under three seconds always count as a multiple.
             If _playbackPosition < 3000 Then
@@ -43,7 +43,7 @@ Namespace App
                 Exit Sub
             End If
             Dim intval As Integer
-            intval = CInt(Length / _pravachanNumber)
+            intval = CInt(Length / _intervalSeconds)
 
 
             ' This is the last decimal digit of intval. For example, 168 s / 12 = 14 gives 4.
@@ -110,13 +110,13 @@ Namespace App
 
                 End Try
 
-                ' _playbackSpeed holds a size ratio here. A form 800 high with a viewer 600 high
+                ' _viewerScale holds a size ratio here. A form 800 high with a viewer 600 high
                 ' gives 1.33, so both viewer sides grow by a third.
-                _playbackSpeed = Form2.Height / Form2.ImageViewer.Height
+                _viewerScale = Form2.Height / Form2.ImageViewer.Height
 
                 Form2.ImageViewer.AutoZoom = AutoZoomMode.BestFit
-                Form2.ImageViewer.Height = Form2.ImageViewer.Height * _playbackSpeed
-                Form2.ImageViewer.Width = Form2.ImageViewer.Width * _playbackSpeed
+                Form2.ImageViewer.Height = Form2.ImageViewer.Height * _viewerScale
+                Form2.ImageViewer.Width = Form2.ImageViewer.Width * _viewerScale
 
                 LogDebug("Form2 should be showing image. Decision here. Press Escape Key to close Decision Image")
 
@@ -137,10 +137,10 @@ Namespace App
 
         End Sub
 
-        Public Sub Mykeypress1()
+        Public Sub CloseDecisionOnKey()
             ' 32, 13 and 27 are Space, Enter and Escape. Any of them hides Form2 and returns to
             ' this form.
-            If _seriesNumber = 32 Or _seriesNumber = 13 Or _seriesNumber = 27 Then
+            If _pressedKeyCode = 32 Or _pressedKeyCode = 13 Or _pressedKeyCode = 27 Then
                 Form2.Visible = False
                 Me.Visible = True
                 Me.Enabled = True
@@ -148,13 +148,13 @@ Namespace App
             End If
         End Sub
 
-        Public Function MykeyPress2() As Short
+        Public Function RunShortcutKey() As Short
 
             Dim key As Short
             ' Handled keys return 0. Any other character returns its code. An empty string makes
             ' Asc throw.
-            key = Asc(_startMorningTime)
-            Select Case LCase(_startMorningTime)
+            key = Asc(_pressedKey)
+            Select Case LCase(_pressedKey)
 
                 Case "a"
                     key = 0
@@ -168,7 +168,7 @@ Namespace App
                     key = 0
 
                 Case "j"
-                    OnResetClick(Nothing, Nothing)
+                    OnStopClick(Nothing, Nothing)
                     key = 0
 
                 Case "d"
@@ -202,7 +202,7 @@ Namespace App
                     exitall_Click(Nothing, Nothing)
                     key = 0
                 Case "u"
-                    OnAutoAdvanceTick(Nothing, Nothing)
+                    OnNextClick(Nothing, Nothing)
                     key = 0
                 Case "p"
                     OnPreviousItemClick(Nothing, Nothing)
@@ -345,7 +345,7 @@ Namespace App
 
         End Sub
 
-        Private Sub HandleMediaStatus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstOptionButton.CheckedChanged, ModeRadioSecond.CheckedChanged, ModeRadioThird.CheckedChanged
+        Private Sub OnModeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstOptionButton.CheckedChanged, ModeRadioSecond.CheckedChanged, ModeRadioThird.CheckedChanged
             ' This ignores check changes raised before initialization.
             If Not _isInitialized Then Exit Sub
 

@@ -112,15 +112,15 @@ Namespace App
             ' even when AutoAdvanceCheck is unticked.
             If AutoAdvanceCheck.Checked And Not _player.IsPaused() And close_pdf1 And Not _openPdfForm.IsDisposed Then
                 Logger.debugLog(StringPool.GetString(14569))
-                ' Disabling the timer stops further ticks while the page changes, and _isDragging
+                ' Disabling the timer stops further ticks while the page changes, and _isTurningPage
                 ' guards OnRowSelected itself. The timer is switched back on whether or not the
                 ' call ran.
                 PlaybackTimer.Enabled = FALSE
-                IF Not _isDragging THEN
+                IF Not _isTurningPage THEN
                     Logger.debugLog(StringPool.GetString(14574) & CURRENT_POSITION.ToString)
-                    _isDragging = TRUE
+                    _isTurningPage = TRUE
                     OnRowSelected(CURRENT_POSITION)
-                    _isDragging = FALSE
+                    _isTurningPage = FALSE
                     Logger.debugLog(StringPool.GetString(14581))
                 END IF
                 Logger.debugLog(StringPool.GetString(14586))
@@ -145,7 +145,7 @@ Namespace App
         ''' Runs on Shown, after maximizing, so the panel is sized from the final window. For
         ''' example, 1400x1000 gives a 200x200 HeaderPanel.
         ''' </summary>
-        Private Sub OnFormLoad(sender As Object, e As System.EventArgs) Handles Me.Shown
+        Private Sub OnFormShown(sender As Object, e As System.EventArgs) Handles Me.Shown
             WindowState = FormWindowState.Maximized
             Activate()
             ' The auto-advance and loop options are only visible when a debugger is attached.
@@ -164,7 +164,7 @@ Namespace App
         ''' captions share one code. An unknown caption is copied to the clipboard, reported and
         ''' shown on ApplyButton, and LoadAndPlayFile still runs with an empty code.
         ''' </summary>
-        Private Sub LookupAndCopyMessage(sender As Object, e As System.EventArgs) Handles FirstButton.Click, QcButton.Click, ApplyButton.Click
+        Private Sub PlayRecordingForCaption(sender As Object, e As System.EventArgs) Handles FirstButton.Click, QcButton.Click, ApplyButton.Click
             Dim filename As String
             ' The caption is read by name at run time, so all three handled controls share this
             ' handler without a cast.

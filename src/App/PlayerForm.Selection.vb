@@ -65,10 +65,10 @@ Partial Friend Class PlayerForm
     Private Sub HandleGathaRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondaryCombo.SelectedIndexChanged
         FillGatha()
     End Sub
-    Private Sub OnReservedClickOne(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReservedButton1.Click
+    Private Sub OnReservedButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReservedButton1.Click
     End Sub
 
-    Private Sub OnAutoAdvanceTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextButton.Click
+    Private Sub OnNextClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextButton.Click
         ' Auto-advance happens only when the player is neither playing nor paused.
         If _player.IsPlaying Or _player.Paused Then
             Exit Sub
@@ -202,34 +202,32 @@ Partial Friend Class PlayerForm
 
         OptionsGroup3.Height = 150
     End Sub
-    Private Sub ShowClockTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.TextChanged, SecondTextBox.TextChanged, ThirdTextBox.TextChanged, FourthTextBox.TextChanged, FifthTextBox.TextChanged, SixthTextBox.TextChanged, SeventhTextBox.TextChanged, EighthTextBox.TextChanged
+    Private Sub OnTimeTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.TextChanged, SecondTextBox.TextChanged, ThirdTextBox.TextChanged, FourthTextBox.TextChanged, FifthTextBox.TextChanged, SixthTextBox.TextChanged, SeventhTextBox.TextChanged, EighthTextBox.TextChanged
         Dim d = Now.ToString
     End Sub
 
 
-    Private Sub OnRefreshGathaClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableCheckBox.CheckedChanged
+    Private Sub OnEnableCheckChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableCheckBox.CheckedChanged
         FillGatha()
     End Sub
 
-    Private Sub OnBassChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrightnessTrackBar.ValueChanged
-        ' Bass follows BrightnessTrackBar, and treble follows VolumeTrackBar.
-        _player.VolumeBass = BrightnessTrackBar.Value
+    Private Sub OnBassChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BassTrackBar.ValueChanged
+        _player.VolumeBass = BassTrackBar.Value
     End Sub
-    Private Sub OnEqualizerPlaceholder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VolumeTrackBar.Scroll
+    Private Sub OnTrebleScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrebleTrackBar.Scroll
     End Sub
-    Private Sub OnTrebleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VolumeTrackBar.ValueChanged
-        _player.VolumeTreble = VolumeTrackBar.Value
+    Private Sub OnTrebleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrebleTrackBar.ValueChanged
+        _player.VolumeTreble = TrebleTrackBar.Value
     End Sub
-    Private Sub OnTreblePlaceholder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrightnessTrackBar.Scroll
+    Private Sub OnBassScroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BassTrackBar.Scroll
     End Sub
-    Private Sub OnMuteToggled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoSaveCheckBox.CheckedChanged
-        ' AutoSaveCheckBox drives mute.
-        _player.MuteAll = AutoSaveCheckBox.Checked
+    Private Sub OnMuteToggled(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MuteCheckBox.CheckedChanged
+        _player.MuteAll = MuteCheckBox.Checked
     End Sub
 
 
 
-    Private Sub OnMutePlaceholder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultButton.Click
+    Private Sub OnDefaultClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DefaultButton.Click
     End Sub
 
     Private Sub OnStartTimerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PravachanStartButton.Click
@@ -247,29 +245,29 @@ Partial Friend Class PlayerForm
     Private Sub OnOutputDataReceived(ByVal sender As Object, ByVal e As System.Diagnostics.DataReceivedEventArgs) Handles _pdfViewerProcess.OutputDataReceived
 
     End Sub
-    Private Sub OnStartTimeEntered(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTextBox.Leave
+    Private Sub OnEveningTimeEntered(ByVal sender As Object, ByVal e As System.EventArgs) Handles EveningTimeBox.Leave
 
 
         ' Val reads only the leading number, so "07:30" passes as 7. Blank text, "0:45" or "00:00"
         ' give 0: the box is cleared and _cutoffTime is left as it was.
-        If Val(DateTextBox.Text) = 0 Then
-            DateTextBox.Text = ""
+        If Val(EveningTimeBox.Text) = 0 Then
+            EveningTimeBox.Text = ""
             Exit Sub
         End If
         Try
             ' If parsing fails, the error is shown, _cutoffTime keeps its previous value, and the
             ' steps below still run.
-            _cutoffTime = TimeSpan.Parse(DateTextBox.Text)
+            _cutoffTime = TimeSpan.Parse(EveningTimeBox.Text)
         Catch ex As Exception
             ExceptionMessageBox.exMessage(ex)
         End Try
 
-        ' Before noon DurationBox shows the AmountTextBox time; from noon on it shows the
-        ' DateTextBox time.
+        ' Before noon CutoffTimeBox shows the MorningTimeBox time; from noon on it shows the
+        ' EveningTimeBox time.
         If Now.TimeOfDay.TotalHours < 12 Then
-            DurationBox.Text = AmountTextBox.Text
+            CutoffTimeBox.Text = MorningTimeBox.Text
         Else
-            DurationBox.Text = DateTextBox.Text
+            CutoffTimeBox.Text = EveningTimeBox.Text
         End If
 
 
@@ -281,21 +279,21 @@ Partial Friend Class PlayerForm
 
     End Sub
 
-    Private Sub OnEndTimeEntered(ByVal sender As Object, ByVal e As System.EventArgs) Handles AmountTextBox.Leave
-        If Val(AmountTextBox.Text) = 0 Then
-            AmountTextBox.Text = ""
+    Private Sub OnMorningTimeEntered(ByVal sender As Object, ByVal e As System.EventArgs) Handles MorningTimeBox.Leave
+        If Val(MorningTimeBox.Text) = 0 Then
+            MorningTimeBox.Text = ""
             Exit Sub
         End If
         Try
-            _cutoffTime = TimeSpan.Parse(AmountTextBox.Text)
+            _cutoffTime = TimeSpan.Parse(MorningTimeBox.Text)
         Catch ex As Exception
             ExceptionMessageBox.exMessage(ex)
         End Try
 
         If Now.TimeOfDay.TotalHours < 12 Then
-            DurationBox.Text = AmountTextBox.Text
+            CutoffTimeBox.Text = MorningTimeBox.Text
         Else
-            DurationBox.Text = DateTextBox.Text
+            CutoffTimeBox.Text = EveningTimeBox.Text
         End If
 
         ' This box expects a morning time. "13:00" triggers the prompt to change to AM, while
@@ -317,11 +315,11 @@ Partial Friend Class PlayerForm
         Process.Start(System.IO.Path.GetDirectoryName(_player.filename))
     End Sub
 
-    Sub stopCallled()
+    Sub stopCalled()
         _player.Stop()
     End Sub
 
-    Private Sub OnResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles StopMenuItem2.Click
+    Private Sub OnStopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles StopMenuItem2.Click
         _player.Stop()
         PlaybackTimer.Stop()
         Me.Activate()
@@ -340,45 +338,45 @@ Partial Friend Class PlayerForm
         End If
     End Sub
 
-    Private Sub OnReservedClickTwo(ByVal sender As Object, ByVal e As System.EventArgs) Handles InfoLabel3.Click
+    Private Sub OnInfoLabelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles InfoLabel3.Click
 
     End Sub
-    Private Sub OnInfoClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenButton.Click
+    Private Sub OnOpenFolderClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenButton.Click
         onlyFolder()
         Dim dd = MsgBox("अब फाईल पर डबल क्लिक करें या आगे बड़ने के लिए Next पर क्लिक करे ..")
 
 
     End Sub
-    Private Sub OnSpareHandlerOne(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShashtraPdfButton.Click
+    Private Sub OnShashtraPdfClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShashtraPdfButton.Click
 
     End Sub
-    Private Sub OnSpareHandlerTwo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsButton.Click
+    Private Sub OnOverlayClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OverlayButton.Click
 
     End Sub
-    Private Sub OnNextItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpButton.Click, NextPravachanMenuItem.Click
+    Private Sub OnNextItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NextItemButton.Click, NextPravachanMenuItem.Click
         ' Advances only while the current entry is not the last one.
         If LookupComboBox.SelectedIndex < LookupComboBox.Items.Count - 1 Then
             LookupComboBox.SelectedIndex += 1
         End If
         If LookupComboBox.SelectedIndex >= LookupComboBox.Items.Count - 1 Then
-            HelpButton.Enabled = False
+            NextItemButton.Enabled = False
         Else
-            HelpButton.Enabled = True
+            NextItemButton.Enabled = True
         End If
 
-        SaveButton.Enabled = True
+        PreviousItemButton.Enabled = True
     End Sub
-    Private Sub OnPreviousItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click, PreviousButton.Click, PreviousPravachanMenuItem.Click
+    Private Sub OnPreviousItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviousItemButton.Click, PreviousButton.Click, PreviousPravachanMenuItem.Click
         If LookupComboBox.SelectedIndex > 0 Then LookupComboBox.SelectedIndex -= 1
-        ' SaveButton is disabled once the selection reaches the first entry (index 0) or below.
+        ' PreviousItemButton is disabled once the selection reaches the first entry (index 0) or below.
         If LookupComboBox.SelectedIndex < 1 Then
-            SaveButton.Enabled = False
+            PreviousItemButton.Enabled = False
         Else
-            SaveButton.Enabled = True
+            PreviousItemButton.Enabled = True
         End If
-        HelpButton.Enabled = True
+        NextItemButton.Enabled = True
     End Sub
-    Private Sub OnSpareHandlerThree(ByVal sender As Object, ByVal e As System.EventArgs) Handles BookCombo.SelectedIndexChanged
+    Private Sub OnBookIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BookCombo.SelectedIndexChanged
 
     End Sub
 
@@ -393,14 +391,14 @@ Partial Friend Class PlayerForm
         End If
         OpenPdfForTrack("")
     End Sub
-    Private Sub OnSeriesLinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles SamaysaarStutiBahenshreeMenuItem.Click, SamaysaarStutiGohilMenuItem.Click
+    Private Sub OnStutiMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SamaysaarStutiBahenshreeMenuItem.Click, SamaysaarStutiGohilMenuItem.Click
         ' Copies the clicked link's text onto ApplyButton and runs its Click handler before
         ' settings are reloaded.
         ApplyButton.Text = CStr(sender.Text)
         ApplyButton.PerformClick()
         LoadSettings(False)
     End Sub
-    Private Sub OnAltLinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles MangalacharanBahenshreeMenuItem.Click, MangalacharanGurudevMenuItem.Click
+    Private Sub OnMangalacharanMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MangalacharanBahenshreeMenuItem.Click, MangalacharanGurudevMenuItem.Click
         FirstButton.Text = CStr(sender.Text)
         FirstButton.PerformClick()
         LoadSettings(False)

@@ -97,8 +97,8 @@ Partial Friend Class PlayerForm
 
         SharedState.getCfgValue(EnableCheckBox.Checked, isLoading, table, 15, True)
         SharedState.getCfgValue(HindiGujCheck.Checked, isLoading, table, 22, True)
-        SharedState.getCfgValue(AmountTextBox.Text, isLoading, table, 16, False)
-        SharedState.getCfgValue(DateTextBox.Text, isLoading, table, 19, False)
+        SharedState.getCfgValue(MorningTimeBox.Text, isLoading, table, 16, False)
+        SharedState.getCfgValue(EveningTimeBox.Text, isLoading, table, 19, False)
         SharedState.getCfgValue(LookupComboBox.Text, isLoading, table, 11, False)
         SharedState.getCfgValue(CountryComboBox.Text, isLoading, table, 21, False)
         SharedState.getCfgValue(FirstOptionButton.Checked, isLoading, table, 12, True)
@@ -137,15 +137,15 @@ Partial Friend Class PlayerForm
         IntervalTimer.Interval = 60000
     End Sub
 
-    Private Sub OnPlaybackTick()
+    Private Sub CheckCutoffTime()
         If EnabledCheck.Checked And Not AutoAdvanceCheck.Checked Then Exit Sub
         ' The timer is stopped around PautoPlay so no further tick runs this block while that call
         ' is in progress. The flag limits it to the first tick.
         If _autoPlayStarted = False Then _autoPlayStarted = True : PlaybackTimer.Stop() : _
         _autoPlayResult = My.Forms.pSHOWFILEINFO.PautoPlay() : PlaybackTimer.Start()
-        If DurationBox.Text.Trim.Length < 4 Then Exit Sub
+        If CutoffTimeBox.Text.Trim.Length < 4 Then Exit Sub
         Try
-            _cutoffTime = TimeSpan.Parse(DurationBox.Text)
+            _cutoffTime = TimeSpan.Parse(CutoffTimeBox.Text)
         Catch ex As Exception
             ExceptionMessageBox.exMessage(ex)
             Exit Sub
@@ -165,7 +165,7 @@ Partial Friend Class PlayerForm
         ' pooled text. Playback of the first button's file starts only while _isStopRequested is
         ' False, so it starts once per run of this form.
         If secondsLeft < upperLimit And secondsLeft > lowerLimit Then
-            DurationBox.Visible = True
+            CutoffTimeBox.Visible = True
             ConfirmCheckBox.Visible = True
             ConfirmCheckBox.Checked = True
             If ActiveCheckBox.Checked = True Then
@@ -175,11 +175,11 @@ Partial Friend Class PlayerForm
                 End If
             End If
         ElseIf secondsLeft > 5 And secondsLeft < 4000 Then
-            DurationBox.Visible = True
+            CutoffTimeBox.Visible = True
             ConfirmCheckBox.Visible = True
             ConfirmCheckBox.Checked = True
         Else
-            DurationBox.Visible = False
+            CutoffTimeBox.Visible = False
             ConfirmCheckBox.Visible = False
         End If
         ' From 300 s down to the cutoff, this runs on every tick, closing the info form and

@@ -117,13 +117,13 @@ Partial Friend Class PlayerForm
     Public Sub MainForm_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Only the first character is used, upper-cased, so the match ignores case.
-        _startMorningTime = UCase(Chr(KeyAscii))
-        Select Case _startMorningTime
+        _pressedKey = UCase(Chr(KeyAscii))
+        Select Case _pressedKey
             Case StringPool.GetRes(10512)
                 _player.Stop()
             Case Else
-                ' MykeyPress2 supplies the replacement key; 0 means swallow it.
-                KeyAscii = MykeyPress2()
+                ' RunShortcutKey supplies the replacement key; 0 means swallow it.
+                KeyAscii = RunShortcutKey()
         End Select
         eventArgs.KeyChar = Chr(KeyAscii)
         If KeyAscii = 0 Then
@@ -198,20 +198,20 @@ Partial Friend Class PlayerForm
     End Sub
 
     Private Sub HideOverlay()
-        SettingsButton.Visible = False
+        OverlayButton.Visible = False
     End Sub
 
     Private Sub ShowOverlay()
-        SettingsButton.Location = New Point(0, 256)
+        OverlayButton.Location = New Point(0, 256)
         ' The overlay covers the form below y = 256, to its full width and the remaining height.
-        SettingsButton.Height = Me.Height - 256
-        SettingsButton.Width = Me.Width
-        SettingsButton.Font = New Font(StringPool.GetRes(102), 18.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        SettingsButton.Visible = True
-        SettingsButton.BringToFront()
+        OverlayButton.Height = Me.Height - 256
+        OverlayButton.Width = Me.Width
+        OverlayButton.Font = New Font(StringPool.GetRes(102), 18.0!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        OverlayButton.Visible = True
+        OverlayButton.BringToFront()
         ' Remaining seconds = cutoff minus time of day, for example 21:00 (75600) at 20:58:30
         ' (75510) gives 90. It turns negative once the cutoff has passed.
-        SettingsButton.Text = StringPool.GetRes(10576) & DurationBox.Text.Trim() & StringPool.GetRes(10629) & Now.ToString(StringPool.GetRes(10664)) & StringPool.GetRes(10681) & CInt(_cutoffTime.TotalSeconds - Now.TimeOfDay.TotalSeconds).ToString()
+        OverlayButton.Text = StringPool.GetRes(10576) & CutoffTimeBox.Text.Trim() & StringPool.GetRes(10629) & Now.ToString(StringPool.GetRes(10664)) & StringPool.GetRes(10681) & CInt(_cutoffTime.TotalSeconds - Now.TimeOfDay.TotalSeconds).ToString()
     End Sub
 
     Private Sub FillSeriesCombo()
@@ -312,9 +312,9 @@ Partial Friend Class PlayerForm
         ' This relies on LoadSettings having filled both boxes: the morning value is used before
         ' 12:00, the other after.
         If Now.TimeOfDay.TotalHours < 12 Then
-            DurationBox.Text = AmountTextBox.Text
+            CutoffTimeBox.Text = MorningTimeBox.Text
         Else
-            DurationBox.Text = DateTextBox.Text
+            CutoffTimeBox.Text = EveningTimeBox.Text
         End If
 
         StopwatchLog.swList(StringPool.GetRes(11060))
@@ -351,7 +351,7 @@ Partial Friend Class PlayerForm
         LoopCheckBox.Checked = False
         PageUtilities.chkHindiGuj(HindiGujCheck.Checked)
         ConfigValues.PlayCount = 0
-        SettingsButton.Visible = False
+        OverlayButton.Visible = False
         SharedState.IsInitialized = RepeatCheckBox.Checked
         SharedState.SaveControlToConfig(AutoAdvanceCheck, True)
         PlayButton3.Enabled = True

@@ -217,10 +217,10 @@ Partial Friend Class PlayerForm
     ''' after about 24.8 days.
     ''' </summary>
     Public _lastPositionMs As Long
-    Public _pravachanNumber As Integer
+    Public _intervalSeconds As Integer
     Public _gathaNumber As Integer
     Public _autoPlayResult As Integer
-    Public _seriesNumber As Integer
+    Public _pressedKeyCode As Integer
     Public _startIndex As Integer
     ''' <summary>
     ''' The range of a Short is -32,768 to 32,767. Converting an Integer into it with CShort throws
@@ -247,7 +247,7 @@ Partial Friend Class PlayerForm
     ''' _languageCode.
     ''' </summary>
     Public _qualityIndex As Short
-    Public _startMorningTime As String
+    Public _pressedKey As String
     Public _currentFileName As String
     ''' <summary>
     ''' Until it is assigned, this holds DateTime.MinValue, which sorts before every real date.
@@ -263,7 +263,7 @@ Partial Friend Class PlayerForm
     Public _autoModeDisabled As Boolean
     Public _autoPlayStarted As Boolean
     Public _dispPhotoEnabled As Boolean
-    Public _playbackSpeed As Double
+    Public _viewerScale As Double
     Public _fontSize As Integer
     Public _exportFolder As String
     Public _dbPath As String

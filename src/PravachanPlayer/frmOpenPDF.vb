@@ -219,10 +219,10 @@ Partial Public Class frmOpenPDF
         ' As in FileListForm's input box, every key but Space goes to the main window and is then
         ' swallowed.
         If KeyAscii <> System.Windows.Forms.Keys.Space Then
-            App.SharedState.MainWindow._startMorningTime = UCase(Chr(KeyAscii))
-            App.SharedState.MainWindow._seriesNumber = KeyAscii
-            App.SharedState.MainWindow.Mykeypress1()
-            Call App.SharedState.MainWindow.MykeyPress2()
+            App.SharedState.MainWindow._pressedKey = UCase(Chr(KeyAscii))
+            App.SharedState.MainWindow._pressedKeyCode = KeyAscii
+            App.SharedState.MainWindow.CloseDecisionOnKey()
+            Call App.SharedState.MainWindow.RunShortcutKey()
             KeyAscii = 0
         End If
         eventArgs.KeyChar = Chr(KeyAscii)
