@@ -80,7 +80,7 @@ Partial Class PlayerForm
     Private _accessDb As LegacyHelpers.AccessMDBUse = New LegacyHelpers.AccessMDBUse()
     Private _isInitialized As Boolean = False
     Private _isAutoStarting As Boolean = False
-    Private _activeIndex As Integer = 0
+    Private _shownImageNo As Integer = 0
     Private _cueTriggered As Boolean = False
     Private _isTurningPage As Boolean = False
     Private _lastIndex As Integer = -1
@@ -89,7 +89,7 @@ Partial Class PlayerForm
     Private _cropErrorState As Integer = -1
     Private _endIndex As Integer = -1
     Private _scrollOffset As Integer = -1
-    Private _pageCount2 As Integer = 0
+    Private _randomPageCalls As Integer = 0
     Private _pageTable As DataTable = New DataTable()
     Private _openPdfForm As PravachanPlayer.frmOpenPDF = New PravachanPlayer.frmOpenPDF("")
     Private _currentGathaIndex As Integer = 0

@@ -69,7 +69,6 @@ Partial Class PlayerForm
         ' Selection changes made while the details group is hidden are not saved.
         If Not DetailsGroup2.Visible = True Then Exit Sub
 
-        Dim path As String = Application.StartupPath & "\textures\" & FileCombo.Text
 
         SharedState.SaveControlToConfig(FileCombo, False)
 
@@ -80,7 +79,7 @@ Partial Class PlayerForm
         PlaybackTimer.Stop()
         IntervalTimer.Stop()
         Dim frmProcessMDF As New frmProcessMDF
-        Dim dr As DialogResult = frmProcessMDF.ShowDialog
+        frmProcessMDF.ShowDialog()
         frmProcessMDF.Dispose()
     End Sub
 

@@ -9,25 +9,25 @@ Partial Class PlayerForm
 
     ''' <summary>
     ''' Loads the page for ImageTagIndex into the preview, applies the invert and background
-    ''' settings, and stores the text margins for OnRowSelected to read back. Returns False when no
+    ''' settings, and stores the text margins for FollowPlaybackPosition to read back. Returns False when no
     ''' page matches.
     ''' </summary>
     Private Function TryLoadPageImages(ByVal ImageTagIndex As Integer) As Boolean
         Dim startRow, totRows As Integer
-        Dim bb As Byte()
+        Dim pageBytes As Byte()
 
-        bb = PageUtilities.extractPagesFromMDF(ImageTagIndex, startRow, totRows)
+        pageBytes = PageUtilities.extractPagesFromMDF(ImageTagIndex, startRow, totRows)
 
         _openPdfForm.ImageViewer.Visible = False
 
         _openPdfForm.LowerSplitter.Panel2Collapsed = True
 
-        ' When no page matches, both viewers show the document image. _activeIndex becomes -99,
+        ' When no page matches, both viewers show the document image. _shownImageNo becomes -99,
         ' which never equals a positive imageNo, so the next row always reloads.
-        If bb Is Nothing Then
+        If pageBytes Is Nothing Then
             _openPdfForm.PreviewViewer.Image = AtalaImage.FromByteArray(PageUtilities.DocumentBytes)
             _openPdfForm.PageViewer.Image = AtalaImage.FromByteArray(PageUtilities.DocumentBytes)
-            _activeIndex = -99
+            _shownImageNo = -99
 
             Return False
         Else
@@ -40,13 +40,10 @@ Partial Class PlayerForm
                 _openPdfForm.FormatComboBox.Text = 2
             End If
             _openPdfForm.PageViewer.Selection.Pen.Width = Val(_openPdfForm.FormatComboBox.Text)
-            _openPdfForm.PreviewViewer.Image = AtalaImage.FromByteArray(bb)
-
-            Dim nowDraw As Boolean
-            nowDraw = _openPdfForm.SettingsMenuItem.Checked
+            _openPdfForm.PreviewViewer.Image = AtalaImage.FromByteArray(pageBytes)
 
             ' Inverting the preview image here means later crops into PageViewer are inverted too.
-            If nowDraw Then
+            If _openPdfForm.SettingsMenuItem.Checked Then
                 _openPdfForm.PreviewViewer.ApplyCommand(_invertCommand)
                 _openPdfForm.PreviewViewer.BackColor = Color.Black
                 _openPdfForm.PageViewer.BackColor = Color.Black
@@ -56,13 +53,13 @@ Partial Class PlayerForm
                 _openPdfForm.SettingsGroup.BackColor = Color.White
                 _openPdfForm.PreviewViewer.BackColor = Color.White
             End If
-            Dim ftf As New frmInsLeftAndRightMargin
+            Dim marginForm As New frmInsLeftAndRightMargin
             Dim leftMargin, rightMargin As Integer
-            leftMargin = ftf.getLeftMarginInImageEdit(_openPdfForm.PreviewViewer)
-            rightMargin = ftf.getRightMarginInImageEdit(_openPdfForm.PreviewViewer)
+            leftMargin = marginForm.getLeftMarginInImageEdit(_openPdfForm.PreviewViewer)
+            rightMargin = marginForm.getRightMarginInImageEdit(_openPdfForm.PreviewViewer)
 
             ' Converts the right edge into a width, for example left 40 and right 560 give 520.
-            ' OnRowSelected uses these as the X and width of the highlight rectangle.
+            ' FollowPlaybackPosition uses these as the X and width of the highlight rectangle.
             rightMargin = rightMargin - leftMargin
 
 
@@ -80,19 +77,19 @@ Partial Class PlayerForm
     ''' Moves the highlight to the current grid row's position and refreshes the enlarged line view.
     ''' Rows with no image or with fillColumn False are skipped.
     ''' </summary>
-    Private Sub OnRowSelected(ByVal bookIndex As Double)
+    Private Sub FollowPlaybackPosition(ByVal positionMinutes As Double)
         If _openPdfForm.FileGrid.CurrentRow Is Nothing Then Exit Sub
 
         If _openPdfForm.ShowAllCheckBox.Checked Then AutoAdvanceCheck.Checked = False
 
-        Logger.debugLog("getMultipleImagesWith3Lines - tb:" + bookIndex.ToString)
+        Logger.debugLog("getMultipleImagesWith3Lines - tb:" + positionMinutes.ToString)
         UpdateCurrentRow()
 
         Logger.debugLog("getMultipleImagesWith3Lines - after clearRubberBands")
         ' A row without its own image number reuses the page already on screen.
         Dim imageNo As Integer = Val(_openPdfForm.FileGrid.CurrentRow.Cells("imageNoColumn").Value.ToString)
         If imageNo <= 0 Then
-            imageNo = _activeIndex
+            imageNo = _shownImageNo
         End If
 
 
@@ -110,19 +107,19 @@ Partial Class PlayerForm
             Exit Sub
         End If
 
-        Logger.debugLog("getMultipleImagesWith3Lines - bookIndex:" + bookIndex.ToString)
+        Logger.debugLog("getMultipleImagesWith3Lines - positionMinutes:" + positionMinutes.ToString)
 
-        If bookIndex < SharedState.ScaleFactor Then
+        If positionMinutes < SharedState.ScaleFactor Then
 
             Logger.debugLog("getMultipleImagesWith3Lines - showing random page")
             showPDF1()
-            _activeIndex = -99
+            _shownImageNo = -99
 
             ShowRandomPage()
             _openPdfForm.LowerSplitter.Panel2Collapsed = True
             _openPdfForm.PageViewer.Selection.Cancel()
 
-            _activeIndex = -99
+            _shownImageNo = -99
 
             Logger.debugLog("getMultipleImagesWith3Lines - Exiting as fileindex + tb > noOfPages")
             Exit Sub
@@ -133,7 +130,7 @@ Partial Class PlayerForm
 
             ' The page is only reloaded when it changes, so the highlight moves on from where it
             ' already is.
-            If imageNo <> _activeIndex Then
+            If imageNo <> _shownImageNo Then
                 If Not TryLoadPageImages(imageNo) Then
 
                     Exit Sub
@@ -148,10 +145,10 @@ Partial Class PlayerForm
             Dim step2 As Integer
 
             Dim startBook As Integer
-            Dim endPage As Integer
+            Dim lineHeight As Integer
 
             startBook = Val(_openPdfForm.FileGrid.CurrentRow.Cells("imageNoColumn").Value.ToString)
-            endPage = Val(_openPdfForm.FileGrid.CurrentRow.Cells("lineColumn").Value.ToString)
+            lineHeight = Val(_openPdfForm.FileGrid.CurrentRow.Cells("lineColumn").Value.ToString)
             toPosTop = Val(_openPdfForm.FileGrid.CurrentRow.Cells("topColumn").Value.ToString)
 
             ' The upper line comes from two rows back and the lower line from the next row, but
@@ -180,10 +177,10 @@ Partial Class PlayerForm
             If startBook > 0 Then
                 Dim posY As Integer
 
-                Dim l1 As Integer = Val(_openPdfForm.SearchTextBox.Text)
-                Dim l2 As Integer = Val(_openPdfForm.OutputTextBox.Text)
-                If l2 = 0 Then
-                    l2 = _openPdfForm.PreviewViewer.Image.Width
+                Dim leftMargin As Integer = Val(_openPdfForm.SearchTextBox.Text)
+                Dim textWidth As Integer = Val(_openPdfForm.OutputTextBox.Text)
+                If textWidth = 0 Then
+                    textWidth = _openPdfForm.PreviewViewer.Image.Width
                 End If
 
                 Dim move As Integer = 0
@@ -202,7 +199,7 @@ Partial Class PlayerForm
                     Case Is > 500
                         step1 = 20
                     Case Is > 200
-                        If _activeIndex = imageNo Then
+                        If _shownImageNo = imageNo Then
                             step1 = 5
                         Else
                             step1 = -1
@@ -242,7 +239,7 @@ Partial Class PlayerForm
 
                         SharedState.debugQuick("MoveUp : " + move.ToString + " : currentPage: " + _player.currentPositionString)
 
-                        Dim rect1 As New Rectangle(l1, step0, l2, endPage)
+                        Dim rect1 As New Rectangle(leftMargin, step0, textWidth, lineHeight)
 
                         LogDebug(_openPdfForm.PreviewViewer.Selection.Bounds.ToString + " changing to " + rect1.ToString)
                         _openPdfForm.PreviewViewer.Selection.Bounds = rect1
@@ -291,7 +288,7 @@ Partial Class PlayerForm
                     Next
                 Else
 
-                    Dim rect1 As New Rectangle(l1, startBook, l2, endPage)
+                    Dim rect1 As New Rectangle(leftMargin, startBook, textWidth, lineHeight)
 
                     _openPdfForm.PreviewViewer.Selection.Bounds = rect1
 
@@ -339,14 +336,14 @@ Partial Class PlayerForm
             End If
 
             ' Remembering the page lets the next row on the same page skip the reload.
-            _activeIndex = imageNo
+            _shownImageNo = imageNo
 
         Else
             Logger.debugLog("getMultipleImagesWith3Lines - no image for current row")
             LogDebug("no image for current row")
             _openPdfForm.PreviewViewer.Image = AtalaImage.FromByteArray(PageUtilities.DocumentBytes)
             _openPdfForm.PageViewer.Image = AtalaImage.FromByteArray(PageUtilities.DocumentBytes)
-            _activeIndex = -99
+            _shownImageNo = -99
         End If
 
     End Sub
@@ -361,12 +358,12 @@ Partial Class PlayerForm
     Private Sub ShowRandomPage()
         LoadPageTable()
 
-        If _pageCount2 = 0 Then
-            _pageCount2 = _pageCount2 + 1
+        If _randomPageCalls = 0 Then
+            _randomPageCalls = _randomPageCalls + 1
         Else
-            _pageCount2 = _pageCount2 + 1
-            If _pageCount2 >= 5 Then
-                _pageCount2 = 0
+            _randomPageCalls = _randomPageCalls + 1
+            If _randomPageCalls >= 5 Then
+                _randomPageCalls = 0
             End If
 
             Exit Sub
@@ -376,11 +373,11 @@ Partial Class PlayerForm
 
         Dim imageIndex As Integer = r.Next(0, _pageTable.Rows.Count)
 
-        Dim b As Byte() = _pageTable.Rows(imageIndex)("imagedata")
+        Dim pageBytes As Byte() = _pageTable.Rows(imageIndex)("imagedata")
         ' Image bytes that cannot be decoded are ignored, and the previous page stays visible.
         Try
-            _openPdfForm.PreviewViewer.Image = AtalaImage.FromByteArray(b)
-            _openPdfForm.PageViewer.Image = AtalaImage.FromByteArray(b)
+            _openPdfForm.PreviewViewer.Image = AtalaImage.FromByteArray(pageBytes)
+            _openPdfForm.PageViewer.Image = AtalaImage.FromByteArray(pageBytes)
         Catch ex As Exception
         End Try
         _openPdfForm.Focus()

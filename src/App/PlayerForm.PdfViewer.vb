@@ -17,13 +17,12 @@ Partial Class PlayerForm
         SharedState.IsLoaded = True
         Dim fileN As String = SharedState.CurrentRow(StringPool.getEnglishString(10515)).ToString
         _player.filename = SharedState.getShashtraFullPath(fileN)
-        Dim myF As Boolean = FtpHelpers.FileExistsForLocalAndOnline(_player.filename)
         ' A missing file only gets its folder created. The editor is not opened.
-        If Not myF Then 'Only create folder if it is not there
+        If Not FtpHelpers.FileExistsForLocalAndOnline(_player.filename) Then 'Only create folder if it is not there
             MsgBox(StringPool.getEnglishString(10535) & _player.filename)
 
             If Not Directory.Exists(Path.GetDirectoryName(_player.filename)) Then
-                Dim di As DirectoryInfo = Directory.CreateDirectory(Path.GetDirectoryName(_player.filename))
+                Directory.CreateDirectory(Path.GetDirectoryName(_player.filename))
             End If
 
         Else

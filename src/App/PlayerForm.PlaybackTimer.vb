@@ -26,7 +26,7 @@ Namespace App
         ''' </summary>
         Private Sub UpdatePlaybackState(sender As Object, e As System.EventArgs) Handles PlaybackTimer.Tick
             Dim CURRENT_POSITION As Double
-            Dim close_pdf1 As Boolean
+            Dim hasPage As Boolean
             Logger.debugLog(StringPool.GetString(14358))
             UpdatePlaybackDisplay()
             Logger.debugLog(StringPool.GetString(14361))
@@ -48,7 +48,7 @@ Namespace App
                 END IF
             END IF
             ' Converts the position to minutes, e.g. 90000 ms / 60000 = 1.5. The cue checks and
-            ' OnRowSelected all receive this minute value, not milliseconds.
+            ' FollowPlaybackPosition all receive this minute value, not milliseconds.
             CURRENT_POSITION = _playbackPosition / 60000
             CheckCueThreshold(CURRENT_POSITION)
             Logger.debugLog(StringPool.GetString(14499))
@@ -87,39 +87,39 @@ Namespace App
                 Logger.debugLog(StringPool.GetString(14556))
                 ClearScratch()
             END IF
-            ' close_pdf1 ends true when either a viewer image or a database table is present. An
+            ' hasPage ends true when either a viewer image or a database table is present. An
             ' exception while probing the viewer only counts as "no image", and the database check
             ' below can still set it.
-            close_pdf1 = FALSE
+            hasPage = FALSE
             Try
                 Logger.debugLog(StringPool.GetString(14559))
                 If _openPdfForm.ImageViewer IsNot Nothing Then
                     Logger.debugLog(StringPool.GetString(12075))
-                    If _openPdfForm.ImageViewer.Image IsNot Nothing Then close_pdf1 = TRUE
+                    If _openPdfForm.ImageViewer.Image IsNot Nothing Then hasPage = TRUE
                 END IF
             Catch EX As Exception
-                close_pdf1 = FALSE
+                hasPage = FALSE
             END Try
             If PageUtilities.Database IsNot Nothing Then
                 Logger.debugLog(StringPool.GetString(12075))
                 If PageUtilities.Database.dt IsNot Nothing Then
-                    close_pdf1 = TRUE
+                    hasPage = TRUE
                     Logger.debugLog(StringPool.GetString(14564))
                 End If
             END IF
 
             ' VB And does not short-circuit, so IsPaused and _openPdfForm.IsDisposed are evaluated
             ' even when AutoAdvanceCheck is unticked.
-            If AutoAdvanceCheck.Checked And Not _player.IsPaused() And close_pdf1 And Not _openPdfForm.IsDisposed Then
+            If AutoAdvanceCheck.Checked And Not _player.IsPaused() And hasPage And Not _openPdfForm.IsDisposed Then
                 Logger.debugLog(StringPool.GetString(14569))
                 ' Disabling the timer stops further ticks while the page changes, and _isTurningPage
-                ' guards OnRowSelected itself. The timer is switched back on whether or not the
+                ' guards FollowPlaybackPosition itself. The timer is switched back on whether or not the
                 ' call ran.
                 PlaybackTimer.Enabled = FALSE
                 IF Not _isTurningPage THEN
                     Logger.debugLog(StringPool.GetString(14574) & CURRENT_POSITION.ToString)
                     _isTurningPage = TRUE
-                    OnRowSelected(CURRENT_POSITION)
+                    FollowPlaybackPosition(CURRENT_POSITION)
                     _isTurningPage = FALSE
                     Logger.debugLog(StringPool.GetString(14581))
                 END IF
@@ -186,7 +186,7 @@ Namespace App
                     strStartUrl = StringPool.GetString(15553)
                 Case Else
                     Clipboard.SetText(filename)
-                    Dim result As MsgBoxResult = MsgBox(filename & StringPool.GetString(15620), MsgBoxStyle.OkOnly)
+                    MsgBox(filename & StringPool.GetString(15620), MsgBoxStyle.OkOnly)
                     Me.ApplyButton.Text = StringPool.GetString(15645) & filename
             End Select
 
@@ -226,15 +226,14 @@ Namespace App
 
             Else
                 PrimaryPlayer.wait = True
-                Dim result As Boolean = PrimaryPlayer.Play(Handle)
+                PrimaryPlayer.Play(Handle)
             End If
             PrimaryPlayer.Close()
         End Sub
 
         Private ReadOnly Property AllControls(parent As Control) As IEnumerable(Of Control)
             Get
-                Dim combinedCollection As IEnumerable(Of Control) = GetAllControls(parent)
-                Return combinedCollection
+                Return GetAllControls(parent)
             End Get
         End Property
 

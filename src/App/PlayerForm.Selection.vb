@@ -203,7 +203,6 @@ Partial Friend Class PlayerForm
         OptionsGroup3.Height = 150
     End Sub
     Private Sub OnTimeTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstTextBox.TextChanged, SecondTextBox.TextChanged, ThirdTextBox.TextChanged, FourthTextBox.TextChanged, FifthTextBox.TextChanged, SixthTextBox.TextChanged, SeventhTextBox.TextChanged, EighthTextBox.TextChanged
-        Dim d = Now.ToString
     End Sub
 
 
@@ -343,7 +342,7 @@ Partial Friend Class PlayerForm
     End Sub
     Private Sub OnOpenFolderClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenButton.Click
         onlyFolder()
-        Dim dd = MsgBox("अब फाईल पर डबल क्लिक करें या आगे बड़ने के लिए Next पर क्लिक करे ..")
+        MsgBox("अब फाईल पर डबल क्लिक करें या आगे बड़ने के लिए Next पर क्लिक करे ..")
 
 
     End Sub

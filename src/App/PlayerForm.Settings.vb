@@ -47,9 +47,7 @@ Partial Friend Class PlayerForm
         Dim configPath As String = SharedState.ConfigDbPath
         ' If the configuration file is missing, the user sees a message and no setting changes.
         If IO.File.Exists(configPath) = False Then
-            Dim messagePrefix As String = StringPool.GetString(11827)
-            Dim result As MsgBoxResult = _
-            MsgBox(messagePrefix & configPath & StringPool.GetString(11838), 0)
+            MsgBox(StringPool.GetString(11827) & configPath & StringPool.GetString(11838), 0)
             Exit Sub
         End If
         Dim db As New LegacyHelpers.AccessMDBUse()

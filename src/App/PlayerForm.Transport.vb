@@ -144,7 +144,7 @@ Partial Friend Class PlayerForm
         ' The selected row's values are copied into a new row that is not added to TempTable.
         ' SelectedIndex must be a valid row index of TempTable, so the combo's order must match
         ' the table's.
-        SharedState.CurrentRow.ItemArray = CType(SharedState.TempTable.Rows(LookupComboBox.SelectedIndex).ItemArray.Clone, Object())
+        SharedState.CurrentRow.ItemArray = SharedState.TempTable.Rows(LookupComboBox.SelectedIndex).ItemArray.Clone
         SharedState.IsLoaded = True
 
         Dim shashtraKey As String = SharedState.CurrentRow(StringPool.GetRes(10515)).ToString
@@ -170,7 +170,7 @@ Partial Friend Class PlayerForm
             MsgBox(StringPool.GetRes(10535) & _player.filename)
             ' Only the parent folder is created; the file itself is not fetched here.
             If Not (Directory.Exists(System.IO.Path.GetDirectoryName(_player.filename))) Then
-                Dim di As DirectoryInfo = Directory.CreateDirectory(System.IO.Path.GetDirectoryName(_player.filename))
+                Directory.CreateDirectory(System.IO.Path.GetDirectoryName(_player.filename))
             End If
 
         End If
