@@ -2,38 +2,9 @@ Namespace App
 Partial Class PlayerForm
     Inherits System.Windows.Forms.Form
 #Region "Friend WithEvents"
-#Region "Components"
-#End Region
-#Region "Check Boxes"
-#Region "AutoPlayCheckBox - Check Box"
-#End Region
-
-#End Region
 #Region "Custom Buttons"
 #Region "PlayButton3 - Glass Button"
     Friend WithEvents PlayButton3 As Glass.GlassButton
-#End Region
-
-#End Region
-#Region "Text Boxes"
-#Region "IntTextBox - Text Box"
-#End Region
-
-#End Region
-#Region "Check Boxes"
-#Region "AutoPlayCheck - Check Box"
-#End Region
-
-#End Region
-#Region "Text Boxes"
-#Region "ConfirmBox - Text Box"
-#End Region
-
-#End Region
-#Region "Timers"
-#Region "PlaybackTimer - Timer"
-#End Region
-#Region "IntervalTimer - Timer"
 #End Region
 
 #End Region
@@ -51,8 +22,6 @@ Partial Class PlayerForm
 #End Region
 #Region "Label2 - Label"
     Friend WithEvents Label2 As Label
-#End Region
-#Region "StatusLabel2 - Label"
 #End Region
 #Region "Label3 - Label"
     Friend WithEvents Label3 As Label
