@@ -90,12 +90,12 @@ Partial Class PlayerForm
     End Sub
 
     Private Sub UpdatePlaybackDisplay()
-        Dim fileLenght As Integer = _player.GetSongLenght()
+        Dim fileLength As Integer = _player.GetSongLenght()
         Dim position As Integer = _player.GetCurentMilisecond()
         ' A zero or negative length skips the update and avoids dividing by zero. For example,
         ' 45000 of 180000 ms gives a value of 25. A fractional result is rounded to an Integer.
-        If (fileLenght > 0) Then
-            ScrollBar.Value = position * 100 / fileLenght
+        If (fileLength > 0) Then
+            ScrollBar.Value = position * 100 / fileLength
         End If
 
         ' Playback counts as started only once the position is past 2000 ms and differs from

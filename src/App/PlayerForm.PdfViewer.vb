@@ -68,7 +68,6 @@ Partial Class PlayerForm
             End If
         End If
 
-        simplefileName = ""
         ' Requires at least one row in ResultTable. An empty stored value falls back to the combo
         ' text.
         If (SharedState.ResultTable.Rows(0)(StringPool.getEnglishString(13663)).ToString.Trim.Length = 0) Then
@@ -83,7 +82,6 @@ Partial Class PlayerForm
         Else
             simplefileName &= StringPool.getEnglishString(13821) & SharedState.ResultTable.Rows(0)(StringPool.getEnglishString(13798)).ToString
         End If
-        shortFileName = ""
         shortFileName = StringPool.getEnglishString(13836) & BookCombo.Text & StringPool.getEnglishString(13857) & LookupComboBox.Text
         If FilterComboBox.Text.Trim.Length > 0 Then shortFileName &= StringPool.getEnglishString(13888) & FilterComboBox.Text & StringPool.getEnglishString(11197)
         If TopicCombo.Text.Trim.Length > 0 Then shortFileName &= StringPool.getEnglishString(13909) & TopicCombo.Text & StringPool.getEnglishString(11197)
@@ -122,10 +120,10 @@ Partial Class PlayerForm
         If _isPlaying Then
             If SharedState.DelayInterval.Seconds <> 0 Then
                 'old time minus Tracks info shown time. Track info is just a few seconds before (1-2 seconds). That is total time
-                Dim atempts As String() = timeString.Split(":"c)
-                Dim newTS As New TimeSpan(0, CInt(atempts(0)), CInt(atempts(1)))
+                Dim timeParts As String() = timeString.Split(":"c)
+                Dim newTS As New TimeSpan(0, CInt(timeParts(0)), CInt(timeParts(1)))
                 newTS = newTS - SharedState.DelayInterval
-                timeString = atempts(0) & StringPool.getEnglishString(13960) & Val(atempts(1)) - SharedState.DelayInterval.Seconds
+                timeString = timeParts(0) & StringPool.getEnglishString(13960) & Val(timeParts(1)) - SharedState.DelayInterval.Seconds
                 timeString = Format(Math.Floor(newTS.TotalMinutes), StringPool.getEnglishString(13963)) & StringPool.getEnglishString(13960) & Format(Val(newTS.Seconds), StringPool.getEnglishString(13963))
                 LogDebug(SharedState.DelayInterval.Seconds.ToString & StringPool.getEnglishString(13968))
             End If

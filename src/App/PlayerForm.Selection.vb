@@ -3,7 +3,7 @@ Partial Friend Class PlayerForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' SelectionChangeCommitted fires only on a user's choice, so setting SeriesCombo from code
+    ''' SelectionChangeCommitted fires only on a user's choice, so setting BookCombo from code
     ''' does not reload the series.
     ''' </summary>
     Private Sub HandleSeriesLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles BookCombo.SelectionChangeCommitted
@@ -40,9 +40,9 @@ Partial Friend Class PlayerForm
         SharedState.TempTable.Clear()
         _currentIndex = -1
         Dim dt2 As New DataTable
-        Dim ret As Boolean = SharedState.MainDb.getDataTable(dt2)
+        SharedState.MainDb.getDataTable(dt2)
 
-        SharedState.TempTable = (dt2.Copy())
+        SharedState.TempTable = dt2.Copy()
         FilterComboBox.DataSource = SharedState.TempTable
         If FilterComboBox.Items.Count > 0 Then FilterComboBox.SelectedIndex = 0
         FilterComboBox.ValueMember = "vyaktikatno"
