@@ -14,7 +14,7 @@ Partial Class PlayerForm
     Public WithEvents PauseButton2 As Glass.GlassButton
     Public WithEvents ForwardButton As Glass.GlassButton
     Public WithEvents RewindButton As Glass.GlassButton
-    Public WithEvents ExtraCommandButton As Glass.GlassButton
+    Public WithEvents StopPlaybackButton2 As Glass.GlassButton
     Public WithEvents QuitButton As Glass.GlassButton
     Public WithEvents ExitAllButton As Glass.GlassButton
     Public WithEvents StatusLabel As System.Windows.Forms.Label

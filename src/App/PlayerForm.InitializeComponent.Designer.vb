@@ -45,7 +45,7 @@ Partial Class PlayerForm
         Me.StatusLabel = New System.Windows.Forms.Label()
         Me.PauseButton = New Glass.GlassButton()
         Me.RewindButton2 = New Glass.GlassButton()
-        Me.CommandSevenButton = New Glass.GlassButton()
+        Me.StopPlaybackButton = New Glass.GlassButton()
         Me.ExitAllButton2 = New Glass.GlassButton()
         Me.FrameGroupBox = New System.Windows.Forms.GroupBox()
         Me.Int2Label = New System.Windows.Forms.Label()
@@ -84,7 +84,7 @@ Partial Class PlayerForm
         Me.PauseButton2 = New Glass.GlassButton()
         Me.ForwardButton = New Glass.GlassButton()
         Me.AdvanceButton2 = New Glass.GlassButton()
-        Me.ExtraCommandButton = New Glass.GlassButton()
+        Me.StopPlaybackButton2 = New Glass.GlassButton()
         Me.QuitButton = New Glass.GlassButton()
         Me.ExitAllButton = New Glass.GlassButton()
         Me.PreviousButton = New Glass.GlassButton()
@@ -269,7 +269,7 @@ Partial Class PlayerForm
         'HeaderPanel
         '
         Me.HeaderPanel.Controls.AddRange(New System.Windows.Forms.Control() {
-            Me.TitleLabel3, Me.StatusLabel, Me.PauseButton, Me.RewindButton2, Me.CommandSevenButton,
+            Me.TitleLabel3, Me.StatusLabel, Me.PauseButton, Me.RewindButton2, Me.StopPlaybackButton,
             Me.ExitAllButton2})
         Me.HeaderPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.HeaderPanel.ContextMenuStrip = Me.SecondContextMenu
@@ -308,13 +308,13 @@ Partial Class PlayerForm
         Me.RewindButton2.TabIndex = 4
         Me.RewindButton2.Text = "-30 s"
         '
-        'CommandSevenButton
+        'StopPlaybackButton
         '
-        Me.CommandSevenButton.Location = New System.Drawing.Point(133, 55)
-        Me.CommandSevenButton.Name = "CommandSevenButton"
-        Me.CommandSevenButton.Size = New System.Drawing.Size(60, 32)
-        Me.CommandSevenButton.TabIndex = 5
-        Me.CommandSevenButton.Text = "Stop"
+        Me.StopPlaybackButton.Location = New System.Drawing.Point(133, 55)
+        Me.StopPlaybackButton.Name = "StopPlaybackButton"
+        Me.StopPlaybackButton.Size = New System.Drawing.Size(60, 32)
+        Me.StopPlaybackButton.TabIndex = 5
+        Me.StopPlaybackButton.Text = "Stop"
         '
         'ExitAllButton2
         '
@@ -618,14 +618,14 @@ Partial Class PlayerForm
         Me.AdvanceButton2.TabIndex = 43
         Me.AdvanceButton2.Text = "+5 min"
         '
-        'ExtraCommandButton
+        'StopPlaybackButton2
         '
-        Me.ExtraCommandButton.ContextMenuStrip = Me.SecondContextMenu
-        Me.ExtraCommandButton.Location = New System.Drawing.Point(540, 262)
-        Me.ExtraCommandButton.Name = "ExtraCommandButton"
-        Me.ExtraCommandButton.Size = New System.Drawing.Size(100, 40)
-        Me.ExtraCommandButton.TabIndex = 44
-        Me.ExtraCommandButton.Text = "Stop"
+        Me.StopPlaybackButton2.ContextMenuStrip = Me.SecondContextMenu
+        Me.StopPlaybackButton2.Location = New System.Drawing.Point(540, 262)
+        Me.StopPlaybackButton2.Name = "StopPlaybackButton2"
+        Me.StopPlaybackButton2.Size = New System.Drawing.Size(100, 40)
+        Me.StopPlaybackButton2.TabIndex = 44
+        Me.StopPlaybackButton2.Text = "Stop"
         '
         'QuitButton
         '
@@ -934,7 +934,7 @@ Partial Class PlayerForm
             Me.TimeLabel, Me.DurationLabel2, Me.CutoffTimeBox, Me.ConfirmCheckBox, Me.InfoLabel2, Me.ScrollBar,
             Me.StatusLabel2, Me.ConfirmBox, Me.AutoAdvanceCheck, Me.AutoPlayCheck, Me.EnabledCheck,
             Me.LoopCheckBox, Me.RewindButton, Me.BackwardButton, Me.PauseButton2, Me.ForwardButton,
-            Me.AdvanceButton2, Me.ExtraCommandButton, Me.QuitButton, Me.ExitAllButton, Me.PreviousButton,
+            Me.AdvanceButton2, Me.StopPlaybackButton2, Me.QuitButton, Me.ExitAllButton, Me.PreviousButton,
             Me.NextButton, Me.PravachanStartButton, Me.AutoEnhanceButton, Me.ShashtraPdfButton, Me.DefaultButton,
             Me.ReservedButton1, Me.DetailsGroup2})
         Me.KeyPreview = True

@@ -196,7 +196,7 @@ Namespace App
                     PlayCurrentMedia()
                     key = 0
                 Case "q"
-                    Command7_Click(Nothing, Nothing)
+                    StopPlayback_Click(Nothing, Nothing)
                     key = 0
                 Case "t"
                     exitall_Click(Nothing, Nothing)

@@ -110,7 +110,7 @@ Partial Friend Class PlayerForm
         Application.Exit()
     End Sub
 
-    Public Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandSevenButton.Click, ExtraCommandButton.Click
+    Public Sub StopPlayback_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles StopPlaybackButton.Click, StopPlaybackButton2.Click
         StopIt()
     End Sub
 

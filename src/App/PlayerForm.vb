@@ -80,7 +80,7 @@ Partial Friend Class PlayerForm
     Friend WithEvents PauseButton As Glass.GlassButton
     Friend WithEvents ForwardButton2 As Glass.GlassButton
     Friend WithEvents RewindButton2 As Glass.GlassButton
-    Friend WithEvents CommandSevenButton As Glass.GlassButton
+    Friend WithEvents StopPlaybackButton As Glass.GlassButton
     Friend WithEvents QuitButton2 As Glass.GlassButton
     Friend WithEvents ExitAllButton2 As Glass.GlassButton
     Friend WithEvents TimeLabel2 As Label
