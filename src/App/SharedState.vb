@@ -30,7 +30,7 @@ Module SharedState
     Public Sub createMaindb()
         FileExtensions.UnZipMDBPP()
         If Not File.Exists(MainDbPath) Then
-            Dim res As MsgBoxResult = MsgBox(MainDbPath & StringPool.GetString(50249))
+            MsgBox(MainDbPath & StringPool.GetString(50249))
             End
         End If
     End Sub
@@ -85,7 +85,7 @@ Module SharedState
 
         MainDb.getDataTable(ResultTable)
         If ResultTable.Rows.Count = 0 Then
-            Dim res As MsgBoxResult = MsgBox(StringPool.GetString(18885) & strFullFileNM)
+            MsgBox(StringPool.GetString(18885) & strFullFileNM)
             Return ""
         End If
         Dim fileExt As String = ResultTable.Rows(0)(StringPool.GetString(18926)).ToString().Replace(StringPool.GetString(50373), FileExtensions.DefaultExtension)
@@ -99,7 +99,7 @@ Module SharedState
         MainDb.queryString = StringPool.GetString(18966) & categoryId
         MainDb.getDataTable(ResultTable)
         If ResultTable.Rows.Count = 0 Then
-            Dim res As MsgBoxResult = MsgBox(StringPool.GetString(19075) & categoryId)
+            MsgBox(StringPool.GetString(19075) & categoryId)
             Return ""
         End If
         Dim strCategoryNm As String = ResultTable.Rows(0)(StringPool.GetString(12479)).ToString
@@ -107,13 +107,13 @@ Module SharedState
         MainDb.queryString = StringPool.GetString(19126) & categoryId
         MainDb.getDataTable(ResultTable)
         If ResultTable.Rows.Count = 0 Then
-            Dim res As MsgBoxResult = MsgBox(StringPool.GetString(19219) & categoryId)
+            MsgBox(StringPool.GetString(19219) & categoryId)
         End If
 
         Dim di As New DirectoryInfo(Application.StartupPath)
         Dim aryFi As FileInfo() = di.GetFiles(fileExt, SearchOption.AllDirectories)
         If aryFi.Length = 0 Then
-            Dim res As MsgBoxResult = MsgBox(StringPool.GetString(10092) & fileExt)
+            MsgBox(StringPool.GetString(10092) & fileExt)
             FoundFilePath = ""
             Return StringPool.GetString(10530)
         End If
@@ -179,7 +179,7 @@ Module SharedState
     Public Sub SaveControlToConfig(ByRef cntrl As Object, Optional bolIsCheckBox As Boolean = False)
         Dim strConn As String = ConfigDbPath
         If Not File.Exists(strConn) Then
-            Dim res As MsgBoxResult = MsgBox(StringPool.GetString(11827) & strConn & StringPool.GetString(11838))
+            MsgBox(StringPool.GetString(11827) & strConn & StringPool.GetString(11838))
             Exit Sub
         End If
         Dim mTir As ElvaroMDBUse = New ElvaroMDBUse(strConn, StringPool.GetString(17516), StringPool.GetString(17527))
@@ -205,7 +205,7 @@ Module SharedState
     Public Sub LoadControlFromConfig(ByVal cntrl As Object, Optional bolIsCheckBox As Boolean = False)
         Dim strConn As String = ConfigDbPath
         If Not File.Exists(strConn) Then
-            Dim res As MsgBoxResult = MsgBox(StringPool.GetString(11827) & strConn & StringPool.GetString(11838))
+            MsgBox(StringPool.GetString(11827) & strConn & StringPool.GetString(11838))
             Exit Sub
         End If
         Dim mTir As ElvaroMDBUse = New ElvaroMDBUse(strConn, StringPool.GetString(17516), StringPool.GetString(17527))
