@@ -150,8 +150,7 @@ Partial Module LegacyHelpers
         End Property
 
         Public Sub addParam(ByVal ParamNm As String, ByVal Paramvalue As Object)
-            Dim x As OleDb.OleDbParameter
-            x = mCommand.Parameters.AddWithValue(ParamNm, Paramvalue)
+            mCommand.Parameters.AddWithValue(ParamNm, Paramvalue)
 
 
         End Sub
@@ -174,8 +173,7 @@ Partial Module LegacyHelpers
             mAdapter.SelectCommand = mCommand
             mAdapter.SelectCommand.CommandTimeout = 30000
             Try
-                Dim x As Integer
-                x = mAdapter.Fill(dtx1)
+                mAdapter.Fill(dtx1)
             Catch ex As Exception
                 MsgBox(ex.ToString & StringPool.GetString(10190) & mQueryString)
                 Return False
@@ -203,7 +201,7 @@ Partial Module LegacyHelpers
         Dim mDataSet As DataSet = New DataSet
         Dim mDataTable As New DataTable
         Public Function updateTable(ByRef dtx3 As DataTable) As Boolean
-            Dim i As Integer = mAdapter.Update(dtx3)
+            mAdapter.Update(dtx3)
         End Function
     End Class
 

@@ -35,7 +35,7 @@ Module FtpHelpers
         SharedState.MainDb.queryString = StringPool.GetString(46913) & mdbId & StringPool.GetString(9713)
 
         Dim dt As DataTable = New DataTable
-        Dim x As Boolean = SharedState.MainDb.getDataTable(dt)
+        SharedState.MainDb.getDataTable(dt)
         If dt.Rows.Count = 0 Then
             Return ""
         End If

@@ -121,8 +121,7 @@ Partial Module LegacyHelpers
 
             mAdapter.SelectCommand = mCommand
             mAdapter.SelectCommand.CommandTimeout = 30000
-            Dim x As Integer
-            x = mAdapter.Fill(dt1)
+            mAdapter.Fill(dt1)
 
             Return True
         End Function
@@ -166,7 +165,7 @@ Partial Module LegacyHelpers
 
         Dim mDataSet As DataSet = New DataSet
         Public Function updateTable() As Boolean
-            Dim i As Integer = mAdapter.Update(dt1)
+            mAdapter.Update(dt1)
         End Function
     End Class
 End Module

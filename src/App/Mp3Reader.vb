@@ -11,7 +11,6 @@ Module Mp3Reader
         Dim bbitrate As String
         Dim bitrateX As String
         Dim myMP3Length As String
-        Dim MP3Length As Long
         Dim getMySync As String
         getMySync = mp3_header(cdOpenFileName)
         position = CType(Val("&H" & getMySync), Integer)
@@ -61,8 +60,7 @@ Module Mp3Reader
         ' and "Kbps" suffixes are ignored. For example, 4,000,000 bytes at 128 kbps give 32,000 /
         ' 128 = 250 seconds. A "Free" or "NAN" entry reads as 0, so the division gives infinity
         ' and the Long conversion throws.
-        MP3Length = CType(Val(myMP3Length) * 8 / 1000 / Val(bitrateX), Long)
-        Return MP3Length
+        Return CType(Val(myMP3Length) * 8 / 1000 / Val(bitrateX), Long)
     End Function
 
     Function mp3_header(ByRef filename As String) As String

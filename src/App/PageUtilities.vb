@@ -28,7 +28,6 @@ Module PageUtilities
         ConfigValues.AlternatePath = ConfigValues.AlternatePath.Replace(StringPool.GetString(13156), strToSameWith).Replace(StringPool.GetString(20142), strToSameWith)
     End Sub
     Function extractPagesFromMDF(ByVal intPageNo As Integer, ByRef txtTop As Integer, ByRef txtWidth As Integer) As Byte()
-        Dim bytePageInfo() As Byte
         For rowIndex As Integer = 0 To Database.dt.Rows.Count - 1
             ' Val reads only leading digits and gives 0 for non-numeric text, so such rows match
             ' page 0. The first matching row wins.
@@ -38,8 +37,7 @@ Module PageUtilities
                 If Database.dt.Rows(rowIndex).Item(StringPool.GetString(28510)) Is DBNull.Value Then
                     Return Nothing
                 Else
-                    bytePageInfo = Database.dt.Rows(rowIndex).Item(StringPool.GetString(28510))
-                    Return bytePageInfo
+                    Return Database.dt.Rows(rowIndex).Item(StringPool.GetString(28510))
                 End If
             End If
         Next rowIndex
