@@ -105,7 +105,7 @@ Module Mp3Reader
         Dim temper As Short
         Dim placeValue As Double = 0
         temp = dec
-        temper = CType(0, Short)
+        temper = 0
         For power = 32 To 0 Step -1
             placeValue = 2 ^ (power)
             If (temp - placeValue) >= 0 Then
@@ -154,7 +154,7 @@ Module Mp3Reader
         Dim row As Object
         Dim col As Byte
         row = 0
-        col = CType(0, Byte)
+        col = 0
         bt = version + layer
         ' For example, bitrate bits "1001" give row 9, and version "11" with layer "01" give 13,
         ' which is column 2, so the result is "128".
@@ -172,27 +172,27 @@ Module Mp3Reader
         ' the NAN entry.
         Select Case col
             Case 15
-                col = CType(0, Byte)
+                col = 0
             Case 14
-                col = CType(1, Byte)
+                col = 1
             Case 13
-                col = CType(2, Byte)
+                col = 2
             Case 12
 
             Case 11
-                col = CType(3, Byte)
+                col = 3
             Case 10
-                col = CType(4, Byte)
+                col = 4
             Case 9
-                col = CType(4, Byte)
+                col = 4
             Case 3
-                col = CType(3, Byte)
+                col = 3
             Case 2
-                col = CType(4, Byte)
+                col = 4
             Case 1
-                col = CType(4, Byte)
+                col = 4
                 row = 15
-                col = CType(0, Byte)
+                col = 0
 
 
         End Select
