@@ -34,22 +34,22 @@ Module SharedState
             End
         End If
     End Sub
-    Public Function isBlankPart(ByRef img As Atalasoft.Imaging.AtalaImage, rect2 As Rectangle) As Boolean
+    Public Function isBlankPart(ByRef img As Atalasoft.Imaging.AtalaImage, area As Rectangle) As Boolean
         Dim h As New Atalasoft.Imaging.ImageProcessing.Histogram(img)
-        h.Area = rect2
+        h.Area = area
         Dim his = h.GetDocumentHistogram()
         If his(1) > 30 Then Return False Else Return True
     End Function
 
-    Public Sub removeCutLineFromTop(ByRef img1 As Atalasoft.Imaging.WinControls.WorkspaceViewer)
+    Public Sub removeCutLineFromTop(ByRef viewer As Atalasoft.Imaging.WinControls.WorkspaceViewer)
         Dim cmd = New Atalasoft.Imaging.ImageProcessing.Document.AdaptiveThresholdCommand(41, 21)
-        Dim img As Atalasoft.Imaging.AtalaImage = cmd.Apply(img1.Image).Image
-        Dim xPer5 As Integer = img1.Image.Height / 100
-        Dim xPer50 As Integer = xPer5 * 10
-        Dim half1Per5 As Integer = Math.Max(1, xPer5 / 2)
-        For i As Integer = 1 To xPer50 Step half1Per5
-            If isBlankPart(img, New Rectangle(0, i, img1.Image.Width, xPer5)) Then
-                img1.Image.FillRectangle(New Rectangle(0, 0, img1.Image.Width, i), Color.White)
+        Dim img As Atalasoft.Imaging.AtalaImage = cmd.Apply(viewer.Image).Image
+        Dim onePercent As Integer = viewer.Image.Height / 100
+        Dim tenPercent As Integer = onePercent * 10
+        Dim halfPercent As Integer = Math.Max(1, onePercent / 2)
+        For i As Integer = 1 To tenPercent Step halfPercent
+            If isBlankPart(img, New Rectangle(0, i, viewer.Image.Width, onePercent)) Then
+                viewer.Image.FillRectangle(New Rectangle(0, 0, viewer.Image.Width, i), Color.White)
                 Exit For
             End If
         Next
