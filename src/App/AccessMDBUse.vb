@@ -154,9 +154,9 @@ Partial Module LegacyHelpers
 
 
         End Sub
-        Public Function getDataTable(ByRef dtx1 As DataTable) As Boolean
+        Public Function getDataTable(ByRef dt As DataTable) As Boolean
 
-            dtx1.Clear()
+            dt.Clear()
 
 
             If mConnection.State = ConnectionState.Closed Then
@@ -173,7 +173,7 @@ Partial Module LegacyHelpers
             mAdapter.SelectCommand = mCommand
             mAdapter.SelectCommand.CommandTimeout = 30000
             Try
-                mAdapter.Fill(dtx1)
+                mAdapter.Fill(dt)
             Catch ex As Exception
                 MsgBox(ex.ToString & StringPool.GetString(10190) & mQueryString)
                 Return False
@@ -200,8 +200,8 @@ Partial Module LegacyHelpers
 
         Dim mDataSet As DataSet = New DataSet
         Dim mDataTable As New DataTable
-        Public Function updateTable(ByRef dtx3 As DataTable) As Boolean
-            mAdapter.Update(dtx3)
+        Public Function updateTable(ByRef dt As DataTable) As Boolean
+            mAdapter.Update(dt)
         End Function
     End Class
 

@@ -3,9 +3,9 @@ Module ExceptionMessageBox
 
     <System.Runtime.CompilerServices.Extension>
     Sub exMessage(ByRef ex As Exception)
-        Dim X = MsgBox(ex.ToString, MsgBoxStyle.RetryCancel)
+        Dim answer = MsgBox(ex.ToString, MsgBoxStyle.RetryCancel)
         ' Retry only shows the text again; nothing is re-run.
-        If X = MsgBoxResult.Retry Then
+        If answer = MsgBoxResult.Retry Then
             MsgBox(ex.ToString, MsgBoxStyle.OkOnly)
         End If
     End Sub

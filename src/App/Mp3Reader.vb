@@ -102,18 +102,18 @@ Module Mp3Reader
         Dim bin As String
         Dim power As Object
         Dim temp As Object
-        Dim temper As Short
+        Dim oneFound As Short
         Dim placeValue As Double = 0
         temp = dec
-        temper = 0
+        oneFound = 0
         For power = 32 To 0 Step -1
             placeValue = 2 ^ (power)
             If (temp - placeValue) >= 0 Then
                 temp = (temp - placeValue)
                 bin = bin + "1"
-                temper = 1
+                oneFound = 1
             Else
-                If temper = 1 Then
+                If oneFound = 1 Then
                     bin = bin + "0"
                 End If
 
