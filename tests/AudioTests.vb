@@ -84,9 +84,9 @@ Public Class AudioTests
         Dim data = MakeSource()
         Dim seen As New List(Of Integer)
         Using f As New frmCopyFiles(Path.Combine(folder, "SOURCE.BIN"), Path.Combine(folder, "TARGET.BIN"), 1, 2)
-            AddHandler f.TextChanged, Sub() seen.Add(f.ProgressBar1.Value)
+            AddHandler f.TextChanged, Sub() seen.Add(f.FileProgressBar.Value)
             f.ShowDialog()
-            Assert.Equal(50, f.ProgressBar2.Value)
+            Assert.Equal(50, f.BatchProgressBar.Value)
         End Using
         Assert.Contains(seen, Function(v) v > 0 AndAlso v < 100)
         Assert.Equal(100, seen.Last())
@@ -98,7 +98,7 @@ Public Class AudioTests
         MakeSource()
         Using f As New frmCopyFiles(Path.Combine(folder, "SOURCE.BIN"), Path.Combine(folder, "TARGET.BIN"), 0, 1),
               d As New Dialogs(DialogResult.Yes)
-            AddHandler f.TextChanged, Sub() If f.ProgressBar1.Value > 10 AndAlso Not SharedState.IsBusy Then f.StopCopyButton.PerformClick()
+            AddHandler f.TextChanged, Sub() If f.FileProgressBar.Value > 10 AndAlso Not SharedState.IsBusy Then f.StopCopyButton.PerformClick()
             f.Show()
             SharedState.IsBusy = False
             ' Only the stop question: after a stop the code's own check stays silent.

@@ -181,7 +181,7 @@ Public Class ElvaroMDBUse
                         ' Takes 19 characters starting 15 before the default file extension. If
                         ' that position is out of range, the name is left empty.
                         _dbNm = strThisConnectionString.Substring(strThisConnectionString.IndexOf(FileExtensions.MDBNmDefault) - 15, 19)
-                    Catch div0 As System.Exception
+                    Catch outOfRange As System.Exception
                     End Try
                     showError("MDB File [" + _dbNm, MsgBoxStyle.OkOnly, "", ex)
                 Else

@@ -20,10 +20,10 @@ Public Class frmAutoEnhance
         SharedState.SaveControlToConfig(_txtMax, False)
         SharedState.SaveControlToConfig(_txtTop, False)
 
-        Dim iProcess As Boolean = False
+        Dim processAll As Boolean = False
         ' One Yes approves every file; No falls back to asking for each file.
         If MsgBox("DO YOU WANT TO ENHANCE ALL MP3 FILES IN ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            iProcess = True
+            processAll = True
         End If
         For Each fi As FileInfo In os.GetFiles("*" + FileExtensions.Mp3, SearchOption.AllDirectories)
             strAudioFile = fi.FullName.ToUpper
@@ -32,7 +32,7 @@ Public Class frmAutoEnhance
             ' upper-cased first, so this match assumes FileExtensions.Mp3 is upper case.
             If strAudioFile.Contains(".TOP" + FileExtensions.Mp3) Then
                 Continue For
-            ElseIf iProcess Then
+            ElseIf processAll Then
             ElseIf MsgBox("DO YOU WANT TO PROCESS IT " + strAudioFile, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
 

@@ -20,7 +20,7 @@ Namespace PravachanPlayer
         ''' GetAudioFile sets this to True when no audio file is found. Callers reset it before
         ''' getStatus and stop if it is set.
         ''' </summary>
-        Dim CordFile As Boolean = False
+        Dim audioFileMissing As Boolean = False
         Public Sub New()
             elvaroDB = New ElvaroMDBUse(SharedState.ConfigDbPath, "<db-user>", "<db-password>")
             InitializeComponent()
@@ -65,7 +65,7 @@ Namespace PravachanPlayer
             filesAudio = dirAudio.GetFiles(fname, SearchOption.AllDirectories)
             If filesAudio.Length = 0 Then
                 MsgBox("Audio File Not Found Path = " & Path.Combine(AudioPathdir, fname))
-                CordFile = True
+                audioFileMissing = True
                 SharedState.FoundFilePath = ""
                 Return ""
             Else
@@ -238,7 +238,7 @@ Namespace PravachanPlayer
         End Sub
 
         Private Overloads Sub ResultsGrid_CellValidated(ByVal rowno As Integer, ByVal colidx As Integer, ByVal colName As String)
-            CordFile = False
+            audioFileMissing = False
             Dim str, status As String
 
             If colName.ToUpper.Contains("START") Then
@@ -249,7 +249,7 @@ Namespace PravachanPlayer
             status = ""
             status = getStatus(ResultsGrid.Rows(rowno).Cells("s" & str).Value.ToString, CInt(Val(ResultsGrid.Rows(rowno).Cells(colName).Value.ToString)))
             ' If the audio file was not found, the status cell is left as it is.
-            If CordFile Then Exit Sub
+            If audioFileMissing Then Exit Sub
             If status.ToString.Trim.Length = 0 Then Exit Sub
             Select Case colName
                 Case "", "SANDHYABYSPEAKERTIME"
@@ -264,7 +264,7 @@ Namespace PravachanPlayer
         ''' has no row below, so it only shows a message.
         ''' </summary>
         Private Sub actionTextChanged(ByVal rowno As Integer, ByVal colidx As Integer, ByVal colName As String, ByVal cellValue As String)
-            CordFile = False
+            audioFileMissing = False
             Dim str, nextValue, startValue, endValue, status As String
 
             If colName.ToUpper.Contains("START") Then
@@ -296,7 +296,7 @@ Namespace PravachanPlayer
             End If
             status = ""
             status = getStatus(ResultsGrid.Rows(rowno).Cells("s" & str).Value.ToString, CInt(Val(ResultsGrid.Rows(rowno).Cells(colName).Value.ToString)))
-            If CordFile Then Exit Sub
+            If audioFileMissing Then Exit Sub
             ' getStatus returns this marker when no dependant row matches. The check ignores case.
             If status.ToUpper = "InvAlid".ToUpper Then Exit Sub
             If status.Trim.Length = 0 Then Exit Sub

@@ -23,27 +23,27 @@ Partial Class frmCopyFiles
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
-        Me.ProgressBar2 = New System.Windows.Forms.ProgressBar()
+        Me.FileProgressBar = New System.Windows.Forms.ProgressBar()
+        Me.BatchProgressBar = New System.Windows.Forms.ProgressBar()
         Me.MessageButton = New System.Windows.Forms.Button()
         Me.StopCopyButton = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'ProgressBar1
+        'FileProgressBar
         '
-        Me.ProgressBar1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.ProgressBar1.Location = New System.Drawing.Point(0, 0)
-        Me.ProgressBar1.Name = "ProgressBar1"
-        Me.ProgressBar1.Size = New System.Drawing.Size(596, 25)
-        Me.ProgressBar1.TabIndex = 1
+        Me.FileProgressBar.Dock = System.Windows.Forms.DockStyle.Top
+        Me.FileProgressBar.Location = New System.Drawing.Point(0, 0)
+        Me.FileProgressBar.Name = "ProgressBar1"
+        Me.FileProgressBar.Size = New System.Drawing.Size(596, 25)
+        Me.FileProgressBar.TabIndex = 1
         '
-        'ProgressBar2
+        'BatchProgressBar
         '
-        Me.ProgressBar2.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.ProgressBar2.Location = New System.Drawing.Point(0, 72)
-        Me.ProgressBar2.Name = "ProgressBar2"
-        Me.ProgressBar2.Size = New System.Drawing.Size(596, 25)
-        Me.ProgressBar2.TabIndex = 2
+        Me.BatchProgressBar.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.BatchProgressBar.Location = New System.Drawing.Point(0, 72)
+        Me.BatchProgressBar.Name = "ProgressBar2"
+        Me.BatchProgressBar.Size = New System.Drawing.Size(596, 25)
+        Me.BatchProgressBar.TabIndex = 2
         '
         'MessageButton
         '
@@ -74,8 +74,8 @@ Partial Class frmCopyFiles
         Me.ControlBox = False
         Me.Controls.Add(Me.StopCopyButton)
         Me.Controls.Add(Me.MessageButton)
-        Me.Controls.Add(Me.ProgressBar2)
-        Me.Controls.Add(Me.ProgressBar1)
+        Me.Controls.Add(Me.BatchProgressBar)
+        Me.Controls.Add(Me.FileProgressBar)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmCopyFiles"
@@ -86,8 +86,8 @@ Partial Class frmCopyFiles
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
-    Friend WithEvents ProgressBar2 As System.Windows.Forms.ProgressBar
+    Friend WithEvents FileProgressBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents BatchProgressBar As System.Windows.Forms.ProgressBar
     Friend WithEvents MessageButton As System.Windows.Forms.Button
     Friend WithEvents StopCopyButton As System.Windows.Forms.Button
 End Class

@@ -5,8 +5,8 @@ Namespace PravachanPlayer
 Public Class frmCopyFiles
     Private sourceFile As String = ""
     Private targetFile As String = ""
-    Dim FileProgreess2 As Integer = 0
-    Dim FileProgreess3 As Integer = 0
+    Dim fileIndex As Integer = 0
+    Dim fileCount As Integer = 0
 
 
     ''' <summary>
@@ -14,8 +14,8 @@ Public Class frmCopyFiles
     ''' label shows prog2 + 1 of prog3.
     ''' </summary>
     Sub New(ByVal sorceFileNM1 As String, ByVal targerFileNM1 As String, ByVal prog2 As Integer, ByVal prog3 As Integer)
-        FileProgreess2 = prog2
-        FileProgreess3 = prog3
+        fileIndex = prog2
+        fileCount = prog3
 
         sourceFile = sorceFileNM1
         targetFile = targerFileNM1
@@ -48,13 +48,13 @@ Public Class frmCopyFiles
                                      ByVal lpData As Integer) As Integer
         ' Skipped for empty files to avoid dividing by zero; for example, 512 of 2048 bytes gives
         ' 25.
-        If totalFileSize > 0 Then ProgressBar1.Value = Convert.ToInt32((totalBytesTransferred / totalFileSize) * 100)
+        If totalFileSize > 0 Then FileProgressBar.Value = Convert.ToInt32((totalBytesTransferred / totalFileSize) * 100)
 
-        MessageButton.Text = "Copying File " & (FileProgreess2 + 1).ToString() & " of " & (FileProgreess3).ToString()
+        MessageButton.Text = "Copying File " & (fileIndex + 1).ToString() & " of " & (fileCount).ToString()
         ' For example, file index 2 of 5 shows the batch at 40 percent.
-        ProgressBar2.Value = (FileProgreess2 / FileProgreess3) * 100
+        BatchProgressBar.Value = (fileIndex / fileCount) * 100
 
-        Me.Text = "Copying... " & Path.GetFileName(sourceFile) & " " & ProgressBar1.Value & "%"
+        Me.Text = "Copying... " & Path.GetFileName(sourceFile) & " " & FileProgressBar.Value & "%"
         ' The copy runs on the UI thread, so pumping messages here is what lets the Stop Copy
         ' click run and set the flag checked below.
         System.Windows.Forms.Application.DoEvents()

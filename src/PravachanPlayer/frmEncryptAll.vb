@@ -4,7 +4,7 @@ Imports System.Security.Cryptography
 Namespace PravachanPlayer
 Public Class frmEncryptAll
 
-    Private Sub frmImageMDBHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEncryptAll_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PathTextBox.Text = Application.StartupPath
     End Sub
 
@@ -25,7 +25,7 @@ Public Class frmEncryptAll
         Dim y As MsgBoxResult = MsgBox("Task Completed", MsgBoxStyle.OkOnly)
 
     End Sub
-    Private Sub deleteColumn(ByVal mdbFullPath As String)
+    Private Sub storeVerseHashes(ByVal mdbFullPath As String)
 
         Dim mdb As New ElvaroMDBUse(mdbFullPath, "YOUR_DB_USER", "YOUR_DB_PASSWORD")
         mdb.AlterTable1("Temp", "SERIES_NO", "number")
@@ -100,7 +100,7 @@ Public Class frmEncryptAll
                     alterImageMDB(fullName1, "IMG1")
 
                 Else
-                    deleteColumn(fullName1)
+                    storeVerseHashes(fullName1)
                 End If
 
 
@@ -141,13 +141,13 @@ Public Class frmEncryptAll
     ''' <summary>
     ''' StartButton stores verse hashes, while EncryptAllButton adds the image-table columns.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartButton.Click
+    Private Sub StartButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartButton.Click
         searchFolder1AndEncrypt(False)
     End Sub
 
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EncryptAllButton.Click
+    Private Sub EncryptAllButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EncryptAllButton.Click
         searchFolder1AndEncrypt(True)
     End Sub
 End Class

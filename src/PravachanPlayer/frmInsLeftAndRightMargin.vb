@@ -26,7 +26,7 @@ Public Class frmInsLeftAndRightMargin
             pageNo = Val(PageNumberTextBox.Text)
             dr = tmd.dt.Rows(pageNo)
             showNextPage()
-            Button1_Click(Nothing, Nothing)
+            ApplyMarginsButton_Click(Nothing, Nothing)
             If RightMarginTextBox.Text = "" Then Exit Sub
             System.Windows.Forms.Application.DoEvents()
         End While
@@ -103,9 +103,9 @@ Public Class frmInsLeftAndRightMargin
         'RIGHT
         Dim x As Integer = imgEdit1.Image.Width - 2
         ' Only the rightmost 500 pixels are searched; no content there returns 0.
-        Dim miny As Integer = imgEdit1.Image.Width - 500
+        Dim minX As Integer = imgEdit1.Image.Width - 500
         Dim xx As Integer = x
-        For xx = x To miny Step -25
+        For xx = x To minX Step -25
 
             Dim rect As New Rectangle(xx - 50, 0, 50, imgEdit1.Image.Height)
 
@@ -124,7 +124,7 @@ Public Class frmInsLeftAndRightMargin
 
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyMarginsButton.Click
+    Private Sub ApplyMarginsButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyMarginsButton.Click
         LeftMarginTextBox.Text = getLeftMarginInImageEdit(ImgEdit1).ToString
         RightMarginTextBox.Text = getRightMarginInImageEdit(ImgEdit1).ToString
         ' No print in the rightmost 500 pixels gives 0: nothing is stored or cropped for the page.
@@ -144,7 +144,7 @@ Public Class frmInsLeftAndRightMargin
     Private Sub txtTotalPages_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalPagesTextBox.TextChanged
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToPageButton.Click
+    Private Sub GoToPageButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoToPageButton.Click
         pageNo = Val(PageNumberTextBox.Text)
         dr = tmd.dt.Rows(pageNo)
         showNextPage()

@@ -32,15 +32,15 @@ Public Class frmListOfPravachans
 
     End Sub
 
-    Public Function fillCombo_Shastra(ByRef tblName As String, ByRef comboboxName As ComboBox, ByRef strDisplayMember As String, ByRef strValueMember As String, ByRef comboboxName_2 As ComboBox, ByRef strDisplayMember_2 As String, ByVal bolTakRachayita As Boolean, Optional ByVal ShortOrder As String = "", Optional ByVal strWhere As String = "")
+    Public Function fillCombo_Shastra(ByRef tblName As String, ByRef comboboxName As ComboBox, ByRef strDisplayMember As String, ByRef strValueMember As String, ByRef comboboxName_2 As ComboBox, ByRef strDisplayMember_2 As String, ByVal bolTakRachayita As Boolean, Optional ByVal sortOrder As String = "", Optional ByVal strWhere As String = "")
 
         ' With no sort column given, rows are ordered by the display column.
-        If ShortOrder = "" Then
-            ShortOrder = strDisplayMember
+        If sortOrder = "" Then
+            sortOrder = strDisplayMember
         End If
 
         ' strWhere is appended straight after the table name, so it must begin with a space.
-        SharedState.MainDb.queryString = "select * from " & tblName & strWhere & " order by " & ShortOrder
+        SharedState.MainDb.queryString = "select * from " & tblName & strWhere & " order by " & sortOrder
 
         Dim dataTable As New DataTable
         Dim b = SharedState.MainDb.getDataTable(dataTable)

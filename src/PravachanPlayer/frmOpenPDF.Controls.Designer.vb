@@ -26,7 +26,7 @@ Partial Class frmOpenPDF
     Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
     Friend WithEvents OutputTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents AudioPropertiesButton As System.Windows.Forms.Button
     Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OkButton As System.Windows.Forms.Button
     Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -66,7 +66,7 @@ Partial Class frmOpenPDF
         Me.btnLab = New System.Windows.Forms.Button()
         Me.HintLabel = New System.Windows.Forms.Label()
         Me.FormatComboBox = New System.Windows.Forms.ComboBox()
-        Me.CancelButton = New System.Windows.Forms.Button()
+        Me.AudioPropertiesButton = New System.Windows.Forms.Button()
         Me.OutputTextBox = New System.Windows.Forms.TextBox()
         Me.SearchTextBox = New System.Windows.Forms.TextBox()
         Me.OkButton = New System.Windows.Forms.Button()
@@ -631,7 +631,7 @@ Partial Class frmOpenPDF
         Me.LowerSplitter.Panel1.Controls.Add(Me.LayoutPanel)
         Me.LowerSplitter.Panel1.Controls.Add(Me.HintLabel)
         Me.LowerSplitter.Panel1.Controls.Add(Me.FormatComboBox)
-        Me.LowerSplitter.Panel1.Controls.Add(Me.CancelButton)
+        Me.LowerSplitter.Panel1.Controls.Add(Me.AudioPropertiesButton)
         Me.LowerSplitter.Panel1.Controls.Add(Me.OutputTextBox)
         Me.LowerSplitter.Panel1.Controls.Add(Me.SearchTextBox)
         Me.LowerSplitter.Panel1.Controls.Add(Me.OkButton)
@@ -744,15 +744,15 @@ Partial Class frmOpenPDF
         Me.FormatComboBox.Text = "00"
         Me.FormatComboBox.Visible = False
         '
-        'CancelButton
+        'AudioPropertiesButton
         '
-        Me.CancelButton.Location = New System.Drawing.Point(23, 113)
-        Me.CancelButton.Name = "Btnaudiotry"
-        Me.CancelButton.Size = New System.Drawing.Size(138, 22)
-        Me.CancelButton.TabIndex = 24
-        Me.CancelButton.Text = "Get Audio File Properties"
-        Me.CancelButton.UseVisualStyleBackColor = True
-        Me.CancelButton.Visible = False
+        Me.AudioPropertiesButton.Location = New System.Drawing.Point(23, 113)
+        Me.AudioPropertiesButton.Name = "Btnaudiotry"
+        Me.AudioPropertiesButton.Size = New System.Drawing.Size(138, 22)
+        Me.AudioPropertiesButton.TabIndex = 24
+        Me.AudioPropertiesButton.Text = "Get Audio File Properties"
+        Me.AudioPropertiesButton.UseVisualStyleBackColor = True
+        Me.AudioPropertiesButton.Visible = False
         '
         'OutputTextBox
         '

@@ -56,7 +56,7 @@ Partial Class frmRecordingEditor
         Me.InsertLineMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.InsertNextLineMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MainSplitter = New System.Windows.Forms.SplitContainer
-        Me.CancelButton = New System.Windows.Forms.Button
+        Me.ReloadGridButton = New System.Windows.Forms.Button
         Me.PageViewer = New Atalasoft.Imaging.WinControls.WorkspaceViewer
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.InfoGroup.SuspendLayout()
@@ -344,7 +344,7 @@ Partial Class frmRecordingEditor
         'MainSplitter.Panel1
         '
         Me.MainSplitter.Panel1.Controls.Add(Me.EntriesGrid)
-        Me.MainSplitter.Panel1.Controls.Add(Me.CancelButton)
+        Me.MainSplitter.Panel1.Controls.Add(Me.ReloadGridButton)
         '
         'MainSplitter.Panel2
         '
@@ -353,16 +353,16 @@ Partial Class frmRecordingEditor
         Me.MainSplitter.SplitterDistance = 352
         Me.MainSplitter.TabIndex = 20
         '
-        'CancelButton
+        'ReloadGridButton
         '
-        Me.CancelButton.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.CancelButton.Location = New System.Drawing.Point(0, 460)
-        Me.CancelButton.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
-        Me.CancelButton.Name = "Button2"
-        Me.CancelButton.Size = New System.Drawing.Size(352, 40)
-        Me.CancelButton.TabIndex = 20
-        Me.CancelButton.Text = "Reload Grid"
-        Me.CancelButton.UseVisualStyleBackColor = True
+        Me.ReloadGridButton.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.ReloadGridButton.Location = New System.Drawing.Point(0, 460)
+        Me.ReloadGridButton.Margin = New System.Windows.Forms.Padding(2, 2, 2, 2)
+        Me.ReloadGridButton.Name = "Button2"
+        Me.ReloadGridButton.Size = New System.Drawing.Size(352, 40)
+        Me.ReloadGridButton.TabIndex = 20
+        Me.ReloadGridButton.Text = "Reload Grid"
+        Me.ReloadGridButton.UseVisualStyleBackColor = True
         '
         'PageViewer
         '
@@ -444,6 +444,6 @@ Partial Class frmRecordingEditor
     Friend WithEvents InsertNextLineMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ApplySecondsButton As System.Windows.Forms.Button
     Friend WithEvents SecondsToAddBox As System.Windows.Forms.TextBox
-    Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
+    Friend WithEvents ReloadGridButton As System.Windows.Forms.Button
 End Class
 End Namespace

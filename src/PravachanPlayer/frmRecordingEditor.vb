@@ -438,7 +438,7 @@ Partial Public Class frmRecordingEditor
         Me.Close()
     End Sub
 
-    Private Sub lineUpDown(pageCount As Integer)
+    Private Sub lineUpDown(yOffset As Integer)
 
         If Me.EntriesGrid.CurrentRow Is Nothing Then Exit Sub
 
@@ -446,8 +446,8 @@ Partial Public Class frmRecordingEditor
 
         ' Both y values move by the same amount. Positive amounts move the drawn line down the
         ' image.
-        Me.EntriesGrid.CurrentRow.Cells(App.ConfigValues.timeCodePageNumber).Value += pageCount
-        Me.EntriesGrid.CurrentRow.Cells(App.ConfigValues.linePosition).Value += pageCount
+        Me.EntriesGrid.CurrentRow.Cells(App.ConfigValues.timeCodePageNumber).Value += yOffset
+        Me.EntriesGrid.CurrentRow.Cells(App.ConfigValues.linePosition).Value += yOffset
 
         Me.EntriesGrid.Refresh()
         LinesButton_Click(Nothing, Nothing)

@@ -25,20 +25,20 @@ Partial Class frmVolume
     Private Sub InitializeComponent()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel
         Me.CancelBtn = New System.Windows.Forms.Button
-        Me.trackBar5 = New System.Windows.Forms.TrackBar
+        Me.TrebleTrackBar = New System.Windows.Forms.TrackBar
         Me.Label7 = New System.Windows.Forms.Label
-        Me.trackBar4 = New System.Windows.Forms.TrackBar
+        Me.BassTrackBar = New System.Windows.Forms.TrackBar
         Me.Label8 = New System.Windows.Forms.Label
         Me.label2 = New System.Windows.Forms.Label
-        Me.trackBar3 = New System.Windows.Forms.TrackBar
+        Me.VolumeTrackBar = New System.Windows.Forms.TrackBar
         Me.label1 = New System.Windows.Forms.Label
-        Me.trackBar2 = New System.Windows.Forms.TrackBar
+        Me.BalanceTrackBar = New System.Windows.Forms.TrackBar
         Me.LaunchButton = New System.Windows.Forms.Button
         Me.TableLayoutPanel1.SuspendLayout()
-        CType(Me.trackBar5, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.trackBar4, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.trackBar3, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.trackBar2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TrebleTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BassTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.VolumeTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.BalanceTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'TableLayoutPanel1
@@ -66,16 +66,16 @@ Partial Class frmVolume
         Me.CancelBtn.TabIndex = 1
         Me.CancelBtn.Text = "&Cancel"
         '
-        'trackBar5
+        'TrebleTrackBar
         '
-        Me.trackBar5.Location = New System.Drawing.Point(409, 75)
-        Me.trackBar5.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.trackBar5.Maximum = 1000
-        Me.trackBar5.Name = "trackBar5"
-        Me.trackBar5.Orientation = System.Windows.Forms.Orientation.Vertical
-        Me.trackBar5.Size = New System.Drawing.Size(56, 129)
-        Me.trackBar5.TabIndex = 72
-        Me.trackBar5.Value = 1000
+        Me.TrebleTrackBar.Location = New System.Drawing.Point(409, 75)
+        Me.TrebleTrackBar.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.TrebleTrackBar.Maximum = 1000
+        Me.TrebleTrackBar.Name = "trackBar5"
+        Me.TrebleTrackBar.Orientation = System.Windows.Forms.Orientation.Vertical
+        Me.TrebleTrackBar.Size = New System.Drawing.Size(56, 129)
+        Me.TrebleTrackBar.TabIndex = 72
+        Me.TrebleTrackBar.Value = 1000
         '
         'Label7
         '
@@ -87,16 +87,16 @@ Partial Class frmVolume
         Me.Label7.TabIndex = 74
         Me.Label7.Text = "Treble"
         '
-        'trackBar4
+        'BassTrackBar
         '
-        Me.trackBar4.Location = New System.Drawing.Point(337, 75)
-        Me.trackBar4.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.trackBar4.Maximum = 1000
-        Me.trackBar4.Name = "trackBar4"
-        Me.trackBar4.Orientation = System.Windows.Forms.Orientation.Vertical
-        Me.trackBar4.Size = New System.Drawing.Size(56, 129)
-        Me.trackBar4.TabIndex = 71
-        Me.trackBar4.Value = 1000
+        Me.BassTrackBar.Location = New System.Drawing.Point(337, 75)
+        Me.BassTrackBar.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.BassTrackBar.Maximum = 1000
+        Me.BassTrackBar.Name = "trackBar4"
+        Me.BassTrackBar.Orientation = System.Windows.Forms.Orientation.Vertical
+        Me.BassTrackBar.Size = New System.Drawing.Size(56, 129)
+        Me.BassTrackBar.TabIndex = 71
+        Me.BassTrackBar.Value = 1000
         '
         'Label8
         '
@@ -118,15 +118,15 @@ Partial Class frmVolume
         Me.label2.TabIndex = 78
         Me.label2.Text = "Volume"
         '
-        'trackBar3
+        'VolumeTrackBar
         '
-        Me.trackBar3.Location = New System.Drawing.Point(43, 59)
-        Me.trackBar3.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.trackBar3.Maximum = 1000
-        Me.trackBar3.Name = "trackBar3"
-        Me.trackBar3.Size = New System.Drawing.Size(264, 56)
-        Me.trackBar3.TabIndex = 77
-        Me.trackBar3.Value = 1000
+        Me.VolumeTrackBar.Location = New System.Drawing.Point(43, 59)
+        Me.VolumeTrackBar.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.VolumeTrackBar.Maximum = 1000
+        Me.VolumeTrackBar.Name = "trackBar3"
+        Me.VolumeTrackBar.Size = New System.Drawing.Size(264, 56)
+        Me.VolumeTrackBar.TabIndex = 77
+        Me.VolumeTrackBar.Value = 1000
         '
         'label1
         '
@@ -138,16 +138,16 @@ Partial Class frmVolume
         Me.label1.TabIndex = 76
         Me.label1.Text = "Balance"
         '
-        'trackBar2
+        'BalanceTrackBar
         '
-        Me.trackBar2.Location = New System.Drawing.Point(100, 139)
-        Me.trackBar2.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.trackBar2.Maximum = 1000
-        Me.trackBar2.Minimum = -1000
-        Me.trackBar2.Name = "trackBar2"
-        Me.trackBar2.Size = New System.Drawing.Size(139, 56)
-        Me.trackBar2.TabIndex = 75
-        Me.trackBar2.TickStyle = System.Windows.Forms.TickStyle.TopLeft
+        Me.BalanceTrackBar.Location = New System.Drawing.Point(100, 139)
+        Me.BalanceTrackBar.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.BalanceTrackBar.Maximum = 1000
+        Me.BalanceTrackBar.Minimum = -1000
+        Me.BalanceTrackBar.Name = "trackBar2"
+        Me.BalanceTrackBar.Size = New System.Drawing.Size(139, 56)
+        Me.BalanceTrackBar.TabIndex = 75
+        Me.BalanceTrackBar.TickStyle = System.Windows.Forms.TickStyle.TopLeft
         '
         'LaunchButton
         '
@@ -168,12 +168,12 @@ Partial Class frmVolume
         Me.ClientSize = New System.Drawing.Size(509, 297)
         Me.Controls.Add(Me.LaunchButton)
         Me.Controls.Add(Me.label2)
-        Me.Controls.Add(Me.trackBar3)
+        Me.Controls.Add(Me.VolumeTrackBar)
         Me.Controls.Add(Me.label1)
-        Me.Controls.Add(Me.trackBar2)
-        Me.Controls.Add(Me.trackBar5)
+        Me.Controls.Add(Me.BalanceTrackBar)
+        Me.Controls.Add(Me.TrebleTrackBar)
         Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.trackBar4)
+        Me.Controls.Add(Me.BassTrackBar)
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -185,24 +185,24 @@ Partial Class frmVolume
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Volume Setting"
         Me.TableLayoutPanel1.ResumeLayout(False)
-        CType(Me.trackBar5, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.trackBar4, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.trackBar3, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.trackBar2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TrebleTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BassTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.VolumeTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BalanceTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents CancelBtn As System.Windows.Forms.Button
-    Private WithEvents trackBar5 As System.Windows.Forms.TrackBar
+    Private WithEvents TrebleTrackBar As System.Windows.Forms.TrackBar
     Private WithEvents Label7 As System.Windows.Forms.Label
-    Private WithEvents trackBar4 As System.Windows.Forms.TrackBar
+    Private WithEvents BassTrackBar As System.Windows.Forms.TrackBar
     Private WithEvents Label8 As System.Windows.Forms.Label
     Private WithEvents label2 As System.Windows.Forms.Label
-    Private WithEvents trackBar3 As System.Windows.Forms.TrackBar
+    Private WithEvents VolumeTrackBar As System.Windows.Forms.TrackBar
     Private WithEvents label1 As System.Windows.Forms.Label
-    Private WithEvents trackBar2 As System.Windows.Forms.TrackBar
+    Private WithEvents BalanceTrackBar As System.Windows.Forms.TrackBar
     Friend WithEvents LaunchButton As System.Windows.Forms.Button
 End Class
 End Namespace

@@ -51,18 +51,18 @@ Public Class frmrecordRecordPlayTimeNaudio
         End If
 
         For k As Integer = 0 To dt1.Rows.Count - 1
-            Dim DspWrtFl As String = dt1.Rows(k).Item("FileTitle").ToString
-            LogBox.AppendText(DspWrtFl & vbCrLf)
+            Dim fileTitle As String = dt1.Rows(k).Item("FileTitle").ToString
+            LogBox.AppendText(fileTitle & vbCrLf)
             ' DoEvents lets the log box repaint during this loop on the UI thread.
             Application.DoEvents()
             ' Doubling apostrophes keeps titles like "Guru's" inside the SQL string literal.
-            atm1.queryString = "Select ColumnAudio from tblspkrAudio where ColumnTitle = '" & DspWrtFl.Replace("'", "''") & "' "
+            atm1.queryString = "Select ColumnAudio from tblspkrAudio where ColumnTitle = '" & fileTitle.Replace("'", "''") & "' "
             Dim b3 As Boolean = atm1.getDataTable(dt2)
 
             ' A title with no row in tblspkrAudio throws here and ends the whole loop.
-            Dim d7() As Byte = CType(dt2.Rows(0).Item("ColumnAudio"), System.Byte())
-            SharedState.TempFilePath = LocalMP3Folder & DspWrtFl
-            File.WriteAllBytes(SharedState.TempFilePath, d7)
+            Dim audioBytes() As Byte = CType(dt2.Rows(0).Item("ColumnAudio"), System.Byte())
+            SharedState.TempFilePath = LocalMP3Folder & fileTitle
+            File.WriteAllBytes(SharedState.TempFilePath, audioBytes)
 
             AudioPlayer.filename = SharedState.TempFilePath
 
@@ -73,20 +73,20 @@ Public Class frmrecordRecordPlayTimeNaudio
             GetMp3duration(AudioPlayer.filename)
 
             ' Only {0} and {3} are used. The played time goes in whole seconds, so 3:25 writes 205.
-            Dim tmeTime As String = String.Format("Update tbspkrAudioTime set " & _
+            Dim updateQuery As String = String.Format("Update tbspkrAudioTime set " & _
                 " ColumnAudioTime = {0}  " & _
-                " where ColumnAudioMarker = '{3}'", CInt(mp3played.TotalSeconds), CInt(mp3total.TotalSeconds), SharedState.TimeRemaining.Seconds, DspWrtFl.Replace("'", "''"))
-            atm00.deleteTableRecords = tmeTime
+                " where ColumnAudioMarker = '{3}'", CInt(mp3played.TotalSeconds), CInt(mp3total.TotalSeconds), SharedState.TimeRemaining.Seconds, fileTitle.Replace("'", "''"))
+            atm00.deleteTableRecords = updateQuery
 
             LogBox.AppendText("" & SharedState.TimeRemaining.Seconds.ToString & vbCrLf)
             Application.DoEvents()
 
             AudioPlayer.StopNew()
 
-            tmeTime = String.Format("UPDATE tblspkrAudio " & _
+            updateQuery = String.Format("UPDATE tblspkrAudio " & _
                     " SET ColumnDuration = ColumnDuration - {0} " & _
-                    " WHERE ColumnTitle = '{1}' ", CInt(mp3played.TotalSeconds), DspWrtFl.Replace("'", "''"))
-            atm1.deleteTableRecords = tmeTime
+                    " WHERE ColumnTitle = '{1}' ", CInt(mp3played.TotalSeconds), fileTitle.Replace("'", "''"))
+            atm1.deleteTableRecords = updateQuery
 
             Dim IsClosed1 As Boolean = atm1.CloseDB()
 
@@ -96,18 +96,18 @@ Public Class frmrecordRecordPlayTimeNaudio
 
     End Sub
 
-    Private Sub GetMp3duration(ByVal xx1 As String)
+    Private Sub GetMp3duration(ByVal mp3Path As String)
 
-        Dim FileMp3rRess As Mp3FileReader = Nothing
+        Dim mp3Reader As Mp3FileReader = Nothing
         Try
 
-            If Not System.IO.File.Exists(xx1) Then
-                Dim xx4 As MsgBoxResult = MsgBox("No audio file loaded:" & xx1)
+            If Not System.IO.File.Exists(mp3Path) Then
+                Dim xx4 As MsgBoxResult = MsgBox("No audio file loaded:" & mp3Path)
             End If
             ' get the time of the file
-            FileMp3rRess = New Mp3FileReader(xx1)
-            mp3total = FileMp3rRess.TotalTime
-            FileMp3rRess.Dispose()
+            mp3Reader = New Mp3FileReader(mp3Path)
+            mp3total = mp3Reader.TotalTime
+            mp3Reader.Dispose()
 
             Dim s1() As String = AudioPlayer.durationString().Split(":"c)
             ' durationString is read as "minutes:seconds", so "3:25" becomes 3 min 25 s; a string
@@ -124,8 +124,8 @@ Public Class frmrecordRecordPlayTimeNaudio
             mp3played = TimeSpan.Zero : mp3total = TimeSpan.Zero
 
         Finally
-            If FileMp3rRess IsNot Nothing Then
-                FileMp3rRess.Dispose()
+            If mp3Reader IsNot Nothing Then
+                mp3Reader.Dispose()
             End If
         End Try
 

@@ -11,8 +11,8 @@ Public Class htnLoader
         Dim names = Reflection.Assembly.GetExecutingAssembly().GetManifestResourceNames
 
         ' The match ignores case, and any name containing DISCUTILS takes this branch.
-        Dim TrueDLLname2020 As Boolean = assemblyName.ToUpper.Contains("DISCUTILS")
-        If TrueDLLname2020 Then
+        Dim isDiscUtils As Boolean = assemblyName.ToUpper.Contains("DISCUTILS")
+        If isDiscUtils Then
             Dim tempFilename As String = System.IO.Path.GetTempPath()
             tempFilename &= "DiscUtils.dll"
 
@@ -43,10 +43,10 @@ Public Class htnLoader
         shell = CreateObject("WScript.Shell")
 
         Dim placeToSaveThe_lnk_file As Object = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-        Dim shortcut As Object, con As String = placeToSaveThe_lnk_file & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".lnk"
+        Dim shortcut As Object, shortcutPath As String = placeToSaveThe_lnk_file & "\" & System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) & ".lnk"
         ' An existing shortcut with the same name is never replaced.
-        If System.IO.File.Exists(con) Then Exit Sub
-        shortcut = shell.CreateShortcut(con)
+        If System.IO.File.Exists(shortcutPath) Then Exit Sub
+        shortcut = shell.CreateShortcut(shortcutPath)
         shortcut.TargetPath = Application.ExecutablePath
         shortcut.WorkingDirectory = shell.ExpandEnvironmentStrings(appPath)
         shortcut.WindowStyle = 1

@@ -351,15 +351,15 @@ Public Class modInsertMp3
         Dim amdb2 As New LegacyHelpers.AccessMDBUse
         amdb2.mdbName = SharedState.ConfigDbPath
         For isely As Integer = 0 To dtTSentences.Rows.Count - 1
-            Dim Sentence As String = dtTSentences.Rows(isely)("v_Time").ToString()
+            Dim v_TimeStr As String = dtTSentences.Rows(isely)("v_Time").ToString()
             Dim va_TimeStr As String = dtTSentences.Rows(isely)(S.va_Time).ToString()
 
             ' A time without the separator counts as "00:00" so the split always gives two parts.
-            If Sentence.Length = 0 Or Not Sentence.Contains(S.MinSec_Separator) Then Sentence = "00:00"
+            If v_TimeStr.Length = 0 Or Not v_TimeStr.Contains(S.MinSec_Separator) Then v_TimeStr = "00:00"
             If va_TimeStr.Length = 0 Or Not va_TimeStr.Contains(S.MinSec_Separator) Then va_TimeStr = "00:00"
 
             Dim arrSp() As String
-            arrSp = Sentence.Split(S.MinSec_Separator) 'For Sentence
+            arrSp = v_TimeStr.Split(S.MinSec_Separator) 'For v_Time
             ' Minutes and seconds become total seconds, so "02:30" gives 150.
             Dim time1 As Integer = Val(arrSp(0) * 60) + Val(arrSp(1))
             arrSp = va_TimeStr.Split(S.MinSec_Separator) 'For AVa_Time
@@ -502,14 +502,14 @@ Public Class modInsertMp3
             Exit Sub
         End If
 
-        Dim tTxt() As FileInfo = taud(0).GetFiles("*.mp3")
+        Dim mp3Files() As FileInfo = taud(0).GetFiles("*.mp3")
         ' More than 70 files aborts the run before anything is imported.
-        If tTxt.Length > 70 Then MsgBox("Mp3 files are more than 70 : " & taud(0).FullName) : Exit Sub
+        If mp3Files.Length > 70 Then MsgBox("Mp3 files are more than 70 : " & taud(0).FullName) : Exit Sub
 
         Dim currRow As Integer = 0
-        For itf As Integer = 0 To tTxt.Length - 1
-            Dim AudioName As String = tTxt(itf).Name
-            Dim AudioFilePath As String = tTxt(itf).Directory.Name
+        For itf As Integer = 0 To mp3Files.Length - 1
+            Dim AudioName As String = mp3Files(itf).Name
+            Dim AudioFilePath As String = mp3Files(itf).Directory.Name
             Dim dtTab As New DataTable
             Dim amdb As New LegacyHelpers.AccessMDBUse
             amdb.mdbName = mdfNm1
@@ -529,10 +529,10 @@ Public Class modInsertMp3
             End If
 
             row(B.PDFFilePath) = AudioFilePath
-            row(B.PDFContents) = File.ReadAllBytes(tTxt(itf).FullName)
+            row(B.PDFContents) = File.ReadAllBytes(mp3Files(itf).FullName)
             row(S.AudioFileName) = AudioName
             currRow = currRow + 1
-            SharedState.RichTextLogs(currRow.ToString + ". MP3 imported - " + tTxt(itf).FullName, rtb1, False)
+            SharedState.RichTextLogs(currRow.ToString + ". MP3 imported - " + mp3Files(itf).FullName, rtb1, False)
             ' The counter is raised and logged first, so the 41st file is logged but neither saved
             ' nor renamed. At most 40 files are stored per run.
             If currRow > 40 Then
@@ -544,7 +544,7 @@ Public Class modInsertMp3
             amdb.CloseDB()
             Threading.Thread.Sleep(1000)
             ' The file is renamed only after its row has been written.
-            tTxt(itf).MoveTo(Path.ChangeExtension(tTxt(itf).FullName, ".mp3_del"))
+            mp3Files(itf).MoveTo(Path.ChangeExtension(mp3Files(itf).FullName, ".mp3_del"))
 
         Next
         ' The final log number is one past the last file counted.
