@@ -93,8 +93,7 @@ Public Class ElvaroMDBUse
     End Sub
 
     Function getColLocal(ByVal mdfNameOnLocal As String) As String
-        getColLocal = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + mdfNameOnLocal + ";Jet OLEDB:Database Password=" + Me.mdbPW
-        Return getColLocal
+        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + mdfNameOnLocal + ";Jet OLEDB:Database Password=" + Me.mdbPW
     End Function
 
     ''' <summary>
@@ -305,7 +304,7 @@ Public Class ElvaroMDBUse
 
         Try
             cb.RefreshSchema()
-            Dim i As Integer = da.Fill(_dataSet, tblNm)
+            da.Fill(_dataSet, tblNm)
             cb.RefreshSchema()
         Catch ex As Exception
             Dim errMessage As String = ""
@@ -341,7 +340,7 @@ Public Class ElvaroMDBUse
         da.SelectCommand.CommandTimeout = ConnectionCmdTimeout
         Try
             cb.RefreshSchema()
-            Dim i As Integer = da.Fill(_dataSet, "TBL")
+            da.Fill(_dataSet, "TBL")
             cb.RefreshSchema()
         Catch ex As Exception
             If wannaShowMsg Then ex.exMessage()

@@ -14,13 +14,12 @@ Public Class frm60MinutesCorr
         Dim dbAccess As New App.LegacyHelpers.AccessMDBUse
         dbAccess.mdbName = PATH
         ' The column must exist before this copy, so AlterTable1 has to run first.
-        Dim qryupdt As String = "UPDATE " & COLNAME & " SET SNOTEMPCORR= SNO"
-        dbAccess.updateTableRecords = qryupdt
+        dbAccess.updateTableRecords = "UPDATE " & COLNAME & " SET SNOTEMPCORR= SNO"
         Dim dbAccess1 As New App.LegacyHelpers.AccessMDBUse
         dbAccess1.mdbName = PATH
         Dim dt As New DataTable
         dbAccess.queryString = "Select * From " & COLNAME & " where SNOTEMPCORR<>'' Order By SNO"
-        Dim ret As Boolean = dbAccess.getDataTable(dt)
+        dbAccess.getDataTable(dt)
         If dt.Rows.Count = 0 Then
             Exit Sub
         End If
@@ -31,14 +30,14 @@ Public Class frm60MinutesCorr
             dbAccess1.queryString = "Select * From tblARELATIVEINFO where " & COLNAME & "='" & _
                       dt.Rows(snoi)("SNO").ToString.Replace("'", "''") & "' ORDER BY SERIESNO,PRATHAMIKNO"
 
-            ret = dbAccess1.getDataTable(dtsearch)
+            dbAccess1.getDataTable(dtsearch)
             LogBox.AppendText(vbCrLf)
             ' Lets the log box repaint during the long loop.
             Application.DoEvents()
             For i As Integer = 0 To dtsearch.Rows.Count - 1
                 ADD60Minutes(60, dtsearch.Rows(i))
             Next
-            ret = dbAccess1.updateTable(dtsearch)
+            dbAccess1.updateTable(dtsearch)
         Next
 
     End Sub

@@ -62,13 +62,11 @@ Public Class frmAutoEnhance
                 Application.DoEvents()
 
             Catch ex As Exception
-                Dim iii As MsgBoxResult
-                iii = MsgBox(ex.ToString)
+                MsgBox(ex.ToString)
             End Try
         Next
-        Dim i As MsgBoxResult
 
-        i = MsgBox("PROCESS COMPLETE", MsgBoxStyle.OkOnly)
+        MsgBox("PROCESS COMPLETE", MsgBoxStyle.OkOnly)
     End Sub
 
     Private Sub btnStart_Click(sender As Object, e As EventArgs) Handles _btnStart.Click

@@ -29,8 +29,7 @@ Namespace PravachanPlayer
         Private Function GetAudioFile(ByVal shabad As String) As String
             Dim fname As String = Path.GetFileName(shabad.ToUpper)
             SharedState.MainDb.queryString = "select AudioDataId,maxNo,waveFileName from AudioData where UCase(TrackTitle)='" & fname.Replace("'", "''") & "' or UCase(WaveFileName)='" & fname.Replace("'", "''") & "'"
-            Dim retVal As Boolean
-            retVal = SharedState.MainDb.getDataTable(SharedState.ResultTable)
+            SharedState.MainDb.getDataTable(SharedState.ResultTable)
             If SharedState.ResultTable.Rows.Count = 0 Then
                 MsgBox("File Not found in table " & shabad)
                 Return ""
@@ -56,7 +55,7 @@ Namespace PravachanPlayer
             maxNo = CInt(SharedState.ResultTable.Rows(0).Item("maxNo"))
 
             SharedState.MainDb.queryString = "" & maxNo
-            retVal = SharedState.MainDb.getDataTable(SharedState.ResultTable)
+            SharedState.MainDb.getDataTable(SharedState.ResultTable)
             If SharedState.ResultTable.Rows.Count = 0 Then
                 MsgBox("" & maxNo)
             End If
@@ -89,7 +88,7 @@ Namespace PravachanPlayer
             elvaroDB = New ElvaroMDBUse(SharedState.ConfigDbPath, "<db-user>", "<db-password>")
             elvaroDB.queryString = "SELECT * FROM autoPlay"
 
-            Dim retVal As Boolean = elvaroDB.getDataTable(True)
+            elvaroDB.getDataTable(True)
             ' The grid is bound to elvaroDB.dt, so rows added to that table are the ones
             ' updateTable writes back.
             ResultsGrid.DataSource = elvaroDB.dt
@@ -100,7 +99,7 @@ Namespace PravachanPlayer
                 dtDayArti = Nothing
                 dtDayArti = New DataTable
                 SharedState.MainDb.queryString = "SELECT dayName, dayid from dayList"
-                retVal = SharedState.MainDb.getDataTable(dtDayArti)
+                SharedState.MainDb.getDataTable(dtDayArti)
 
                 dtDependant = Nothing
                 dtDependant = New DataTable
@@ -193,8 +192,7 @@ Namespace PravachanPlayer
             ShowButton.Enabled = True
         End Sub
         Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
-            Dim retVal As Boolean
-            retVal = elvaroDB.updateTable(True)
+            elvaroDB.updateTable(True)
             elvaroDB.CloseDB()
 
 

@@ -100,7 +100,7 @@ Public Class frmCopyFiles
             Dim fiTarget As New FileInfo(targetFile)
             If fiSource.Length <> fiTarget.Length Then
                 ' file size not same
-                Dim ret As MsgBoxResult = MsgBox("Copy Failed." & vbCrLf & vbCrLf & "Copy Source File """ & sourceFile & """ to a File """ & targetFile & """ Failed.", MsgBoxStyle.Critical, "Copy Error")
+                MsgBox("Copy Failed." & vbCrLf & vbCrLf & "Copy Source File """ & sourceFile & """ to a File """ & targetFile & """ Failed.", MsgBoxStyle.Critical, "Copy Error")
                 End
             End If
         Else

@@ -12,17 +12,15 @@ Public Class frmEncryptAll
 
         Dim mdb As New ElvaroMDBUse(mdbFullPath, "YOUR_DB_USER", "YOUR_DB_PASSWORD")
         mdb.AlterTable1(tableName, "NEW_COL", "number")
-        Dim x As Boolean = mdb.CloseDB()
+        mdb.CloseDB()
 
 
         Dim mdbPath As New App.LegacyHelpers.AccessMDBUse
         mdbPath.mdbName = mdbFullPath
 
-        Dim update1 As String = "update " & tableName & " set NEW_COL = NULL"
+        mdbPath.updateTableRecords = "update " & tableName & " set NEW_COL = NULL"
 
-        mdbPath.updateTableRecords = update1
-
-        Dim y As MsgBoxResult = MsgBox("Task Completed", MsgBoxStyle.OkOnly)
+        MsgBox("Task Completed", MsgBoxStyle.OkOnly)
 
     End Sub
     Private Sub storeVerseHashes(ByVal mdbFullPath As String)
@@ -38,13 +36,13 @@ Public Class frmEncryptAll
         Dim dt As New DataTable
         ' val() sorts BAHI_NO numerically, so "10" comes after "9".
         mdbPath1.queryString = "select SERIES_NO , BAHI_NO from TEMP order by val(BAHI_NO)"
-        Dim y As Boolean = mdbPath1.getDataTable(dt)
+        mdbPath1.getDataTable(dt)
         ' An empty Temp table leaves the added columns in place with no updates.
         If dt.Rows.Count = 0 Then mdb.CloseDB() : Exit Sub
         Dim dt2 As New DataTable
         For i = 0 To dt.Rows.Count - 1
             mdbPath2.queryString = "select Verse_Number from Album1 where BAHI_NO = " & dt.Rows(i).Item("BAHI_NO").ToString
-            Dim x As Boolean = mdbPath2.getDataTable(dt2)
+            mdbPath2.getDataTable(dt2)
             LogBox.AppendText("SELECTING ")
             ' Lets the log box repaint while this loop runs on the UI thread.
             Application.DoEvents()
@@ -52,7 +50,7 @@ Public Class frmEncryptAll
             ' caller's Catch reports it, and processing moves to the next file.
             Dim md5Hash As String = GetHash(CType(dt2.Rows(0).Item("Verse_Number"), Byte()))
             Dim q1 As String = "UPDATE  Temp SET SERIES_NO = '" & md5Hash & "'   where BAHI_NO = " & dt.Rows(i).Item("BAHI_NO").ToString()
-            Dim z As Integer = mdb.del_Update_TableRecords(q1, True)
+            mdb.del_Update_TableRecords(q1, True)
         Next
         mdb.CloseDB()
     End Sub
@@ -110,10 +108,10 @@ Public Class frmEncryptAll
                 LogBox.AppendText(vbLf & "  ######################################  " & vbLf)
                 Application.DoEvents()
             Catch ex As Exception
-                Dim x As MsgBoxResult = MsgBox(ex.ToString, MsgBoxStyle.OkOnly)
+                MsgBox(ex.ToString, MsgBoxStyle.OkOnly)
             End Try
         Next
-        Dim y As MsgBoxResult = MsgBox("Task Completed", MsgBoxStyle.OkOnly)
+        MsgBox("Task Completed", MsgBoxStyle.OkOnly)
     End Sub
     ''' <summary>
     ''' MD5 gives 16 bytes, and "X2" turns each into two upper-case hex digits, so the result is a

@@ -62,9 +62,8 @@ Public Class frmInsLeftAndRightMargin
             tmd.AlterTable1(App.ConfigValues.BookID, "BottomMargins", "int")
             ' Doubling "]" keeps the book ID inside one bracketed table name; sorting by PageNo
             ' keeps row order in page order.
-            Dim sqlStr As String = "SELECT PageNo,ImageData,TopMargins,BottomMargins FROM " & "[" & Replace(App.ConfigValues.BookID, "]", "]]") & "]" & " order by PageNo"
-            tmd.queryString = sqlStr
-            Dim b As Boolean = tmd.getDataTable(True)
+            tmd.queryString = "SELECT PageNo,ImageData,TopMargins,BottomMargins FROM " & "[" & Replace(App.ConfigValues.BookID, "]", "]]") & "]" & " order by PageNo"
+            tmd.getDataTable(True)
         Catch ex As Exception
             App.ExceptionMessageBox.exMessage(ex)
         End Try
@@ -133,7 +132,7 @@ Public Class frmInsLeftAndRightMargin
         ' TopMargins holds the left margin and BottomMargins the content width.
         dr("TopMargins") = Val(LeftMarginTextBox.Text)
         dr("BottomMargins") = Val(WidthTextBox.Text)
-        Dim b As Boolean = tmd.updateTable(True)
+        tmd.updateTable(True)
         tmd.dt.AcceptChanges()
         Dim cr As New Atalasoft.Imaging.ImageProcessing.CropCommand
         cr.CropRect = New Rectangle(Val(LeftMarginTextBox.Text), 0, Val(WidthTextBox.Text), ImgEdit1.Image.Height)

@@ -43,7 +43,7 @@ Public Class frmListOfPravachans
         SharedState.MainDb.queryString = "select * from " & tblName & strWhere & " order by " & sortOrder
 
         Dim dataTable As New DataTable
-        Dim b = SharedState.MainDb.getDataTable(dataTable)
+        SharedState.MainDb.getDataTable(dataTable)
         comboboxName.DataSource = dataTable
         comboboxName.DisplayMember = strDisplayMember
         comboboxName.ValueMember = strValueMember
@@ -68,7 +68,7 @@ Public Class frmListOfPravachans
         End If
 
 
-        Dim b = SharedState.MainDb.getDataTable(TblPravachanData_Entry)
+        SharedState.MainDb.getDataTable(TblPravachanData_Entry)
         Me.PravachanGrid.DataSource = TblPravachanData_Entry
 
         ' This throws if the query returns no pravachanNo column.
@@ -150,7 +150,7 @@ Public Class frmListOfPravachans
         SharedState.MainDb.queryString = qry
 
         SharedState.TempTable.Clear()
-        Dim b = SharedState.MainDb.getDataTable(SharedState.TempTable)
+        SharedState.MainDb.getDataTable(SharedState.TempTable)
 
         ' TempTable is shared by all three grids of the main window.
         SharedState.MainWindow.FilterComboBox.DataSource = SharedState.TempTable

@@ -21,7 +21,7 @@ Partial Public Class frmRecordingEditor
             PageViewer.AutoZoom = Atalasoft.Imaging.WinControls.AutoZoomMode.None
             PageViewer.Zoom = Val(ZoomPosBox.Text)
         Catch ex As Exception
-            Dim d As MsgBoxResult = MsgBox(ex.Message)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -30,12 +30,10 @@ Partial Public Class frmRecordingEditor
     Private Function GetMaxId() As Integer
         _MaxID.queryString = "SELECT MAX(ID) FROM " & App.ConfigValues.tbl_AudioTracking
 
-        Dim bSucc As Boolean = _MaxID.getDataTable(True)
+        _MaxID.getDataTable(True)
 
         ' On an empty table MAX returns NULL, and this cast throws.
-        Dim iMaxID As Integer = CType(_MaxID.dt.Rows(0).Item(0), Integer)
-
-        Return iMaxID
+        Return CType(_MaxID.dt.Rows(0).Item(0), Integer)
     End Function
 
     Private Sub setComboBoxes()
@@ -68,7 +66,7 @@ Partial Public Class frmRecordingEditor
 
         _Audio_Tracking_Details_OPENPDF.queryString = "SELECT " & App.ConfigValues.pageNumber & ", " & App.ConfigValues.shastraName & ", " & App.ConfigValues.timeCodePageNumber & ", " & App.ConfigValues.shastraNameInMp3Tags & ", " & App.ConfigValues.DetailedTime & ", " & App.ConfigValues.linePosition & ", " & App.ConfigValues.ObjectId & ", " & App.ConfigValues.min & ", " & App.ConfigValues.time & " FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & getMp3FileNameCriteria() & ";"
 
-        Dim b As Boolean = _Audio_Tracking_Details_OPENPDF.getDataTable(True)
+        _Audio_Tracking_Details_OPENPDF.getDataTable(True)
         AddHandler _Audio_Tracking_Details_OPENPDF.dt.ColumnChanged, AddressOf Me.dt_ColumnChanged
 
         Me.EntriesGrid.DataSource = _Audio_Tracking_Details_OPENPDF.dt
@@ -86,7 +84,7 @@ Partial Public Class frmRecordingEditor
     End Sub
 
     Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
-        Dim b As Boolean = _Audio_Tracking_Details_OPENPDF.updateTableOverwriteChanges("")
+        _Audio_Tracking_Details_OPENPDF.updateTableOverwriteChanges("")
         ' Rebuilds the grid from the database after the write, and the cleanup deletes run again.
         setComboBoxes()
 
@@ -96,8 +94,7 @@ Partial Public Class frmRecordingEditor
         ' Only the file name is matched, not its folder. Quotes are doubled for the SQL literal,
         ' so a'b.mp3 becomes 'a''b.mp3'. The surrounding spaces let the result follow WHERE or AND
         ' directly.
-        Dim s As String = " " & App.ConfigValues.mp3FileName & "='" & Replace(System.IO.Path.GetFileName(strMP3FileName), "'", "''") & "' "
-        Return s
+        Return " " & App.ConfigValues.mp3FileName & "='" & Replace(System.IO.Path.GetFileName(strMP3FileName), "'", "''") & "' "
     End Function
 
     ''' <summary>
@@ -108,10 +105,10 @@ Partial Public Class frmRecordingEditor
         Dim _Audio_Tracking_ As New ElvaroMDBUse(App.SharedState.FoundFilePath, App.ConfigValues.tbl_AudioTracking)
         Dim _tempTbl As New ElvaroMDBUse(App.SharedState.FoundFilePath, App.ConfigValues.tbl_AudioTracking)
         ' Rows whose name is NULL rather than empty do not match ='' and are kept.
-        Dim i As Integer = _Audio_Tracking_.del_Update_TableRecords("DELETE FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & App.ConfigValues.shastraName & "='' AND " & getMp3FileNameCriteria(), True)
+        _Audio_Tracking_.del_Update_TableRecords("DELETE FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & App.ConfigValues.shastraName & "='' AND " & getMp3FileNameCriteria(), True)
 
         _Audio_Tracking_.queryString = "SELECT * FROM " & App.ConfigValues.tbl_AudioTracking & " WHERE " & App.ConfigValues.shastraName & "='' AND " & getMp3FileNameCriteria()
-        Dim b As Boolean = _Audio_Tracking_.getDataTable(True)
+        _Audio_Tracking_.getDataTable(True)
 
         If _Audio_Tracking_.dt.Rows.Count > 0 Then
             MsgBox("Deleted Rows: " & _Audio_Tracking_.dt.Rows.Count.ToString)
@@ -134,7 +131,7 @@ Partial Public Class frmRecordingEditor
             MsgBox("Rows Exported TO DB")
         End If
         If _Audio_Tracking_.del_Update_TableRecords("UPDATE " & App.ConfigValues.tbl_AudioTracking & " SET " & App.ConfigValues.shastraName & "=" & App.ConfigValues.shastraName & " WHERE " & App.ConfigValues.shastraName & "=''", True) > 0 Then
-            Dim d As MsgBoxResult = MsgBox("Rows Exported"", Deleted Rows Again")
+            MsgBox("Rows Exported"", Deleted Rows Again")
         End If
     End Sub
 
@@ -243,7 +240,7 @@ Partial Public Class frmRecordingEditor
 
             Dim s As String = ""
             s = ex.Message.ToUpper.Replace("VULNERABLE UPDATE", "ꦩꦼꦲꦤ꧀ꦢꦸꦫ꧀?")
-            Dim d As MsgBoxResult = MsgBox(s)
+            MsgBox(s)
 
         End Try
     End Sub
@@ -295,7 +292,7 @@ Partial Public Class frmRecordingEditor
                 prevPageNumer = Val(Me.EntriesGrid.Rows(currentSerialNo).Cells(App.ConfigValues.timeCodePageNumber).Value.ToString)
                 prevtext = Me.EntriesGrid.Rows(currentSerialNo).Cells(App.ConfigValues.shastraNameInMp3Tags).Value.ToString
                 Me.pageCanvas.DrawLine(New Point(0, prevPageNumer), New Point(Me.PageViewer.Image.Width, prevPageNumer), New Atalasoft.Imaging.Drawing.AtalaPen(currentTextColor, 6))
-                Dim szTxt As System.Drawing.Size = Me.pageCanvas.DrawText(prevtext, New Drawing.Point(0, prevPageNumer - 30), New Font("Vrinda", 22), New Atalasoft.Imaging.Drawing.SolidFill(Drawing.Color.Red))
+                Me.pageCanvas.DrawText(prevtext, New Drawing.Point(0, prevPageNumer - 30), New Font("Vrinda", 22), New Atalasoft.Imaging.Drawing.SolidFill(Drawing.Color.Red))
             End If
 
             currentSerialNo += 1
@@ -348,7 +345,7 @@ Partial Public Class frmRecordingEditor
         ' A Windows Forms Timer rejects an Interval below 1, so a zero or negative clip length
         ' stops here, for example when the next row's time is not later.
         If l < 1 Then
-            Dim d As MsgBoxResult = MsgBox("Length of the mp3 clip is less than 1 milisec. can't play!")
+            MsgBox("Length of the mp3 clip is less than 1 milisec. can't play!")
             Return
         End If
         Timer1.Interval = l
@@ -432,8 +429,8 @@ Partial Public Class frmRecordingEditor
         ' Writes and closes the database only when the table has pending changes. The form closes
         ' either way.
         If Not _Audio_Tracking_Details_OPENPDF.dt.GetChanges Is Nothing Then
-            Dim b As Boolean = _Audio_Tracking_Details_OPENPDF.updateTableOverwriteChanges("")
-            Dim c As Boolean = _Audio_Tracking_Details_OPENPDF.CloseDB()
+            _Audio_Tracking_Details_OPENPDF.updateTableOverwriteChanges("")
+            _Audio_Tracking_Details_OPENPDF.CloseDB()
         End If
         Me.Close()
     End Sub
@@ -454,7 +451,7 @@ Partial Public Class frmRecordingEditor
         Application.DoEvents()
         ' Redrawing hides and reshows columns, which can move the current cell, so it is put back.
         Me.EntriesGrid.CurrentCell = currentCell
-        Dim b3 As Boolean = Me.EntriesGrid.Focus
+        Me.EntriesGrid.Focus()
     End Sub
 
     Private Sub LineUpMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LineUpMenuItem.Click
@@ -481,7 +478,7 @@ Partial Public Class frmRecordingEditor
             newDr(iOldCols) = oldDr(iOldCols)
         Next
 
-        Dim MaxId As Integer = Me.GetMaxId
+        Me.GetMaxId()
         ' Left null so that the copy does not carry the source row's id.
         newDr(App.ConfigValues.ObjectId) = DBNull.Value
         ' Each step moves the copy by 40 pixels and 5 s. With -1, a row at y 400 and "03:10" gives
@@ -492,7 +489,7 @@ Partial Public Class frmRecordingEditor
 
         Me._Audio_Tracking_Details_OPENPDF.dt.Rows.Add(newDr)
         ' The new row is written immediately instead of waiting for Save.
-        Dim bRes = _Audio_Tracking_Details_OPENPDF.updateTableOverwriteChanges("")
+        _Audio_Tracking_Details_OPENPDF.updateTableOverwriteChanges("")
         Me.EntriesGrid.Refresh()
         Call Me.RepaintButton_Click(Nothing, Nothing)
 
@@ -504,7 +501,7 @@ Partial Public Class frmRecordingEditor
 
     Private Sub ApplySecondsButton_Click(sender As System.Object, e As System.EventArgs) Handles ApplySecondsButton.Click
         If Me.EntriesGrid.CurrentRow Is Nothing Then
-            Dim d As MsgBoxResult = MsgBox("Widen the window to show the last column to type the +/- time of the snippet starting from 0 minute")
+            MsgBox("Widen the window to show the last column to type the +/- time of the snippet starting from 0 minute")
             Exit Sub
         End If
         Dim iPlusTime As Integer = Val(Me.SecondsToAddBox.Text)
@@ -519,7 +516,7 @@ Partial Public Class frmRecordingEditor
         ' Reloads from the database so the grid shows what the UPDATEs wrote.
         queryPages()
 
-        Dim d1 As MsgBoxResult = MsgBox("Updated")
+        MsgBox("Updated")
 
     End Sub
 
@@ -569,7 +566,7 @@ Partial Public Class frmRecordingEditor
 
             Dim sQ As String = "UPDATE " & App.ConfigValues.tbl_AudioTracking + " Set " & App.ConfigValues.shastraNameInMp3Tags & "='" & strNewTime & "' WHERE " & App.ConfigValues.shastraNameInMp3Tags & "='" & strOldTime & "' AND " & getMp3FileNameCriteria()
 
-            Dim iRes As Integer = _Audio_Tracking_Details_OPENPDF.del_Update_TableRecords(sQ, True)
+            _Audio_Tracking_Details_OPENPDF.del_Update_TableRecords(sQ, True)
         Next
     End Sub
 

@@ -52,7 +52,7 @@ Public Class frmVolume
 
             Dim NewPro As New System.Diagnostics.Process
             NewPro.StartInfo.FileName = LaunchToolPath
-            Dim x As Boolean = NewPro.Start()
+            NewPro.Start()
             ' WaitForExit blocks the UI thread, so this dialog stays unresponsive until the
             ' launched tool closes. Because the designer gives LaunchButton a Cancel DialogResult,
             ' the dialog then closes too.

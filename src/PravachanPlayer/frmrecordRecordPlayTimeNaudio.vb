@@ -26,7 +26,7 @@ Public Class frmrecordRecordPlayTimeNaudio
 
         Dim TMU As New ElvaroMDBUse(mdfNm1, "", "")
         TMU.AlterTable1("tbspkrAudioTime", "ColumnAudioTime", "int")
-        Dim IsClosed As Boolean = TMU.CloseDB()
+        TMU.CloseDB()
 
         Dim atm1 As New LegacyHelpers.AccessMDBUse
         atm1.mdbName = mdfNm1
@@ -37,7 +37,7 @@ Public Class frmrecordRecordPlayTimeNaudio
         ' still logged.
         Try
             atm1.queryString = "Select * from tblTmplList  "
-            Dim b1 As Boolean = atm1.getDataTable(dt1)
+            atm1.getDataTable(dt1)
         Catch ex As Exception
             ExceptionMessageBox.exMessage(ex)
         End Try
@@ -57,7 +57,7 @@ Public Class frmrecordRecordPlayTimeNaudio
             Application.DoEvents()
             ' Doubling apostrophes keeps titles like "Guru's" inside the SQL string literal.
             atm1.queryString = "Select ColumnAudio from tblspkrAudio where ColumnTitle = '" & fileTitle.Replace("'", "''") & "' "
-            Dim b3 As Boolean = atm1.getDataTable(dt2)
+            atm1.getDataTable(dt2)
 
             ' A title with no row in tblspkrAudio throws here and ends the whole loop.
             Dim audioBytes() As Byte = CType(dt2.Rows(0).Item("ColumnAudio"), System.Byte())
@@ -66,8 +66,7 @@ Public Class frmrecordRecordPlayTimeNaudio
 
             AudioPlayer.filename = SharedState.TempFilePath
 
-            Dim openIsTrue As Boolean
-            openIsTrue = AudioPlayer.Open(AudioPlayer.filename)
+            AudioPlayer.Open(AudioPlayer.filename)
             AudioPlayer.Play()
 
             GetMp3duration(AudioPlayer.filename)
@@ -88,7 +87,7 @@ Public Class frmrecordRecordPlayTimeNaudio
                     " WHERE ColumnTitle = '{1}' ", CInt(mp3played.TotalSeconds), fileTitle.Replace("'", "''"))
             atm1.deleteTableRecords = updateQuery
 
-            Dim IsClosed1 As Boolean = atm1.CloseDB()
+            atm1.CloseDB()
 
         Next
 
@@ -102,7 +101,7 @@ Public Class frmrecordRecordPlayTimeNaudio
         Try
 
             If Not System.IO.File.Exists(mp3Path) Then
-                Dim xx4 As MsgBoxResult = MsgBox("No audio file loaded:" & mp3Path)
+                MsgBox("No audio file loaded:" & mp3Path)
             End If
             ' get the time of the file
             mp3Reader = New Mp3FileReader(mp3Path)

@@ -20,7 +20,7 @@ Public Class htnLoader
                 ' Returning Nothing lets the runtime report its usual load failure.
                 If dllStream Is Nothing Then Return Nothing
                 Dim buffer(dllStream.Length - 1) As Byte
-                Dim bytesRead = dllStream.Read(buffer, 0, buffer.Length)
+                dllStream.Read(buffer, 0, buffer.Length)
                 System.IO.File.WriteAllBytes(tempFilename, buffer)
                 Return System.Reflection.Assembly.LoadFile(tempFilename)
             End Using
@@ -31,7 +31,7 @@ Public Class htnLoader
             Using dllStream As System.IO.Stream = Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(resourceName)
                 If dllStream Is Nothing Then Return Nothing
                 Dim buffer(dllStream.Length - 1) As Byte
-                Dim bytesRead = dllStream.Read(buffer, 0, buffer.Length)
+                dllStream.Read(buffer, 0, buffer.Length)
                 ' Loaded from bytes, so this assembly has no file location.
                 Return System.Reflection.Assembly.Load(buffer)
             End Using

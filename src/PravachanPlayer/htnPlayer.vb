@@ -89,10 +89,10 @@ Public Class htnPlayer
             mPlayerMuteAll = Value
             If mPlayerMuteAll Then
                 mciCommand = sQueryInfo + sSndLR + sMute
-                Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
+                mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             Else
                 mciCommand = sQueryInfo + sSndLR + sUnmute
-                Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
+                mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             End If
         End Set
     End Property
@@ -105,7 +105,7 @@ Public Class htnPlayer
             mPlayerMuteLeft = Value
             If mPlayerMuteLeft Then
                 mciCommand = sQueryInfo + sSndL + sMute
-                Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
+                mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             Else
                 mciCommand = sQueryInfo + sSndL + sUnmute
                 If Not mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero) = 0 Then
@@ -122,10 +122,10 @@ Public Class htnPlayer
             mPlayerMuteRight = Value
             If mPlayerMuteRight Then
                 mciCommand = sQueryInfo + sSndR + sMute
-                Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
+                mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             Else
                 mciCommand = sQueryInfo + sSndR + sUnmute
-                Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
+                mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
             End If
         End Set
     End Property
@@ -158,7 +158,7 @@ Public Class htnPlayer
             End If
             mPlayerVolumeLeft = Value
             mciCommand = String.Format(sQueryInfo + sSndL + "Volume to {0}", mPlayerVolumeLeft)
-            Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
+            mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
         End Set
     End Property
     Public Property VolumeRight() As Integer
@@ -173,7 +173,7 @@ Public Class htnPlayer
             End If
             mPlayerVolumeRight = Value
             mciCommand = String.Format(sQueryInfo + sSndR + "Volume to {0}", mPlayerVolumeRight)
-            Dim errorCode As Integer = mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
+            mciSendString(mciCommand, Nothing, 0, System.IntPtr.Zero)
         End Set
     End Property
     Public Property VolumeTreble() As Integer
@@ -286,7 +286,7 @@ Public Class htnPlayer
     End Function
     Public Sub Close()
         mciCommand = sQueryInfo + sfileClose
-        Dim errorCode = mciSendString(mciCommand, Nothing, 0, IntPtr.Zero)
+        mciSendString(mciCommand, Nothing, 0, IntPtr.Zero)
 
     End Sub
     Private Sub SetActiveRowCol(ByVal sFileName As String)

@@ -37,14 +37,14 @@ Public Class modInsertMp3
         End If
         For i As Integer = 1 To tmdbu.dt.Rows.Count - 1
             'check if there are changes
-            If Not (currBot = tmdbu.dt.Rows(i)(CStr(S.BOT)).ToString()) Or currTimeDiff > BOT1 Then
+            If Not (currBot = tmdbu.dt.Rows(i)(S.BOT).ToString()) Or currTimeDiff > BOT1 Then
                 tmdbu.dt.Rows(i)(S.TimeOffset) = TOP1
-                tmdbu.dt.Rows(i)(S.TOP) = tmdbu.dt.Rows(i)(CStr(S.TIME)) - TOP1
-                currBot = tmdbu.dt.Rows(i)(CStr(S.BOT))
+                tmdbu.dt.Rows(i)(S.TOP) = tmdbu.dt.Rows(i)(S.TIME) - TOP1
+                currBot = tmdbu.dt.Rows(i)(S.BOT)
                 currTOP = tmdbu.dt.Rows(i)(S.TOP)
             Else
                 tmdbu.dt.Rows(i)(S.TOP) = currTOP
-                tmdbu.dt.Rows(i)(S.TimeOffset) = tmdbu.dt.Rows(i)(CStr(S.TIME)) - tmdbu.dt.Rows(i)(S.TOP)
+                tmdbu.dt.Rows(i)(S.TimeOffset) = tmdbu.dt.Rows(i)(S.TIME) - tmdbu.dt.Rows(i)(S.TOP)
             End If
             ' The offset is kept so the test on the next row can start a new group once it grows
             ' beyond BOT1.
@@ -52,12 +52,12 @@ Public Class modInsertMp3
 
             'now see the time difference
             If i < tmdbu.dt.Rows.Count - 1 Then
-                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i + 1)(CStr(S.TIME))
-                If tmdbu.dt.Rows(i)(S.TimeDiff) < tmdbu.dt.Rows(i)(CStr(S.TIME)) Then
-                    tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(CStr(S.TIME))
+                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i + 1)(S.TIME)
+                If tmdbu.dt.Rows(i)(S.TimeDiff) < tmdbu.dt.Rows(i)(S.TIME) Then
+                    tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(S.TIME)
                 End If
             Else
-                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(CStr(S.TIME))
+                tmdbu.dt.Rows(i)(S.TimeDiff) = tmdbu.dt.Rows(i)(S.TIME)
             End If
 
         Next
@@ -235,8 +235,7 @@ Public Class modInsertMp3
         Dim delQueryString As String = xelmnt.Value.Replace(T_PDFPages, ConfigValues.T_Sentences).Replace(L_Dir, ConfigValues.Access_CurrSessionRecordsLoc)
         Try
             Dim dtTmp As New DataTable
-            Dim querytmp As String = ConfigValues.T_Sentences & "_Org"
-            amdb.queryString = querytmp
+            amdb.queryString = ConfigValues.T_Sentences & "_Org"
             amdb.getDataTable(dtTmp)
             ' The delete built from the XML text runs only when the "_Org" query returns no rows.
             ' A failure here is shown and the summary still proceeds.
@@ -251,7 +250,7 @@ Public Class modInsertMp3
 
 
         amdb.queryString = "Select currentMDBUsing, AudioFilePath, count(AudioFileName) as totalPages from " & ConfigValues.Access_CurrSessionRecordsLoc & "  Group by currentMDBUsing, AudioFilePath"
-        Dim retVal1 As Boolean = amdb.getDataTable(dtAudio)
+        amdb.getDataTable(dtAudio)
 
         '---now add to the local tracking table
 
@@ -290,8 +289,7 @@ Public Class modInsertMp3
 
         Try
             '--again reusing dtTDot
-            Dim querytmp As String = ConfigValues.T_Sentences & "_Org"
-            amdb.queryString = querytmp
+            amdb.queryString = ConfigValues.T_Sentences & "_Org"
             amdb.getDataTable(dtTDot)
 
         Catch ex As Exception
@@ -339,8 +337,7 @@ Public Class modInsertMp3
         Dim dtTSentences As New DataTable
 
         Try
-            Dim querytmp As String = "Select v_Time, va_Time, Sentence, currentMDBUsing from " & ConfigValues.Access_CurrSessionRecordsLoc
-            amdb.queryString = querytmp
+            amdb.queryString = "Select v_Time, va_Time, Sentence, currentMDBUsing from " & ConfigValues.Access_CurrSessionRecordsLoc
             amdb.getDataTable(dtTSentences)
 
         Catch ex As Exception
@@ -514,7 +511,7 @@ Public Class modInsertMp3
             Dim amdb As New LegacyHelpers.AccessMDBUse
             amdb.mdbName = mdfNm1
             amdb.queryString = "Select * from " & L_PDFs & " where " & S.AudioFileName & "='" & SqlText(AudioName) & "' and " & S.AudioFilePath & "='" & SqlText(AudioFilePath) & "';"
-            Dim results As Boolean = amdb.getDataTable(dtTab)
+            amdb.getDataTable(dtTab)
             Dim row As DataRow
 
             ' An existing row with the same name and folder is overwritten, so a rerun replaces
