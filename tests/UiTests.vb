@@ -103,7 +103,7 @@ Public Class UiTests
         Using a As New App.FileListForm, b As New frmSavePDFPath, c As New frmOpenPDF, d As New frmListOfPravachans
             Assert.NotNull(a.PlayButton.BackgroundImage)
             Assert.NotNull(b.FolderButton.Image)
-            Assert.NotNull(c.BrowseButton.Image)
+            Assert.NotNull(c.StopButton.Image)
             Assert.NotNull(d.TopPanel.BackgroundImage)
             Assert.NotNull(d.ImagePanel.BackgroundImage)
         End Using

@@ -63,8 +63,8 @@ Partial Class PlayerForm
             rightMargin = rightMargin - leftMargin
 
 
-            _openPdfForm.SearchTextBox.Text = leftMargin.ToString
-            _openPdfForm.OutputTextBox.Text = rightMargin.ToString
+            _openPdfForm.LeftMarginTextBox.Text = leftMargin.ToString
+            _openPdfForm.TextWidthTextBox.Text = rightMargin.ToString
 
             Return True
 
@@ -177,8 +177,8 @@ Partial Class PlayerForm
             If startBook > 0 Then
                 Dim posY As Integer
 
-                Dim leftMargin As Integer = Val(_openPdfForm.SearchTextBox.Text)
-                Dim textWidth As Integer = Val(_openPdfForm.OutputTextBox.Text)
+                Dim leftMargin As Integer = Val(_openPdfForm.LeftMarginTextBox.Text)
+                Dim textWidth As Integer = Val(_openPdfForm.TextWidthTextBox.Text)
                 If textWidth = 0 Then
                     textWidth = _openPdfForm.PreviewViewer.Image.Width
                 End If

@@ -24,13 +24,13 @@ Partial Class frmOpenPDF
     Friend WithEvents FileGrid As System.Windows.Forms.DataGridView
     Friend WithEvents ShowAllCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents OutputTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LeftMarginTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TextWidthTextBox As System.Windows.Forms.TextBox
     Friend WithEvents AudioPropertiesButton As System.Windows.Forms.Button
-    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OkButton As System.Windows.Forms.Button
-    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AboutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FontPropertiesMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAudioButton As System.Windows.Forms.Button
+    Friend WithEvents AddOverlayMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveOverlayMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ViewMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FormatComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents HintLabel As System.Windows.Forms.Label

@@ -11,18 +11,18 @@ Partial Class frmOpenPDF
         Me.btnRewind = New System.Windows.Forms.Button()
         Me.CurrentLineLabel = New System.Windows.Forms.Label()
         Me.btnForward = New System.Windows.Forms.Button()
-        Me.BrowseButton = New System.Windows.Forms.Button()
+        Me.StopButton = New System.Windows.Forms.Button()
         Me.PageSlider = New System.Windows.Forms.TrackBar()
         Me.PLAYBUT = New System.Windows.Forms.Button()
         Me.MainMenu = New System.Windows.Forms.MenuStrip()
         Me.FileMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HelpMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AddOverlayMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RecentMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveOverlayMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.SaveMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FontPropertiesMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
@@ -67,9 +67,9 @@ Partial Class frmOpenPDF
         Me.HintLabel = New System.Windows.Forms.Label()
         Me.FormatComboBox = New System.Windows.Forms.ComboBox()
         Me.AudioPropertiesButton = New System.Windows.Forms.Button()
-        Me.OutputTextBox = New System.Windows.Forms.TextBox()
-        Me.SearchTextBox = New System.Windows.Forms.TextBox()
-        Me.OkButton = New System.Windows.Forms.Button()
+        Me.TextWidthTextBox = New System.Windows.Forms.TextBox()
+        Me.LeftMarginTextBox = New System.Windows.Forms.TextBox()
+        Me.SaveAudioButton = New System.Windows.Forms.Button()
         Me.propertyGrid1 = New System.Windows.Forms.GroupBox()
         Me.TitleLabel = New System.Windows.Forms.Label()
         Me.btnLineMoveForeward = New System.Windows.Forms.Button()
@@ -117,7 +117,7 @@ Partial Class frmOpenPDF
         Me.SettingsGroup.Controls.Add(Me.btnRewind)
         Me.SettingsGroup.Controls.Add(Me.CurrentLineLabel)
         Me.SettingsGroup.Controls.Add(Me.btnForward)
-        Me.SettingsGroup.Controls.Add(Me.BrowseButton)
+        Me.SettingsGroup.Controls.Add(Me.StopButton)
         Me.SettingsGroup.Controls.Add(Me.PageSlider)
         Me.SettingsGroup.Controls.Add(Me.PLAYBUT)
         Me.SettingsGroup.Controls.Add(Me.MainMenu)
@@ -181,17 +181,17 @@ Partial Class frmOpenPDF
         Me.btnForward.UseCompatibleTextRendering = True
         Me.btnForward.UseVisualStyleBackColor = False
         '
-        'BrowseButton
+        'StopButton
         '
-        Me.BrowseButton.BackColor = System.Drawing.Color.Transparent
-        Me.BrowseButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BrowseButton.Image = CType(resources.GetObject("StopButto.Image"), System.Drawing.Image)
-        Me.BrowseButton.Location = New System.Drawing.Point(179, 11)
-        Me.BrowseButton.Margin = New System.Windows.Forms.Padding(2)
-        Me.BrowseButton.Name = "StopButto"
-        Me.BrowseButton.Size = New System.Drawing.Size(32, 35)
-        Me.BrowseButton.TabIndex = 79
-        Me.BrowseButton.UseVisualStyleBackColor = False
+        Me.StopButton.BackColor = System.Drawing.Color.Transparent
+        Me.StopButton.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.StopButton.Image = CType(resources.GetObject("StopButto.Image"), System.Drawing.Image)
+        Me.StopButton.Location = New System.Drawing.Point(179, 11)
+        Me.StopButton.Margin = New System.Windows.Forms.Padding(2)
+        Me.StopButton.Name = "StopButto"
+        Me.StopButton.Size = New System.Drawing.Size(32, 35)
+        Me.StopButton.TabIndex = 79
+        Me.StopButton.UseVisualStyleBackColor = False
         '
         'PageSlider
         '
@@ -229,7 +229,7 @@ Partial Class frmOpenPDF
         Me.MainMenu.Dock = System.Windows.Forms.DockStyle.None
         Me.MainMenu.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MainMenu.ImageScalingSize = New System.Drawing.Size(20, 20)
-        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenuItem, Me.ExitMenuItem, Me.ViewMenuItem2})
+        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileMenuItem, Me.FontPropertiesMenuItem, Me.ViewMenuItem2})
         Me.MainMenu.Location = New System.Drawing.Point(37, 15)
         Me.MainMenu.Name = "MenuStrip1"
         Me.MainMenu.Size = New System.Drawing.Size(142, 27)
@@ -238,7 +238,7 @@ Partial Class frmOpenPDF
         '
         'FileMenuItem
         '
-        Me.FileMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenMenuItem, Me.HelpMenuItem, Me.RecentMenuItem, Me.AboutMenuItem, Me.MenuSeparator, Me.SaveMenuItem})
+        Me.FileMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenMenuItem, Me.AddOverlayMenuItem, Me.RecentMenuItem, Me.SaveOverlayMenuItem, Me.MenuSeparator, Me.SaveMenuItem})
         Me.FileMenuItem.ForeColor = System.Drawing.Color.Blue
         Me.FileMenuItem.Name = "mnuOverlayPDf"
         Me.FileMenuItem.Size = New System.Drawing.Size(70, 23)
@@ -252,12 +252,12 @@ Partial Class frmOpenPDF
         Me.OpenMenuItem.Size = New System.Drawing.Size(222, 24)
         Me.OpenMenuItem.Text = "Add Overlay"
         '
-        'HelpMenuItem
+        'AddOverlayMenuItem
         '
-        Me.HelpMenuItem.Name = "mnuOverlayImage"
-        Me.HelpMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.HelpMenuItem.Size = New System.Drawing.Size(222, 24)
-        Me.HelpMenuItem.Text = "Add Overlay"
+        Me.AddOverlayMenuItem.Name = "mnuOverlayImage"
+        Me.AddOverlayMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.AddOverlayMenuItem.Size = New System.Drawing.Size(222, 24)
+        Me.AddOverlayMenuItem.Text = "Add Overlay"
         '
         'RecentMenuItem
         '
@@ -266,12 +266,12 @@ Partial Class frmOpenPDF
         Me.RecentMenuItem.Size = New System.Drawing.Size(222, 24)
         Me.RecentMenuItem.Text = "Save Overlay"
         '
-        'AboutMenuItem
+        'SaveOverlayMenuItem
         '
-        Me.AboutMenuItem.Name = "mnuOverlayMovedByMouse"
-        Me.AboutMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F2
-        Me.AboutMenuItem.Size = New System.Drawing.Size(222, 24)
-        Me.AboutMenuItem.Text = "Save Overlay"
+        Me.SaveOverlayMenuItem.Name = "mnuOverlayMovedByMouse"
+        Me.SaveOverlayMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F2
+        Me.SaveOverlayMenuItem.Size = New System.Drawing.Size(222, 24)
+        Me.SaveOverlayMenuItem.Text = "Save Overlay"
         '
         'MenuSeparator
         '
@@ -285,14 +285,14 @@ Partial Class frmOpenPDF
         Me.SaveMenuItem.Size = New System.Drawing.Size(222, 24)
         Me.SaveMenuItem.Text = "Save"
         '
-        'ExitMenuItem
+        'FontPropertiesMenuItem
         '
-        Me.ExitMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenMenuItem2, Me.ViewMenuItem, Me.HelpMenuItem2})
-        Me.ExitMenuItem.ForeColor = System.Drawing.Color.Blue
-        Me.ExitMenuItem.Name = "mnuOverlayImage"
-        Me.ExitMenuItem.Size = New System.Drawing.Size(84, 23)
-        Me.ExitMenuItem.Text = "Font Prop"
-        Me.ExitMenuItem.ToolTipText = "font properties"
+        Me.FontPropertiesMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenMenuItem2, Me.ViewMenuItem, Me.HelpMenuItem2})
+        Me.FontPropertiesMenuItem.ForeColor = System.Drawing.Color.Blue
+        Me.FontPropertiesMenuItem.Name = "mnuOverlayImage"
+        Me.FontPropertiesMenuItem.Size = New System.Drawing.Size(84, 23)
+        Me.FontPropertiesMenuItem.Text = "Font Prop"
+        Me.FontPropertiesMenuItem.ToolTipText = "font properties"
         '
         'OpenMenuItem2
         '
@@ -632,9 +632,9 @@ Partial Class frmOpenPDF
         Me.LowerSplitter.Panel1.Controls.Add(Me.HintLabel)
         Me.LowerSplitter.Panel1.Controls.Add(Me.FormatComboBox)
         Me.LowerSplitter.Panel1.Controls.Add(Me.AudioPropertiesButton)
-        Me.LowerSplitter.Panel1.Controls.Add(Me.OutputTextBox)
-        Me.LowerSplitter.Panel1.Controls.Add(Me.SearchTextBox)
-        Me.LowerSplitter.Panel1.Controls.Add(Me.OkButton)
+        Me.LowerSplitter.Panel1.Controls.Add(Me.TextWidthTextBox)
+        Me.LowerSplitter.Panel1.Controls.Add(Me.LeftMarginTextBox)
+        Me.LowerSplitter.Panel1.Controls.Add(Me.SaveAudioButton)
         Me.LowerSplitter.Panel1.Controls.Add(Me.propertyGrid1)
         '
         'LowerSplitter.Panel2
@@ -754,32 +754,32 @@ Partial Class frmOpenPDF
         Me.AudioPropertiesButton.UseVisualStyleBackColor = True
         Me.AudioPropertiesButton.Visible = False
         '
-        'OutputTextBox
+        'TextWidthTextBox
         '
-        Me.OutputTextBox.Location = New System.Drawing.Point(83, 87)
-        Me.OutputTextBox.Name = "TxtAudioFileNameHold"
-        Me.OutputTextBox.Size = New System.Drawing.Size(56, 20)
-        Me.OutputTextBox.TabIndex = 28
-        Me.OutputTextBox.Visible = False
+        Me.TextWidthTextBox.Location = New System.Drawing.Point(83, 87)
+        Me.TextWidthTextBox.Name = "TxtAudioFileNameHold"
+        Me.TextWidthTextBox.Size = New System.Drawing.Size(56, 20)
+        Me.TextWidthTextBox.TabIndex = 28
+        Me.TextWidthTextBox.Visible = False
         '
-        'SearchTextBox
+        'LeftMarginTextBox
         '
-        Me.SearchTextBox.Location = New System.Drawing.Point(23, 87)
-        Me.SearchTextBox.Name = "TxtAudioFolderNameHold"
-        Me.SearchTextBox.Size = New System.Drawing.Size(56, 20)
-        Me.SearchTextBox.TabIndex = 24
-        Me.SearchTextBox.Text = "1000"
-        Me.SearchTextBox.Visible = False
+        Me.LeftMarginTextBox.Location = New System.Drawing.Point(23, 87)
+        Me.LeftMarginTextBox.Name = "TxtAudioFolderNameHold"
+        Me.LeftMarginTextBox.Size = New System.Drawing.Size(56, 20)
+        Me.LeftMarginTextBox.TabIndex = 24
+        Me.LeftMarginTextBox.Text = "1000"
+        Me.LeftMarginTextBox.Visible = False
         '
-        'OkButton
+        'SaveAudioButton
         '
-        Me.OkButton.Location = New System.Drawing.Point(10, 226)
-        Me.OkButton.Name = "btnAudioSave"
-        Me.OkButton.Size = New System.Drawing.Size(180, 23)
-        Me.OkButton.TabIndex = 27
-        Me.OkButton.Text = "Save Audio File (no need to rename)"
-        Me.OkButton.UseVisualStyleBackColor = True
-        Me.OkButton.Visible = False
+        Me.SaveAudioButton.Location = New System.Drawing.Point(10, 226)
+        Me.SaveAudioButton.Name = "btnAudioSave"
+        Me.SaveAudioButton.Size = New System.Drawing.Size(180, 23)
+        Me.SaveAudioButton.TabIndex = 27
+        Me.SaveAudioButton.Text = "Save Audio File (no need to rename)"
+        Me.SaveAudioButton.UseVisualStyleBackColor = True
+        Me.SaveAudioButton.Visible = False
         '
         'propertyGrid1
         '

@@ -83,7 +83,7 @@ Partial Public Class frmOpenPDF
     Friend WithEvents ZoomComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents propertyGrid1 As System.Windows.Forms.GroupBox
     Friend WithEvents PageSlider As System.Windows.Forms.TrackBar
-    Friend WithEvents BrowseButton As System.Windows.Forms.Button
+    Friend WithEvents StopButton As System.Windows.Forms.Button
     Friend WithEvents OpenMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents timerToMakeGrpTopVisible As System.Windows.Forms.Timer
     Friend WithEvents btnRewind As System.Windows.Forms.Button
