@@ -5,7 +5,7 @@ Partial Friend Class PlayerForm
     Inherits System.Windows.Forms.Form
 
     Public Sub Pause_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PauseButton2.Click, PauseButton.Click, PausePlayMenuItem.Click
-        ' Both Pause and NPause land here; focus goes back to ConfirmBox so a typed minute and
+        ' Both pause buttons land here; focus goes back to ConfirmBox so a typed minute and
         ' Enter still reach PositionBox_KeyPress.
         _player.Pause(True)
         StatusLabel2.Text = StringPool.GetRes(10253)
