@@ -69,7 +69,6 @@ Partial Class PlayerForm
         ' Selection changes made while the details group is hidden are not saved.
         If Not DetailsGroup2.Visible = True Then Exit Sub
 
-
         SharedState.SaveControlToConfig(FileCombo, False)
 
     End Sub

@@ -168,7 +168,7 @@ Partial Class PlayerForm
                     ' True only when the index is a multiple of ten. For example, 20/10 = 2
                     ' matches, but 25/10 = 2.5 does not.
                     If _currentGathaIndex / 10 = CInt(_currentGathaIndex / 10) Then
-                        Dim serverr As Object = CallByName(_openPdfForm._Audio_Track_Details_OPENPDF, StringPool.getEnglishString(14142), CallType.Method)
+                        CallByName(_openPdfForm._Audio_Track_Details_OPENPDF, StringPool.getEnglishString(14142), CallType.Method)
                     End If
                 End If
                 Exit Sub
